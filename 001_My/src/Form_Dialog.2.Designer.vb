@@ -1,0 +1,54 @@
+Partial Class Form_Dialog
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MiniPopupMenu_잘라내기 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MainMenu_원격제어요청 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MainMenu_화상채팅요청 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel_01 As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Popup_01 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Panel_Main As System.Windows.Forms.Panel
+    Friend WithEvents Label_03 As System.Windows.Forms.Label
+    Friend WithEvents Label_04 As System.Windows.Forms.Label
+    Friend WithEvents MyImage As System.Windows.Forms.PictureBox
+    Friend WithEvents Label_01 As System.Windows.Forms.Label
+    Friend WithEvents Label_02 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox_글꼴 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox_파일 As System.Windows.Forms.PictureBox
+    Friend WithEvents Memo_Button As System.Windows.Forms.PictureBox
+    Friend WithEvents CenterPanel As System.Windows.Forms.Panel
+    Friend WithEvents UserOther As System.Windows.Forms.Panel
+    Friend WithEvents UserOtherText As System.Windows.Forms.RichTextBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox_매크로 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Panel29 As System.Windows.Forms.Panel
+    Friend WithEvents TextBox5 As System.Windows.Forms.TextBox
+    Friend WithEvents Panel38 As System.Windows.Forms.Panel
+    Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents Panel18 As System.Windows.Forms.Panel
+    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents Panel17 As System.Windows.Forms.Panel
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents Panel16 As System.Windows.Forms.Panel
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label_1 As System.Windows.Forms.Label
+    Friend WithEvents Label_5 As System.Windows.Forms.Label
+    Friend WithEvents Label_4 As System.Windows.Forms.Label
+    Friend WithEvents Label_3 As System.Windows.Forms.Label
+    Friend WithEvents Label_2 As System.Windows.Forms.Label
+End Class
