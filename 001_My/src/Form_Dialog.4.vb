@@ -13,31 +13,31 @@ Partial Public Class Form_Dialog
             '파일 전송 취소
             Case "A"
                 Try
-                    If FileSendInfoList.Item(CInt(Mid(Info(1), 2))).FileStream IsNot Nothing Then FileSendInfoList.Item(CInt(Mid(Info(1), 2))).FileStream.Close()
+                    If FileSendInfoList(CInt(Mid(Info(1), 2))).FileStream IsNot Nothing Then FileSendInfoList(CInt(Mid(Info(1), 2))).FileStream.Close()
 
-                    RichTextBox.SelectionStart = FileSendInfoList.Item(CInt(Mid(Info(1), 2))).EventIndex
+                    RichTextBox.SelectionStart = FileSendInfoList(CInt(Mid(Info(1), 2))).EventIndex
                     RichTextBox.SelectionLength = 26
                     RichTextBox.SelectionFont = New Font("돋움", 9)
                     RichTextBox.SelectedText = "파일 전송을 취소 했습니다.           "
 
-                    For i As Integer = 1 To UBound(FileSendInfoList.Item(CInt(Mid(Info(1), 2))).UserInfo)
-                        If FileSendInfoList.Item(CInt(Mid(Info(1), 2))).UserInfo(i).UserID <> "" Then
-                            FileSendInfoList.Item(CInt(Mid(Info(1), 2))).UserInfo(i).UserID = ""
-                            FileSendInfoList.Item(CInt(Mid(Info(1), 2))).UserCount -= 1
-                            RichTextBox.SelectionStart = FileSendInfoList.Item(CInt(Mid(Info(1), 2))).UserInfo(i).EventIndex
+                    For i As Integer = 1 To UBound(FileSendInfoList(CInt(Mid(Info(1), 2))).UserInfo)
+                        If FileSendInfoList(CInt(Mid(Info(1), 2))).UserInfo(i).UserID <> "" Then
+                            FileSendInfoList(CInt(Mid(Info(1), 2))).UserInfo(i).UserID = ""
+                            FileSendInfoList(CInt(Mid(Info(1), 2))).UserCount -= 1
+                            RichTextBox.SelectionStart = FileSendInfoList(CInt(Mid(Info(1), 2))).UserInfo(i).EventIndex
                             RichTextBox.SelectionLength = 33
                             RichTextBox.SelectionFont = New Font("돋움", 9)
                             RichTextBox.SelectedText = "님께 파일 전송을 취소 했습니다.               "
                         End If
                     Next
 
-                    FileSendInfoList.Item(CInt(Mid(Info(1), 2))).IsUse = False
+                    FileSendInfoList(CInt(Mid(Info(1), 2))).IsUse = False
 
                     For Each Key As String In List_Dialog.Keys
                         DeleteID = DeleteID & Key & Chr(3)
                     Next
 
-                    Form_Main.Socket.SendData("BG2" & Chr(2) & MyInfo.LoginID & Chr(2) & DeleteID & Chr(2) & DialogGuid & Chr(2) & FileSendInfoList.Item(CInt(Mid(Info(1), 2))).FileHandle & Chr(2))
+                    Form_Main.Socket.SendData("BG2" & Chr(2) & MyInfo.LoginID & Chr(2) & DeleteID & Chr(2) & DialogGuid & Chr(2) & FileSendInfoList(CInt(Mid(Info(1), 2))).FileHandle & Chr(2))
                     TextBox.Focus()
 
                 Catch
@@ -47,15 +47,15 @@ Partial Public Class Form_Dialog
                 '파일 수신
             Case "B"
                 Try
-                    RichTextBox.SelectionStart = FileGetInfoList.Item(CInt(Mid(Info(1), 2))).EventIndex
+                    RichTextBox.SelectionStart = FileGetInfoList(CInt(Mid(Info(1), 2))).EventIndex
                     RichTextBox.SelectionLength = 49
                     RichTextBox.SelectionFont = New Font("돋움", 9)
                     RichTextBox.SelectedText = "파일 다운로드를 시작합니다.                                  "
-                    FileGetInfoList.Item(CInt(Mid(Info(1), 2))).Mode = 2
-                    FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileOffset = 0
+                    FileGetInfoList(CInt(Mid(Info(1), 2))).Mode = 2
+                    FileGetInfoList(CInt(Mid(Info(1), 2))).FileOffset = 0
                     TextBox.Focus()
 
-                    Dim ReceiveName As String = System.IO.Path.GetFileName(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileName)
+                    Dim ReceiveName As String = System.IO.Path.GetFileName(FileGetInfoList(CInt(Mid(Info(1), 2))).FileName)
 
                     FileName = EnvironmentInfo.FileReceivePath & ".\" & ReceiveName
 
@@ -67,18 +67,18 @@ Partial Public Class Form_Dialog
                         End If
                     End If
 
-                    FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileName = FileName
+                    FileGetInfoList(CInt(Mid(Info(1), 2))).FileName = FileName
 
-                    FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileStream = New System.IO.FileStream(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileName, IO.FileMode.Create, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite)
+                    FileGetInfoList(CInt(Mid(Info(1), 2))).FileStream = New System.IO.FileStream(FileGetInfoList(CInt(Mid(Info(1), 2))).FileName, IO.FileMode.Create, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite)
 
-                    If Form_Main.Socket.UserSocketList.ContainsKey(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID) AndAlso Form_Main.Socket.UserSocketList.Item(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID).IsConnect = True Then
-                        Form_Main.Socket.UserSocketList.Item(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID).SendData("BG1" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileHandle & Chr(2))
+                    If Form_Main.Socket.UserSocketList.ContainsKey(FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID) AndAlso Form_Main.Socket.UserSocketList.Item(FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID).IsConnect = True Then
+                        Form_Main.Socket.UserSocketList.Item(FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID).SendData("BG1" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).FileHandle & Chr(2))
                         Application.DoEvents()
-                        Form_Main.Socket.UserSocketList.Item(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID).SendData("BG3" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileHandle & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileOffset.ToString)
+                        Form_Main.Socket.UserSocketList.Item(FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID).SendData("BG3" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).FileHandle & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).FileOffset.ToString)
                     Else
-                        Form_Main.Socket.SendData("BG1" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileHandle & Chr(2))
+                        Form_Main.Socket.SendData("BG1" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).FileHandle & Chr(2))
                         Application.DoEvents()
-                        Form_Main.Socket.SendData("BG3" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileHandle & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileOffset.ToString)
+                        Form_Main.Socket.SendData("BG3" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).FileHandle & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).FileOffset.ToString)
                     End If
                 Catch
 
@@ -87,21 +87,21 @@ Partial Public Class Form_Dialog
                 '파일 수신 취소
             Case "C"
                 Try
-                    If FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileStream IsNot Nothing Then FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileStream.Close()
+                    If FileGetInfoList(CInt(Mid(Info(1), 2))).FileStream IsNot Nothing Then FileGetInfoList(CInt(Mid(Info(1), 2))).FileStream.Close()
 
-                    RichTextBox.SelectionStart = FileGetInfoList.Item(CInt(Mid(Info(1), 2))).EventIndex
+                    RichTextBox.SelectionStart = FileGetInfoList(CInt(Mid(Info(1), 2))).EventIndex
                     RichTextBox.SelectionLength = 49
                     RichTextBox.SelectionFont = New Font("돋움", 9)
                     RichTextBox.SelectedText = "파일 다운로드를 취소 했습니다.                                "
 
-                    FileGetInfoList.Item(CInt(Mid(Info(1), 2))).IsUse = False
+                    FileGetInfoList(CInt(Mid(Info(1), 2))).IsUse = False
 
                     TextBox.Focus()
 
-                    If Form_Main.Socket.UserSocketList.ContainsKey(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID) AndAlso Form_Main.Socket.UserSocketList.Item(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID).IsConnect = True Then
-                        Form_Main.Socket.UserSocketList.Item(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID).SendData("BG5" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileHandle & Chr(2))
+                    If Form_Main.Socket.UserSocketList.ContainsKey(FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID) AndAlso Form_Main.Socket.UserSocketList.Item(FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID).IsConnect = True Then
+                        Form_Main.Socket.UserSocketList.Item(FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID).SendData("BG5" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).FileHandle & Chr(2))
                     Else
-                        Form_Main.Socket.SendData("BG5" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileHandle & Chr(2))
+                        Form_Main.Socket.SendData("BG5" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).FileHandle & Chr(2))
                     End If
                 Catch
 
@@ -110,21 +110,21 @@ Partial Public Class Form_Dialog
                 '이전 파일 전송 취소
             Case "D"
                 Try
-                    If FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileStream IsNot Nothing Then FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileStream.Close()
+                    If FileGetInfoList(CInt(Mid(Info(1), 2))).FileStream IsNot Nothing Then FileGetInfoList(CInt(Mid(Info(1), 2))).FileStream.Close()
 
-                    RichTextBox.SelectionStart = FileGetInfoList.Item(CInt(Mid(Info(1), 2))).EventIndex
+                    RichTextBox.SelectionStart = FileGetInfoList(CInt(Mid(Info(1), 2))).EventIndex
                     RichTextBox.SelectionLength = 49
                     RichTextBox.SelectionFont = New Font("돋움", 9)
                     RichTextBox.SelectedText = "파일 다운로드를 취소 했습니다.                                "
 
-                    FileGetInfoList.Item(CInt(Mid(Info(1), 2))).IsUse = False
+                    FileGetInfoList(CInt(Mid(Info(1), 2))).IsUse = False
 
                     TextBox.Focus()
 
-                    If Form_Main.Socket.UserSocketList.ContainsKey(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID) AndAlso Form_Main.Socket.UserSocketList.Item(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID).IsConnect = True Then
-                        Form_Main.Socket.UserSocketList.Item(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID).SendData("BG5" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileHandle & Chr(2))
+                    If Form_Main.Socket.UserSocketList.ContainsKey(FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID) AndAlso Form_Main.Socket.UserSocketList.Item(FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID).IsConnect = True Then
+                        Form_Main.Socket.UserSocketList.Item(FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID).SendData("BG5" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).FileHandle & Chr(2))
                     Else
-                        Form_Main.Socket.SendData("BG5" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileHandle & Chr(2))
+                        Form_Main.Socket.SendData("BG5" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).FileHandle & Chr(2))
                     End If
                 Catch
 
@@ -133,7 +133,7 @@ Partial Public Class Form_Dialog
                 '파일 열기
             Case "E"
                 Try
-                    System.Diagnostics.Process.Start(FileOpenInfoList.Item(CInt(Mid(Info(1), 2))).FileName)
+                    System.Diagnostics.Process.Start(FileOpenInfoList(CInt(Mid(Info(1), 2))).FileName)
                 Catch
 
                 End Try
@@ -149,21 +149,21 @@ Partial Public Class Form_Dialog
                 '사용자별 파일 전송 취소
             Case "G"
                 Try
-                    RichTextBox.SelectionStart = FileSendInfoList.Item(CInt(Mid(Info(1), 2, 3))).UserInfo(CInt(Mid(Info(1), 5))).EventIndex
+                    RichTextBox.SelectionStart = FileSendInfoList(CInt(Mid(Info(1), 2, 3))).UserInfo(CInt(Mid(Info(1), 5))).EventIndex
                     RichTextBox.SelectionLength = 33
                     RichTextBox.SelectionFont = New Font("돋움", 9)
                     RichTextBox.SelectedText = "님께 파일 전송을 취소 했습니다.               "
 
-                    FileSendInfoList.Item(CInt(Mid(Info(1), 2, 3))).UserCount -= 1
-                    DeleteID = FileSendInfoList.Item(CInt(Mid(Info(1), 2, 3))).UserInfo(CInt(Mid(Info(1), 5))).UserID
-                    FileSendInfoList.Item(CInt(Mid(Info(1), 2, 3))).UserInfo(CInt(Mid(Info(1), 5))).UserID = ""
-                    Form_Main.Socket.SendData("BG2" & Chr(2) & MyInfo.LoginID & Chr(2) & DeleteID & Chr(2) & DialogGuid & Chr(2) & FileSendInfoList.Item(CInt(Mid(Info(1), 2, 3))).FileHandle & Chr(2))
+                    FileSendInfoList(CInt(Mid(Info(1), 2, 3))).UserCount -= 1
+                    DeleteID = FileSendInfoList(CInt(Mid(Info(1), 2, 3))).UserInfo(CInt(Mid(Info(1), 5))).UserID
+                    FileSendInfoList(CInt(Mid(Info(1), 2, 3))).UserInfo(CInt(Mid(Info(1), 5))).UserID = ""
+                    Form_Main.Socket.SendData("BG2" & Chr(2) & MyInfo.LoginID & Chr(2) & DeleteID & Chr(2) & DialogGuid & Chr(2) & FileSendInfoList(CInt(Mid(Info(1), 2, 3))).FileHandle & Chr(2))
 
-                    If FileSendInfoList.Item(CInt(Mid(Info(1), 2, 3))).UserCount <= 0 Then
-                        FileSendInfoList.Item(CInt(Mid(Info(1), 2, 3))).IsUse = False
-                        If FileSendInfoList.Item(CInt(Mid(Info(1), 2, 3))).FileStream IsNot Nothing Then FileSendInfoList.Item(CInt(Mid(Info(1), 2, 3))).FileStream.Close()
+                    If FileSendInfoList(CInt(Mid(Info(1), 2, 3))).UserCount <= 0 Then
+                        FileSendInfoList(CInt(Mid(Info(1), 2, 3))).IsUse = False
+                        If FileSendInfoList(CInt(Mid(Info(1), 2, 3))).FileStream IsNot Nothing Then FileSendInfoList(CInt(Mid(Info(1), 2, 3))).FileStream.Close()
 
-                        RichTextBox.SelectionStart = FileSendInfoList.Item(CInt(Mid(Info(1), 2, 3))).EventIndex
+                        RichTextBox.SelectionStart = FileSendInfoList(CInt(Mid(Info(1), 2, 3))).EventIndex
                         RichTextBox.SelectionLength = 26
                         RichTextBox.SelectionFont = New Font("돋움", 9)
                         RichTextBox.SelectedText = "파일 전송을 취소 했습니다.           "
@@ -181,11 +181,11 @@ Partial Public Class Form_Dialog
                     Dim strName As String
                     Dim strExt As String
 
-                    If InStrRev(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileName, ".") > 0 Then
-                        strName = Mid(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileName, 1, InStrRev(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileName, ".") - 1)
-                        strExt = Mid(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileName, InStrRev(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileName, ".") + 1)
+                    If InStrRev(FileGetInfoList(CInt(Mid(Info(1), 2))).FileName, ".") > 0 Then
+                        strName = Mid(FileGetInfoList(CInt(Mid(Info(1), 2))).FileName, 1, InStrRev(FileGetInfoList(CInt(Mid(Info(1), 2))).FileName, ".") - 1)
+                        strExt = Mid(FileGetInfoList(CInt(Mid(Info(1), 2))).FileName, InStrRev(FileGetInfoList(CInt(Mid(Info(1), 2))).FileName, ".") + 1)
                     Else
-                        strName = FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileName
+                        strName = FileGetInfoList(CInt(Mid(Info(1), 2))).FileName
                         strExt = ""
                     End If
 
@@ -213,26 +213,26 @@ Partial Public Class Form_Dialog
                         End Try
                     End If
 
-                    RichTextBox.SelectionStart = FileGetInfoList.Item(CInt(Mid(Info(1), 2))).EventIndex
+                    RichTextBox.SelectionStart = FileGetInfoList(CInt(Mid(Info(1), 2))).EventIndex
                     RichTextBox.SelectionLength = 49
                     RichTextBox.SelectionFont = New Font("돋움", 9)
                     RichTextBox.SelectedText = "파일 다운로드를 시작합니다.                                  "
-                    FileGetInfoList.Item(CInt(Mid(Info(1), 2))).Mode = 2
-                    FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileOffset = 0
+                    FileGetInfoList(CInt(Mid(Info(1), 2))).Mode = 2
+                    FileGetInfoList(CInt(Mid(Info(1), 2))).FileOffset = 0
                     Application.DoEvents()
                     TextBox.Focus()
 
-                    FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileName = FileName
-                    FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileStream = New System.IO.FileStream(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileName, IO.FileMode.Create, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite)
+                    FileGetInfoList(CInt(Mid(Info(1), 2))).FileName = FileName
+                    FileGetInfoList(CInt(Mid(Info(1), 2))).FileStream = New System.IO.FileStream(FileGetInfoList(CInt(Mid(Info(1), 2))).FileName, IO.FileMode.Create, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite)
 
-                    If Form_Main.Socket.UserSocketList.ContainsKey(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID) AndAlso Form_Main.Socket.UserSocketList.Item(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID).IsConnect = True Then
-                        Form_Main.Socket.UserSocketList.Item(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID).SendData("BG1" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileHandle & Chr(2))
+                    If Form_Main.Socket.UserSocketList.ContainsKey(FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID) AndAlso Form_Main.Socket.UserSocketList.Item(FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID).IsConnect = True Then
+                        Form_Main.Socket.UserSocketList.Item(FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID).SendData("BG1" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).FileHandle & Chr(2))
                         Application.DoEvents()
-                        Form_Main.Socket.UserSocketList.Item(FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID).SendData("BG3" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileHandle & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileOffset.ToString)
+                        Form_Main.Socket.UserSocketList.Item(FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID).SendData("BG3" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).FileHandle & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).FileOffset.ToString)
                     Else
-                        Form_Main.Socket.SendData("BG1" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileHandle & Chr(2))
+                        Form_Main.Socket.SendData("BG1" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).FileHandle & Chr(2))
                         Application.DoEvents()
-                        Form_Main.Socket.SendData("BG3" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileHandle & Chr(2) & FileGetInfoList.Item(CInt(Mid(Info(1), 2))).FileOffset.ToString)
+                        Form_Main.Socket.SendData("BG3" & Chr(2) & MyInfo.LoginID & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).SenderID & Chr(2) & DialogGuid & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).FileHandle & Chr(2) & FileGetInfoList(CInt(Mid(Info(1), 2))).FileOffset.ToString)
                     End If
                 Catch
 

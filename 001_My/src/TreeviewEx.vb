@@ -1,7 +1,7 @@
 Imports System.Runtime.InteropServices
 
-Friend Class TreeviewEx
-    Inherits System.ComponentModel.Component
+Public Class ExtensionTreeview
+    Inherits TreeView
 
 #Region " Component Designer generated code "
 
@@ -58,5 +58,41 @@ Friend Class TreeviewEx
     End Sub
 
 #End Region
+
+    ' The selected nodes: SelectedNode and those added with Ctrl (one by one) or Shift (the
+    ' siblings in between), marked by their background.
+    Private ReadOnly mSelectedNodes As New List(Of TreeNode)
+
+    ' A copy, so callers may remove the nodes from the tree while going through it.
+    Public ReadOnly Property SelectedNodes As List(Of TreeNode)
+        Get
+            mSelectedNodes.RemoveAll(Function(Node) Node.TreeView IsNot Me)
+            Return New List(Of TreeNode)(mSelectedNodes)
+        End Get
+    End Property
+
+    Protected Overrides Sub OnAfterSelect(ByVal e As TreeViewEventArgs)
+        Dim LastNode As TreeNode = If(mSelectedNodes.Count > 0, mSelectedNodes(mSelectedNodes.Count - 1), Nothing)
+
+        For Each Node As TreeNode In mSelectedNodes
+            Node.BackColor = Color.Empty
+        Next
+        If (ModifierKeys And Keys.Control) = Keys.Control Then
+            If Not mSelectedNodes.Remove(e.Node) Then mSelectedNodes.Add(e.Node)
+        ElseIf (ModifierKeys And Keys.Shift) = Keys.Shift AndAlso LastNode IsNot Nothing AndAlso LastNode.Parent Is e.Node.Parent Then
+            For Index As Integer = Math.Min(LastNode.Index, e.Node.Index) To Math.Max(LastNode.Index, e.Node.Index)
+                Dim Node As TreeNode = If(e.Node.Parent Is Nothing, Nodes(Index), e.Node.Parent.Nodes(Index))
+                If Not mSelectedNodes.Contains(Node) Then mSelectedNodes.Add(Node)
+            Next
+        Else
+            mSelectedNodes.Clear()
+            If e.Node IsNot Nothing Then mSelectedNodes.Add(e.Node)
+        End If
+        For Each Node As TreeNode In mSelectedNodes
+            If Node IsNot e.Node Then Node.BackColor = SystemColors.GradientInactiveCaption
+        Next
+
+        MyBase.OnAfterSelect(e)
+    End Sub
 
 End Class

@@ -73,5 +73,33 @@ Namespace My.Resources
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
+        
+        Friend ReadOnly Property 프로그램정보창_배경() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("프로그램정보창_배경", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property Database_Upload_32x32_32() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("Database_Upload_32x32_32", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property 알림창_배경() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("알림창_배경", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property 타이틀바() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("타이틀바", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
     End Module
 End Namespace

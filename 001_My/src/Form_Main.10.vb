@@ -1,0 +1,98 @@
+Partial Public Class Form_Main
+    Inherits System.Windows.Forms.Form
+
+    Private Sub SendData(ByVal Data As String)
+        Socket.SendData(Data)
+    End Sub
+
+    Private Sub ResultLogin(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultUserNickNameChange(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultUserStateChange(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultRefreshUserList(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultPrivateGroupCreate(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultPrivateGroupRename(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultPrivateGroupDelete(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultPrivateFriendAdd(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultPrivateFriendDelete(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultPrivateFriendReplace(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultReceiveMemo(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultSendMemoCheck(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultMemoDelete(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultUserProfile(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultUserImage(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultGetMemoBox(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultFileControllMessage(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultMemoFileData(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultMemoDownFileData(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultLinkUpdate(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultNotice(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultAd(ByVal ResultCode As String, ByVal Data As String)
+    End Sub
+
+    Private Sub ResultReceiveMessage(ByVal ResultCode As String, ByVal Data As String, ByVal Type As MessageDataType)
+    End Sub
+
+    Private Sub ResultProfileImage(ByVal ResultCode As String)
+    End Sub
+
+    Private Sub ResultPasswordChange(ByVal ResultCode As String)
+    End Sub
+
+    Private Sub ResultDuplicationLogout()
+    End Sub
+
+    Private Sub LogoutProcess()
+    End Sub
+
+    Public Sub MyStateProcess(ByVal State As Integer, ByVal IsAuto As Boolean)
+    End Sub
+
+    Private Sub ShowDialogWindow(ByVal FromMenu As Boolean, ByVal SendFile As Boolean)
+    End Sub
+
+    Private Sub ProcessMemoSend(ByVal FromMenu As Boolean)
+    End Sub
+
+End Class
