@@ -5,18 +5,6 @@ Partial Public Class Form_Main
         Socket.SendData(Data)
     End Sub
 
-    Private Sub ResultLogin(ByVal ResultCode As String, ByVal Data As String)
-    End Sub
-
-    Private Sub ResultUserNickNameChange(ByVal ResultCode As String, ByVal Data As String)
-    End Sub
-
-    Private Sub ResultUserStateChange(ByVal ResultCode As String, ByVal Data As String)
-    End Sub
-
-    Private Sub ResultRefreshUserList(ByVal ResultCode As String, ByVal Data As String)
-    End Sub
-
     Private Sub ResultPrivateGroupCreate(ByVal ResultCode As String, ByVal Data As String)
     End Sub
 
@@ -44,12 +32,6 @@ Partial Public Class Form_Main
     Private Sub ResultMemoDelete(ByVal ResultCode As String, ByVal Data As String)
     End Sub
 
-    Private Sub ResultUserProfile(ByVal ResultCode As String, ByVal Data As String)
-    End Sub
-
-    Private Sub ResultUserImage(ByVal ResultCode As String, ByVal Data As String)
-    End Sub
-
     Private Sub ResultGetMemoBox(ByVal ResultCode As String, ByVal Data As String)
     End Sub
 
@@ -65,28 +47,7 @@ Partial Public Class Form_Main
     Private Sub ResultLinkUpdate(ByVal ResultCode As String, ByVal Data As String)
     End Sub
 
-    Private Sub ResultNotice(ByVal ResultCode As String, ByVal Data As String)
-    End Sub
-
-    Private Sub ResultAd(ByVal ResultCode As String, ByVal Data As String)
-    End Sub
-
     Private Sub ResultReceiveMessage(ByVal ResultCode As String, ByVal Data As String, ByVal Type As MessageDataType)
-    End Sub
-
-    Private Sub ResultProfileImage(ByVal ResultCode As String)
-    End Sub
-
-    Private Sub ResultPasswordChange(ByVal ResultCode As String)
-    End Sub
-
-    Private Sub ResultDuplicationLogout()
-    End Sub
-
-    Private Sub LogoutProcess()
-    End Sub
-
-    Public Sub MyStateProcess(ByVal State As Integer, ByVal IsAuto As Boolean)
     End Sub
 
     Private Sub ShowDialogWindow(ByVal FromMenu As Boolean, ByVal SendFile As Boolean)

@@ -399,8 +399,30 @@ Partial Module Module_Main
     Public Sub ShowMemoSend(ByVal UserIDs As String)
     End Sub
 
-    ' Relabels the trees after the view settings change.
+    ' Relabels the trees' users after the view settings change.
     Public Sub RefreshUser()
+        For Each Node As TreeNode In CompanyTreeNodeList.Values.Concat(PrivateTreeNodeList)
+            If Mid(CType(Node.Tag, UserInfoType).LoginID, 1, 1) = "U" Then SetUserNode(Node, CType(Node.Tag, UserInfoType))
+        Next
+    End Sub
+
+    ' A user's node: its text as the view settings say ([position], [ID] or the name alone, the
+    ' nickname when that tree shows it, the state), its tooltip, its state picture and its entry.
+    Public Sub SetUserNode(ByVal Node As TreeNode, ByVal Info As UserInfoType)
+        Dim States() As String = {"", "[온라인]", "[자리비움]", "[다른 작업 중]", "[통화 중]", "[회의 중]", "[외근 중]", "[원격제어 중]"}
+        Dim NicknameView As Boolean = If(CompanyTreeNodeList.ContainsValue(Node), EnvironmentInfo.CompanyGroupNicknameView, EnvironmentInfo.PrivateGroupNicknameView)
+        Dim Head() As String = {"[" & Info.Position & "] ", "[" & Mid(Info.LoginID, 2) & "] ", ""}
+        Node.Text = Head(Math.Max(0, Math.Min(2, EnvironmentInfo.UserViewType))) & Info.LoginName & " " & If(NicknameView AndAlso Info.NickName <> "", "(" & Info.NickName & ") ", "") & States(Math.Max(0, Math.Min(7, Info.LoginState)))
+        Dim Tip As New List(Of String)
+        If EnvironmentInfo.ToolTipViewType_UserPart Then Tip.Add("부서 : " & Info.Part)
+        If EnvironmentInfo.ToolTipViewType_UserID Then Tip.Add("아이디 : " & Mid(Info.LoginID, 2))
+        If EnvironmentInfo.ToolTipViewType_UserName Then Tip.Add("이름 : " & Info.LoginName)
+        If EnvironmentInfo.ToolTipViewType_UserTel Then Tip.Add("전화 : " & Info.Phone)
+        If EnvironmentInfo.ToolTipViewType_UserHP Then Tip.Add("휴대폰 : " & Info.HP)
+        Node.ToolTipText = String.Join(vbCrLf, Tip)
+        Node.ImageIndex = Info.LoginState + 2
+        Node.SelectedImageIndex = Info.LoginState + 2
+        Node.Tag = Info
     End Sub
 
     Public Sub ReduceMemory()

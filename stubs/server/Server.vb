@@ -1,0 +1,329 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Security.Cryptography
+Imports System.Text
+Imports System.Threading
+
+' Stand-in for the messenger server, which is not in the sources. It speaks the client's protocol
+' (../shared/PROTOCOL.md): "MC" frames in, "MS" frames out, each ending in the byte &H7F, fields
+' split by Chr(2) and lists by Chr(3). The company directory, notices and ads come from
+' directory.txt; everything else is kept in memory while it runs.
+'
+'     mono Server.exe <port> [directory file]
+Module Server
+
+    Private Const STX As String = ChrW(2)
+    Private Const ETX As String = ChrW(3)
+
+    Private Class User
+        Public ID, PasswordHash, Name, Position, Part, Phone, HP, GroupID As String
+        Public NickName As String = ""
+        Public Image As String = ""
+        Public Favorites As String = ""
+    End Class
+
+    Private Class Session
+        Public Socket As Socket
+        Public User As User
+        Public State As Integer
+        Public IP As String = ""
+        Public Port As String = ""
+    End Class
+
+    Private Class PrivateGroup
+        Public ID, Owner, Name As String
+        Public Members As New List(Of String)
+    End Class
+
+    Private Class Dialog
+        Public ID, Owner, Users, Title, Rtf, Time As String
+    End Class
+
+    Private ReadOnly Users As New Dictionary(Of String, User)
+    Private ReadOnly Groups As New List(Of String())
+    Private ReadOnly Links As New List(Of String())
+    Private ReadOnly Notices As New List(Of String())
+    Private ReadOnly Ads As New List(Of String())
+    Private ReadOnly PrivateGroups As New List(Of PrivateGroup)
+    Private ReadOnly Dialogs As New List(Of Dialog)
+    Private ReadOnly Sessions As New Dictionary(Of String, Session)
+    Private ReadOnly Lock As New Object
+    Private NextGroupID As Integer = 100000
+
+    Sub Main(ByVal Args As String())
+        ReadDirectory(If(Args.Length > 1, Args(1), IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "directory.txt")))
+        Dim Listener As New TcpListener(IPAddress.Any, CInt(Args(0)))
+        Listener.Start()
+        Console.WriteLine("listening on " & Args(0))
+        Do
+            Dim Client As New Session With {.Socket = Listener.AcceptSocket()}
+            Dim Worker As New Thread(Sub() Receive(Client)) With {.IsBackground = True}
+            Worker.Start()
+        Loop
+    End Sub
+
+    Private Sub ReadDirectory(ByVal FileName As String)
+        For Each Line As String In IO.File.ReadAllLines(FileName)
+            If Line.Trim() = "" OrElse Line.StartsWith("#") Then Continue For
+            Dim F() As String = Line.Split("|"c)
+            Select Case F(0)
+                Case "G" : Groups.Add(F)
+                Case "U" : Users(F(1).ToLower()) = New User With {.ID = F(1).ToLower(), .PasswordHash = MD5Hex(F(2)), .Name = F(3), .Position = F(4), .Part = F(5), .Phone = F(6), .HP = F(7), .GroupID = F(8)}
+                Case "L" : Links.Add(F)
+                Case "N" : Notices.Add(F)
+                Case "A" : Ads.Add(F)
+            End Select
+        Next
+    End Sub
+
+    Private Function MD5Hex(ByVal Text As String) As String
+        Using Md5 As MD5 = MD5.Create()
+            Return BitConverter.ToString(Md5.ComputeHash(Encoding.UTF8.GetBytes(Text))).Replace("-", "").ToLower()
+        End Using
+    End Function
+
+    ' Reads frames until the connection ends; a frame may span reads and a read may hold several.
+    Private Sub Receive(ByVal Client As Session)
+        Dim Buffer(65535) As Byte
+        Dim Frame As New List(Of Byte)
+        Try
+            Do
+                Dim Size As Integer = Client.Socket.Receive(Buffer)
+                If Size = 0 Then Exit Do
+                For I As Integer = 0 To Size - 1
+                    If Buffer(I) <> &H7F Then
+                        Frame.Add(Buffer(I))
+                        Continue For
+                    End If
+                    Dim Text As String = Encoding.UTF8.GetString(Frame.ToArray())
+                    Frame.Clear()
+                    If Text.StartsWith("MC") AndAlso Text.Length >= 4 Then
+                        SyncLock Lock
+                            Handle(Client, Text.Substring(2, 2), Text.Substring(4))
+                        End SyncLock
+                    End If
+                Next
+            Loop
+        Catch
+        End Try
+        SyncLock Lock
+            Logout(Client)
+        End SyncLock
+        Client.Socket.Close()
+    End Sub
+
+    Private Sub Send(ByVal Client As Session, ByVal Frame As String)
+        Dim Bytes As New List(Of Byte)(Encoding.UTF8.GetBytes("MS" & Frame))
+        Bytes.Add(&H7F)
+        Try
+            SyncLock Client
+                Client.Socket.Send(Bytes.ToArray())
+            End SyncLock
+        Catch
+        End Try
+    End Sub
+
+    Private Sub SendTo(ByVal UserID As String, ByVal Frame As String)
+        If Sessions.ContainsKey(UserID) Then Send(Sessions(UserID), Frame)
+    End Sub
+
+    Private Sub Broadcast(ByVal Frame As String)
+        For Each Client As Session In Sessions.Values.ToList()
+            Send(Client, Frame)
+        Next
+    End Sub
+
+    Private Function StateOf(ByVal UserID As String) As String()
+        If Not Sessions.ContainsKey(UserID) Then Return {"0", "", ""}
+        Dim Client As Session = Sessions(UserID)
+        Return {Client.State.ToString(), Client.IP, Client.Port}
+    End Function
+
+    ' A user's fields as the AG, AB and AT frames carry them: name, position, part, phone, hp, nickname.
+    Private Function UserFields(ByVal Person As User) As String
+        Return String.Join(STX, {Person.Name, Person.Position, Person.Part, Person.Phone, Person.HP, Person.NickName})
+    End Function
+
+    Private Sub Handle(ByVal Client As Session, ByVal Command As String, ByVal Data As String)
+        If Client.User Is Nothing AndAlso Command <> "AB" Then Return
+        Dim F() As String = Data.Split(ChrW(2))
+        Select Case Command
+            Case "AB" : Login(Client, F)
+            Case "AA" : Send(Client, "AA10")
+            Case "AG" : SendTree(Client)
+            Case "AD"
+                Client.User.NickName = Data
+                Broadcast("AD1" & Client.User.ID & STX & Data)
+            Case "AE"
+                Client.State = CInt(Val(Data))
+                Broadcast("AE1" & Client.User.ID & STX & String.Join(STX, StateOf(Client.User.ID)))
+            Case "AT"
+                Dim ID As String = Data.ToLower()
+                If Users.ContainsKey(ID) Then
+                    Send(Client, "AT1" & ID & STX & UserFields(Users(ID)) & STX & StateOf(ID)(0) & STX & Users(ID).Image)
+                Else
+                    Send(Client, "AT0" & Data)
+                End If
+            Case "EA"
+                Dim ID As String = Data.ToLower()
+                If Users.ContainsKey(ID) AndAlso Users(ID).Image <> "" Then
+                    Send(Client, "EA1" & ID & STX & Users(ID).Image)
+                Else
+                    Send(Client, "EA0" & Data)
+                End If
+            Case "CB"
+                Client.User.Image = Data
+                Send(Client, "CB1")
+            Case "CC"
+                Dim Hashes() As String = Data.Split(ChrW(3))
+                If Hashes.Length = 2 AndAlso Hashes(0).ToLower() = Client.User.PasswordHash Then
+                    Client.User.PasswordHash = Hashes(1).ToLower()
+                    Send(Client, "CC1")
+                Else
+                    Send(Client, "CC0")
+                End If
+            Case "AI"
+                NextGroupID += 1
+                PrivateGroups.Add(New PrivateGroup With {.ID = NextGroupID.ToString(), .Owner = Client.User.ID, .Name = Data})
+                Send(Client, "AI1" & NextGroupID & STX & Data)
+            Case "AJ"
+                Dim Group As PrivateGroup = FindGroup(Client, F(0))
+                If Group IsNot Nothing AndAlso F.Length > 2 AndAlso F(2) <> "" Then Group.Name = F(2)
+                Send(Client, If(Group IsNot Nothing AndAlso F.Length > 2 AndAlso F(2) <> "", "AJ1", "AJ0") & Data)
+            Case "AK"
+                Dim Group As PrivateGroup = FindGroup(Client, Data)
+                If Group IsNot Nothing Then PrivateGroups.Remove(Group)
+                Send(Client, If(Group IsNot Nothing, "AK1", "AK0") & Data)
+            Case "AN"
+                Dim Group As PrivateGroup = FindGroup(Client, F(0))
+                If Group Is Nothing OrElse F.Length < 2 OrElse Not Users.ContainsKey(F(1).ToLower()) Then
+                    Send(Client, "AN0" & Data)
+                ElseIf Group.Members.Contains(F(1).ToLower()) Then
+                    Send(Client, "AN2" & Data)
+                Else
+                    Group.Members.Add(F(1).ToLower())
+                    Send(Client, "AN1" & F(0) & STX & F(1).ToLower())
+                End If
+            Case "AO"
+                Dim Group As PrivateGroup = FindGroup(Client, F(0))
+                If Group IsNot Nothing Then Group.Members.Remove(F(1).ToLower())
+                Send(Client, If(Group IsNot Nothing, "AO1", "AO0") & Data)
+            Case "AP"
+                Dim OldGroup As PrivateGroup = FindGroup(Client, F(0))
+                Dim NewGroup As PrivateGroup = If(F.Length > 2, FindGroup(Client, F(2)), Nothing)
+                If OldGroup IsNot Nothing AndAlso NewGroup IsNot Nothing Then
+                    OldGroup.Members.Remove(F(1).ToLower())
+                    If Not NewGroup.Members.Contains(F(1).ToLower()) Then NewGroup.Members.Add(F(1).ToLower())
+                    Send(Client, "AP1" & Data)
+                Else
+                    Send(Client, "AP0" & Data)
+                End If
+            Case "AQ", "AV", "BD", "RA", "SA", "BF", "BG", "RB", "SB"
+                Relay(Client, Command, Data, F(If(F.Length > 2, 2, F.Length - 1)))
+            Case "BE"
+                Relay(Client, Command, Data, F(F.Length - 1))
+            Case "CA"
+                Client.User.Favorites = Data
+                Send(Client, "CA1" & Data)
+            Case "DA"
+                If F.Length < 5 Then Return
+                Dialogs.RemoveAll(Function(Saved) Saved.ID = F(0) AndAlso Saved.Owner = Client.User.ID)
+                Dialogs.Add(New Dialog With {.ID = F(0), .Owner = Client.User.ID, .Users = F(2), .Title = F(3), .Rtf = F(4), .Time = Now.ToString("yyyyMMddHHmmss")})
+            Case "DB", "DE"
+                Dim Mine As List(Of Dialog) = Dialogs.FindAll(Function(Saved) Saved.Owner = Client.User.ID)
+                Send(Client, Command & "0")
+                For Each Saved As Dialog In Mine
+                    Send(Client, Command & "1" & String.Join(STX, {Saved.ID, Saved.Owner, Saved.Time, Saved.Users, Saved.Title, Saved.Rtf}))
+                Next
+                Send(Client, Command & If(Mine.Count > 0, "4", "2"))
+            Case "DC"
+                Dim Count As Integer = Dialogs.RemoveAll(Function(Saved) Saved.ID = Data AndAlso Saved.Owner = Client.User.ID)
+                Send(Client, If(Count > 0, "DC1", "DC0") & Data)
+        End Select
+    End Sub
+
+    Private Function FindGroup(ByVal Client As Session, ByVal ID As String) As PrivateGroup
+        Return PrivateGroups.Find(Function(Group) Group.ID = ID AndAlso Group.Owner = Client.User.ID)
+    End Function
+
+    ' Hands the frame on, unchanged, to each online user in the list other than its sender.
+    Private Sub Relay(ByVal Client As Session, ByVal Command As String, ByVal Data As String, ByVal Targets As String)
+        For Each Target As String In Targets.Split(ChrW(3)).Distinct()
+            If Target <> "" AndAlso Target.ToLower() <> Client.User.ID Then SendTo(Target.ToLower(), Command & "1" & Data)
+        Next
+    End Sub
+
+    Private Sub Login(ByVal Client As Session, ByVal F() As String)
+        Dim ID As String = F(0).ToLower()
+        If F.Length < 4 OrElse Not Users.ContainsKey(ID) OrElse Users(ID).PasswordHash <> F(1).ToLower() Then
+            Send(Client, "AB0아이디 또는 비밀번호가 맞지 않습니다.")
+            Return
+        End If
+
+        ' The earlier session is told, and is closed a little later if it has not closed itself.
+        If Sessions.ContainsKey(ID) AndAlso Sessions(ID) IsNot Client Then
+            Dim Earlier As Session = Sessions(ID)
+            Send(Earlier, "AR1")
+            Sessions.Remove(ID)
+            Dim Closer As New Thread(Sub()
+                                         Thread.Sleep(5000)
+                                         Earlier.Socket.Close()
+                                     End Sub) With {.IsBackground = True}
+            Closer.Start()
+        End If
+
+        Dim Person As User = Users(ID)
+        Client.User = Person
+        Client.State = 1
+        Client.IP = F(2)
+        Client.Port = F(3)
+        Sessions(ID) = Client
+        Send(Client, "AB1" & ID & STX & UserFields(Person) & STX & "1")
+        SendTree(Client)
+        For Each Ad As String() In Ads
+            Send(Client, "EC1" & String.Join(STX, Ad.Skip(1)))
+        Next
+        For Each Notice As String() In Notices
+            Send(Client, "EB1" & String.Join(STX, Notice.Skip(1)))
+        Next
+        Broadcast("AE1" & ID & STX & String.Join(STX, StateOf(ID)))
+    End Sub
+
+    Private Sub Logout(ByVal Client As Session)
+        If Client.User Is Nothing OrElse Not Sessions.ContainsKey(Client.User.ID) OrElse Sessions(Client.User.ID) IsNot Client Then Return
+        Sessions.Remove(Client.User.ID)
+        Broadcast("AE1" & Client.User.ID & STX & "0" & STX & STX)
+    End Sub
+
+    ' The AG list: the company tree (each group before its members and subgroups), the user's own
+    ' groups with their friends, then the shortcuts and favourites.
+    Private Sub SendTree(ByVal Client As Session)
+        Send(Client, "AG0")
+        SendCompanyGroup(Client, "")
+        For Each Group As PrivateGroup In PrivateGroups.FindAll(Function(Mine) Mine.Owner = Client.User.ID)
+            Send(Client, "AG1" & String.Join(STX, {"P", "G", Group.ID, "", Group.Name, "", "", "", "", "", "", "", ""}))
+            For Each Member As String In Group.Members
+                Send(Client, "AG1" & String.Join(STX, {"P", "U", Member, Group.ID, UserFields(Users(Member))}) & STX & String.Join(STX, StateOf(Member)))
+            Next
+        Next
+        For Each Link As String() In Links
+            Send(Client, "AG1" & String.Join(STX, {"F", "U", Link(1), "", Link(2), "0", "", "", "", "", "", "", ""}))
+        Next
+        Dim Favorites() As String = Client.User.Favorites.Split(ChrW(3))
+        For I As Integer = 0 To Favorites.Length - 2 Step 2
+            Send(Client, "AG1" & String.Join(STX, {"F", "U", Favorites(I), "", Favorites(I + 1), "1", "", "", "", "", "", "", ""}))
+        Next
+        Send(Client, "AG4")
+    End Sub
+
+    Private Sub SendCompanyGroup(ByVal Client As Session, ByVal ParentID As String)
+        For Each Group As String() In Groups.FindAll(Function(G) G(2) = ParentID)
+            Send(Client, "AG1" & String.Join(STX, {"C", "G", Group(1), Group(2), Group(3), "", "", "", "", "", "", "", ""}))
+            For Each Person As User In Users.Values.Where(Function(U) U.GroupID = Group(1))
+                Send(Client, "AG1" & String.Join(STX, {"C", "U", Person.ID, Group(1), UserFields(Person)}) & STX & String.Join(STX, StateOf(Person.ID)))
+            Next
+            SendCompanyGroup(Client, Group(1))
+        Next
+    End Sub
+
+End Module
