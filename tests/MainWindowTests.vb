@@ -1,0 +1,54 @@
+Imports Xunit
+
+' The program's own main window up to its login panel (the messenger compiles and starts).
+Public Class MainWindowTests
+    Inherits Messenger
+
+    ' Runs Action on the window that a modal dialog shows, once it is up.
+    Friend Shared Sub WhenShown(Of T As Form)(ByVal Action As Action(Of T))
+        Dim Poll As New Timer With {.Interval = 100}
+        AddHandler Poll.Tick, Sub()
+                                  Dim Shown As T = UI.OpenForm(Of T)()
+                                  If Shown Is Nothing OrElse Not Shown.Visible Then Return
+                                  Poll.Stop()
+                                  Action(Shown)
+                              End Sub
+        Poll.Start()
+    End Sub
+
+    <Fact>
+    Public Sub FirstStartAsksForTheServerAndKeepsIt()
+        UI.Run(Sub()
+                   WriteRegKey(Key, "IsFirst", True)
+                   WhenShown(Of Form_ServerInfo)(Sub(Dialog)
+                                                      Dialog.Text_01.Text = "127.0.0.1"
+                                                      Dialog.Text_02.Text = "7123"
+                                                      Dialog.Button_01.PerformClick()
+                                                  End Sub)
+                   My.MyProject.Forms.Form_Main = Nothing
+                   Dim Window As Form_Main = My.MyProject.Forms.Form_Main
+                   Window.Show()
+                   Assert.True(Window.LoginPanel.Visible)
+                   Assert.Equal("127.0.0.1", ReadRegKey(Key, "MessengerServerIP", ""))
+                   Assert.Equal(7123, CInt(ReadRegKey(Key, "MessengerServerPortNo", 0)))
+                   Assert.False(CBool(ReadRegKey(Key, "IsFirst", True)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EmptyLoginIDOrPasswordGivesItsMessage()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = Main()
+                   Window.LoginID.Text = ""
+                   Window.Button_Login.PerformClick()
+                   Assert.Equal("로그인 아이디를 입력해 주세요.\n", MessageShown())
+                   UI.OpenForm(Of Form_MessageBox)().Dispose()
+                   Window.LoginID.Text = "alice"
+                   Window.LoginPassword.Text = " "
+                   Window.Button_Login.PerformClick()
+                   Assert.Equal("로그인 비밀번호를 입력해 주세요.\n", MessageShown())
+                   Assert.False(Window.LoggingPanel.Visible)
+               End Sub)
+    End Sub
+
+End Class

@@ -1,0 +1,126 @@
+Imports System.Diagnostics
+Imports Xunit
+Imports System.IO
+Imports System.Net.Sockets
+Imports System.Text
+
+' A test against the server stand-in: each test starts its own server on a free port and signs
+' the program's own main window in through it.
+Public MustInherit Class Messenger
+    Implements IDisposable
+
+    Protected Const Key As String = "Software\Brinotia\Tax Talk Messenger"
+    Protected Server As Process
+    Protected Port As Integer
+
+    Protected Sub New()
+        StartServer()
+        UI.Run(Sub()
+                   WriteRegKey(Key, "IsFirst", False)
+                   WriteRegKey(Key, "Today", Format(Now, "yyyyMMdd"))
+               End Sub)
+    End Sub
+
+    Protected Sub StartServer()
+        If Port = 0 Then Port = GetPortNo()
+        Dim Start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Server.exe") & """ " & Port) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Server = Process.Start(Start)
+        Server.StandardOutput.ReadLine()
+    End Sub
+
+    Protected Sub StopServer()
+        Server.Kill()
+        Server.WaitForExit()
+    End Sub
+
+    ' The main window, shown and pointed at this test's server.
+    Protected Function Main() As Form_Main
+        Dim Window As Form_Main = My.MyProject.Forms.Form_Main
+        If Not Window.Visible Then Window.Show()
+        MessengerServerIP = "127.0.0.1"
+        MessengerServerPortNo = Port
+        Return Window
+    End Function
+
+    Protected Function SignIn(ByVal ID As String, ByVal Password As String) As Form_Main
+        Dim Window As Form_Main = Main()
+        Window.LoginID.Text = ID
+        Window.LoginPassword.Text = Password
+        Window.Button_Login.PerformClick()
+        Assert.True(UI.WaitFor(Function() Window.Panel_Main.Visible AndAlso CompanyTreeNodeList.ContainsKey("U" & Trim(ID).ToLower())), "not signed in")
+        Return Window
+    End Function
+
+    ' The text of the newest message box.
+    Protected Function MessageShown() As String
+        UI.WaitFor(Function() UI.OpenForm(Of Form_MessageBox)() IsNot Nothing)
+        Dim Box As Form_MessageBox = UI.OpenForm(Of Form_MessageBox)()
+        Return If(Box Is Nothing, "", Box.Description_Label1.Text & "\n" & Box.Description_Label2.Text)
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.Run(Sub()
+                   If Main().Panel_Main.Visible Then Main().Menu_로그아웃.PerformClick()
+                   ReLoginFlag = False
+                   Main().ReLoginTimer.Enabled = False
+                   For Each Open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                       If TypeOf Open IsNot Form_Main Then Open.Dispose()
+                   Next
+               End Sub)
+        If Not Server.HasExited Then StopServer()
+    End Sub
+
+End Class
+
+' A second messenger, scripted: it speaks the protocol over its own connection.
+Public Class ProtocolClient
+    Implements IDisposable
+
+    Private ReadOnly Connection As New TcpClient()
+    Private ReadOnly Pending As New List(Of Byte)
+    Public ReadOnly Frames As New List(Of String)
+
+    Public Sub New(ByVal Port As Integer)
+        Connection.Connect("127.0.0.1", Port)
+    End Sub
+
+    Public Sub Send(ByVal Payload As String)
+        Dim Bytes As New List(Of Byte)(Encoding.UTF8.GetBytes("MC" & Payload))
+        Bytes.Add(&H7F)
+        Connection.GetStream().Write(Bytes.ToArray(), 0, Bytes.Count)
+    End Sub
+
+    Public Sub SignIn(ByVal ID As String, ByVal Password As String)
+        Send("AB" & ID & ChrW(2) & MD5Encode(Password) & ChrW(2) & "127.0.0.1" & ChrW(2) & "1")
+        Assert.NotNull(WaitFrame("MSAG4"))
+    End Sub
+
+    ' The first frame received that starts with Prefix, waiting up to 10 seconds.
+    Public Function WaitFrame(ByVal Prefix As String) As String
+        Dim Limit As Date = Now.AddSeconds(10)
+        Do
+            Dim Found As String = Frames.Find(Function(Frame) Frame.StartsWith(Prefix))
+            If Found IsNot Nothing OrElse Now > Limit Then Return Found
+            Dim Stream As NetworkStream = Connection.GetStream()
+            If Stream.DataAvailable Then
+                Dim Buffer(65535) As Byte
+                Dim Size As Integer = Stream.Read(Buffer, 0, Buffer.Length)
+                For I As Integer = 0 To Size - 1
+                    If Buffer(I) = &H7F Then
+                        Frames.Add(Encoding.UTF8.GetString(Pending.ToArray()))
+                        Pending.Clear()
+                    Else
+                        Pending.Add(Buffer(I))
+                    End If
+                Next
+            Else
+                Threading.Thread.Sleep(20)
+            End If
+        Loop
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Connection.Close()
+    End Sub
+
+End Class

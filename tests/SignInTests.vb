@@ -1,0 +1,162 @@
+Imports Xunit
+
+' Signing in against the server stand-in: login, presence, trees, profiles, notices.
+Public Class SignInTests
+    Inherits Messenger
+
+    Private Shared Function Info(ByVal ID As String) As UserInfoType
+        Return CType(CompanyTreeNodeList("U" & ID).Tag, UserInfoType)
+    End Function
+
+    <Fact>
+    Public Sub WrongPasswordIsRefusedWithAMessage()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = Main()
+                   Window.LoginID.Text = "alice"
+                   Window.LoginPassword.Text = "wrong"
+                   Window.Button_Login.PerformClick()
+                   Assert.Equal("아이디 또는 비밀번호가 맞지 않습니다.\n", MessageShown())
+                   Assert.True(Window.LoginPanel.Visible)
+                   Assert.False(Window.Panel_Main.Visible)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SigningInShowsTheOrgChartWithStates()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn(" Alice ", "alice1")
+                   Assert.Equal("[대리] 김민지", Window.MyName.Text)
+                   UI.WaitFor(Function() Info("alice").LoginState = 1)
+                   Dim Top As TreeNode = Window.CompanyTree.Nodes(0)
+                   Assert.Equal("본사 (1/4)", Top.Text)
+                   Assert.Equal("[부장] 최영수 ", Top.Nodes(0).Text)
+                   Assert.Equal("개발팀 (1/2)", Top.Nodes(1).Text)
+                   Assert.Equal("[대리] 김민지 [온라인]", CompanyTreeNodeList("Ualice").Text)
+                   Assert.Equal(3, CompanyTreeNodeList("Ualice").ImageIndex)
+                   Assert.Equal(0, Info("bob").LoginState)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ColleagueSigningInTurnsOnlineAndHisChangesShow()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Using Bob As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+                       Assert.True(UI.WaitFor(Function() Info("bob").LoginState = 1))
+                       Assert.Equal("127.0.0.1", Info("bob").PrivateUserIP)
+                       Assert.Equal("개발팀 (2/2)", Window.CompanyTree.Nodes(0).Nodes(1).Text)
+                       Bob.Send("AE3")
+                       Assert.True(UI.WaitFor(Function() Info("bob").LoginState = 3))
+                       Assert.EndsWith("[다른 작업 중]", CompanyTreeNodeList("Ubob").Text)
+                       Bob.Send("AD바쁨")
+                       Assert.True(UI.WaitFor(Function() Info("bob").NickName = "바쁨"))
+                       Assert.Equal("[과장] 이준호 (바쁨) [다른 작업 중]", CompanyTreeNodeList("Ubob").Text)
+                   End Using
+                   Assert.True(UI.WaitFor(Function() Info("bob").LoginState = 0))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OnlyThoseSignedInShowWhenAskedAndReturnWhenTheySignIn()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Window.PopupMenu_접속한사원만보기.PerformClick()
+                   Assert.True(UI.WaitFor(Function() CompanyTreeNodeList.ContainsKey("Ubob") AndAlso CompanyTreeNodeList("Ubob").TreeView Is Nothing))
+                   Assert.Equal("개발팀 (1/1)", CompanyTreeNodeList("G110").Text)
+                   Using Bob As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+                       Assert.True(UI.WaitFor(Function() CompanyTreeNodeList("Ubob").TreeView IsNot Nothing))
+                       Assert.Same(CompanyTreeNodeList("G110"), CompanyTreeNodeList("Ubob").Parent)
+                   End Using
+                   Window.PopupMenu_모든사원보기.PerformClick()
+                   Assert.True(UI.WaitFor(Function() CompanyTreeNodeList.ContainsKey("Ucarol") AndAlso CompanyTreeNodeList("Ucarol").TreeView IsNot Nothing))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SigningInElsewhereLogsTheFirstOutWithItsNotice()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Using Elsewhere As New ProtocolClient(Port)
+                       Elsewhere.SignIn("alice", "alice1")
+                       Assert.True(UI.WaitFor(Function() Window.LoginPanel.Visible))
+                       Assert.Equal("다른 곳에서 같은 아이디로 로그인 했습니다.\n로그아웃 합니다.", MessageShown())
+                       Threading.Thread.Sleep(500)
+                       UI.WaitFor(Function() False, 1)
+                       Assert.False(Window.ReLoginTimer.Enabled)
+                       Assert.False(Window.Panel_Main.Visible)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LostServerShowsReconnectingAndSignsInAgainWhenBack()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   StopServer()
+                   Assert.True(UI.WaitFor(Function() Window.Label_Relogin1.Visible))
+                   Assert.True(Window.LoginPanel.Visible)
+                   Assert.True(Window.ReLoginTimer.Enabled)
+                   StartServer()
+                   Assert.True(UI.WaitFor(Function() Window.Panel_Main.Visible, 20))
+                   Assert.False(Window.ReLoginTimer.Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LogoutBringsBackTheLoginPanel()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Window.Menu_로그아웃.PerformClick()
+                   Assert.True(Window.LoginPanel.Visible)
+                   Assert.False(Window.Panel_Main.Visible)
+                   Assert.Empty(CompanyTreeNodeList)
+                   Assert.Equal(0, Window.CompanyTree.Nodes.Count)
+                   Assert.False(MyInfo.LoginFlag)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ProfileFromTheContextMenuShowsThatUsersFields()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Window.CompanyTree.SelectedNode = CompanyTreeNodeList("Ucarol")
+                   Window.PopupMenu_프로필.PerformClick()
+                   Assert.Equal("[사원] 박서연\n영업팀  전화 02-100-2001  휴대폰 010-1000-2001", MessageShown())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PasswordChangeSucceedsAndTheOldOneIsThenRefused()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   MainWindowTests.WhenShown(Of Form_Setting)(Sub(Settings)
+                                                                  Settings.TextBox_PrevPassword.Text = "alice1"
+                                                                  Settings.TextBox_ChangePassword.Text = "secret2"
+                                                                  Settings.Ok_Button1.PerformClick()
+                                                              End Sub)
+                   Window.Menu_환경설정.PerformClick()
+                   Assert.Equal("비밀번호를 변경 했습니다.\n", MessageShown())
+                   Window.Menu_로그아웃.PerformClick()
+                   UI.OpenForm(Of Form_MessageBox)().Dispose()
+                   Window.LoginPassword.Text = "alice1"
+                   Window.Button_Login.PerformClick()
+                   Assert.Equal("아이디 또는 비밀번호가 맞지 않습니다.\n", MessageShown())
+                   SignIn("alice", "secret2")
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheServersNoticeAndAdsAppear()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Assert.True(UI.WaitFor(Function() UI.OpenForm(Of Form_Notice)() IsNot Nothing))
+                   Dim Notice As Form_Notice = UI.OpenForm(Of Form_Notice)()
+                   Assert.Equal("메신저 점검은 매주 금요일 오후 6시입니다.", Notice.RichTextBox1.Text)
+                   Assert.Equal("http://127.0.0.1/notice", Notice.ExtraData)
+                   Assert.Equal("http://127.0.0.1/ad1", Window.Picture_Ad1.Tag)
+               End Sub)
+    End Sub
+
+End Class
