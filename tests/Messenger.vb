@@ -95,11 +95,11 @@ Public Class ProtocolClient
         Assert.NotNull(WaitFrame("MSAG4"))
     End Sub
 
-    ' The first frame received that starts with Prefix, waiting up to 10 seconds.
-    Public Function WaitFrame(ByVal Prefix As String) As String
+    ' The Count-th frame received that starts with Prefix, waiting up to 10 seconds.
+    Public Function WaitFrame(ByVal Prefix As String, Optional ByVal Count As Integer = 1) As String
         Dim Limit As Date = Now.AddSeconds(10)
         Do
-            Dim Found As String = Frames.Find(Function(Frame) Frame.StartsWith(Prefix))
+            Dim Found As String = Frames.Where(Function(Frame) Frame.StartsWith(Prefix)).Skip(Count - 1).FirstOrDefault()
             If Found IsNot Nothing OrElse Now > Limit Then Return Found
             Dim Stream As NetworkStream = Connection.GetStream()
             If Stream.DataAvailable Then

@@ -46,6 +46,8 @@ Public Class SignInTests
                        Assert.True(UI.WaitFor(Function() Info("bob").LoginState = 1))
                        Assert.Equal("127.0.0.1", Info("bob").PrivateUserIP)
                        Assert.Equal("개발팀 (2/2)", Window.CompanyTree.Nodes(0).Nodes(1).Text)
+                       Assert.True(UI.WaitFor(Function() UI.OpenForm(Of Form_Popup)() IsNot Nothing))
+                       Assert.Equal("[과장] 이준호 님이 로그인 했습니다.", UI.OpenForm(Of Form_Popup)().PromptLabel.Text)
                        Bob.Send("AE3")
                        Assert.True(UI.WaitFor(Function() Info("bob").LoginState = 3))
                        Assert.EndsWith("[다른 작업 중]", CompanyTreeNodeList("Ubob").Text)
@@ -71,6 +73,39 @@ Public Class SignInTests
                    End Using
                    Window.PopupMenu_모든사원보기.PerformClick()
                    Assert.True(UI.WaitFor(Function() CompanyTreeNodeList.ContainsKey("Ucarol") AndAlso CompanyTreeNodeList("Ucarol").TreeView IsNot Nothing))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MyStateGoesToOthersAndGoesAwayWhenIdle()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Using Bob As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+                       Window.MiniPopupMenu_회의중.PerformClick()
+                       Assert.NotNull(Bob.WaitFrame("MSAE1alice" & ChrW(2) & "5"))
+                       Assert.True(Window.MiniPopupMenu_회의중.Checked)
+                       Assert.False(Window.MiniPopupMenu_온라인.Checked)
+                       Assert.True(UI.WaitFor(Function() Info("alice").LoginState = 5))
+
+                       ' Idle: no key and no mouse movement between two checks, then the minutes run out.
+                       Window.MiniPopupMenu_온라인.PerformClick()
+                       EnvironmentInfo.WaitFlag = True
+                       EnvironmentInfo.WaitFlagMinute = 1
+                       Dim Tick = Sub(Clock As Timer) GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Clock, {EventArgs.Empty})
+                       Tick(Window.StateTimer)
+                       Tick(Window.StateTimer)
+                       Assert.True(Window.WaitTimer.Enabled)
+                       Tick(Window.WaitTimer)
+                       Assert.NotNull(Bob.WaitFrame("MSAE1alice" & ChrW(2) & "2"))
+                       Assert.True(Window.MiniPopupMenu_자리비움.Checked)
+
+                       ' Back: the mouse moves.
+                       Cursor.Position = New Point(Cursor.Position.X + 5, Cursor.Position.Y + 5)
+                       Tick(Window.StateTimer)
+                       Assert.True(Window.MiniPopupMenu_온라인.Checked)
+                       Assert.NotNull(Bob.WaitFrame("MSAE1alice" & ChrW(2) & "1", 2))
+                   End Using
                End Sub)
     End Sub
 
