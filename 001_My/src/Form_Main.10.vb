@@ -5,24 +5,6 @@ Partial Public Class Form_Main
         Socket.SendData(Data)
     End Sub
 
-    Private Sub ResultPrivateGroupCreate(ByVal ResultCode As String, ByVal Data As String)
-    End Sub
-
-    Private Sub ResultPrivateGroupRename(ByVal ResultCode As String, ByVal Data As String)
-    End Sub
-
-    Private Sub ResultPrivateGroupDelete(ByVal ResultCode As String, ByVal Data As String)
-    End Sub
-
-    Private Sub ResultPrivateFriendAdd(ByVal ResultCode As String, ByVal Data As String)
-    End Sub
-
-    Private Sub ResultPrivateFriendDelete(ByVal ResultCode As String, ByVal Data As String)
-    End Sub
-
-    Private Sub ResultPrivateFriendReplace(ByVal ResultCode As String, ByVal Data As String)
-    End Sub
-
     Private Sub ResultReceiveMemo(ByVal ResultCode As String, ByVal Data As String)
     End Sub
 

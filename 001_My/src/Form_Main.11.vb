@@ -299,6 +299,89 @@ Partial Public Class Form_Main
 
 #End Region
 
+#Region "친구 그룹"
+
+    Private Function PrivateGroupNode(ByVal GroupID As String) As TreeNode
+        Return PrivateTreeNodeList.Find(Function(Node) Node.Parent Is Nothing AndAlso CType(Node.Tag, UserInfoType).LoginID = "G" & GroupID)
+    End Function
+
+    ' AI: a new group (id, name).
+    Private Sub ResultPrivateGroupCreate(ByVal ResultCode As String, ByVal Data As String)
+        Dim Items() As String = Split(Data, Chr(2))
+        If ResultCode <> "1" OrElse Items.Length < 2 Then
+            ShowMessageBox("텍스톡 메신저", "그룹 생성을 실패 했습니다.", True)
+            Exit Sub
+        End If
+        PrivateTreeNodeList.Add(AddGroupNode(PrivateTree.Nodes, New UserInfoType With {.LoginID = "G" & Items(0), .LoginName = Items(1)}))
+        BuildFriendAddMenus()
+    End Sub
+
+    ' AJ: a group renamed (id, old name, new name); on failure the old name comes back.
+    Private Sub ResultPrivateGroupRename(ByVal ResultCode As String, ByVal Data As String)
+        Dim Items() As String = Split(Data, Chr(2))
+        Dim Group As TreeNode = PrivateGroupNode(Items(0))
+        If Group Is Nothing OrElse Items.Length < 3 Then Exit Sub
+        If ResultCode = "1" Then
+            Dim Info As UserInfoType = CType(Group.Tag, UserInfoType)
+            Info.LoginName = Items(2)
+            Group.Tag = Info
+        End If
+        DisplayPrivateCount()
+        BuildFriendAddMenus()
+    End Sub
+
+    ' AK: a group deleted with its friends (id).
+    Private Sub ResultPrivateGroupDelete(ByVal ResultCode As String, ByVal Data As String)
+        Dim Group As TreeNode = PrivateGroupNode(Data)
+        If ResultCode <> "1" OrElse Group Is Nothing Then Exit Sub
+        For Each Member As TreeNode In Group.Nodes
+            PrivateTreeNodeList.Remove(Member)
+        Next
+        PrivateTreeNodeList.Remove(Group)
+        Group.Remove()
+        BuildFriendAddMenus()
+    End Sub
+
+    ' AN: a friend added (group id, user id); 2 when already in that group.
+    Private Sub ResultPrivateFriendAdd(ByVal ResultCode As String, ByVal Data As String)
+        Dim Items() As String = Split(Data, Chr(2))
+        Select Case ResultCode
+            Case "1"
+                Dim Group As TreeNode = PrivateGroupNode(Items(0))
+                If Group Is Nothing OrElse Items.Length < 2 Then Exit Sub
+                Dim Node As TreeNode = Group.Nodes.Add("")
+                PrivateTreeNodeList.Add(Node)
+                SetUserNode(Node, GetUserInfo(Items(1)))
+                Group.Expand()
+                DisplayPrivateCount()
+            Case "2"
+                ShowMessageBox("텍스톡 메신저", "이미 그룹에 있는 친구입니다.", True)
+            Case Else
+                ShowMessageBox("텍스톡 메신저", "친구 추가를 실패 했습니다.", True)
+        End Select
+    End Sub
+
+    ' AO: a friend removed (group id, user id).
+    Private Sub ResultPrivateFriendDelete(ByVal ResultCode As String, ByVal Data As String)
+        Dim Items() As String = Split(Data, Chr(2))
+        Dim Group As TreeNode = PrivateGroupNode(Items(0))
+        If ResultCode <> "1" OrElse Group Is Nothing OrElse Items.Length < 2 Then Exit Sub
+        For Each Node As TreeNode In Group.Nodes.Cast(Of TreeNode)().ToList()
+            If CType(Node.Tag, UserInfoType).LoginID = "U" & Items(1) Then
+                PrivateTreeNodeList.Remove(Node)
+                Node.Remove()
+            End If
+        Next
+        DisplayPrivateCount()
+    End Sub
+
+    ' AP: a friend moved; the tree moved already, so only a refusal needs the list again.
+    Private Sub ResultPrivateFriendReplace(ByVal ResultCode As String, ByVal Data As String)
+        If ResultCode <> "1" Then SendData("AG")
+    End Sub
+
+#End Region
+
 #Region "프로필 / 알림"
 
     ' AT: a user's profile (id, name, position, part, phone, hp, nickname, state, picture).
