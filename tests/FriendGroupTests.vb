@@ -25,12 +25,6 @@ Public Class FriendGroupTests
         GetType(TreeView).GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Tree, {Args})
     End Sub
 
-    ' A node clicked in its tree.
-    Private Shared Sub Pick(ByVal Tree As TreeView, ByVal Node As TreeNode)
-        Tree.SelectedNode = Node
-        Raise(Tree, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
-    End Sub
-
     ' Two groups with bob in the first.
     Private Function TwoGroups() As Form_Main
         Dim Window As Form_Main = SignIn("alice", "alice1")

@@ -51,6 +51,12 @@ Public MustInherit Class Messenger
         Return Window
     End Function
 
+    ' A node clicked in its tree: selected, and the menus set for it.
+    Protected Shared Sub Pick(ByVal Tree As TreeView, ByVal Node As TreeNode)
+        Tree.SelectedNode = Node
+        ChatTests.Raise(Tree, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
+    End Sub
+
     ' The text of the newest message box.
     Protected Function MessageShown() As String
         UI.WaitFor(Function() UI.OpenForm(Of Form_MessageBox)() IsNot Nothing)

@@ -111,7 +111,7 @@ Partial Public Class Form_Dialog
 		Call InternalDisplayMessage(TextBox.Text, 0)
 	End Sub
 
-	Private Sub MessengerDialog_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub MessengerDialog_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 		TextBox.Focus()
 
 		' Sent only when DestinationID is set.

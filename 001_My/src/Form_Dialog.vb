@@ -50,7 +50,7 @@ Partial Public Class Form_Dialog
     End Sub
 
     ' 메신저 대화창 크기변경시 텍스트 박스 포커스 설정
-    Private Sub Form_MessengerDialog_SizeChanged(sender As Object, e As EventArgs)
+    Private Sub Form_MessengerDialog_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
         TextBox.Focus()
     End Sub
 
@@ -108,12 +108,12 @@ Partial Public Class Form_Dialog
     End Sub
 
     ' 활성화 대화창 포커스 설정
-    Private Sub MessengerDialog_Activated(sender As Object, e As EventArgs)
+    Private Sub MessengerDialog_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         TextBox.Focus()
     End Sub
 
     ' 메신저 대화창 종료시...
-    Private Sub MessengerDialog_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub MessengerDialog_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Asks about running transfers and tells the server and partners the dialog is gone. It
         ' then stops transfers and remote and video sessions, saves the bounds and optionally the
         ' log, and disposes the form.
@@ -284,7 +284,7 @@ Partial Public Class Form_Dialog
     End Sub
 
     ' 대화방 창전환
-    Private Sub MessengerDialog_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub MessengerDialog_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
 
         ' 대화창 종료
         If e.KeyCode = Keys.Escape Then
@@ -342,7 +342,7 @@ Partial Public Class Form_Dialog
     ''' <summary>
     ''' Restores the saved window bounds, menu checks, font, colour and partner details.
     ''' </summary>
-    Private Sub MessengerDialog_Load(sender As Object, e As EventArgs)
+    Private Sub MessengerDialog_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' 메신저 대화창 초기화
         Dim FontInfo() As String
         Dim WorkingArea As Rectangle

@@ -29,12 +29,6 @@ Partial Public Class Form_Main
     Private Sub ResultLinkUpdate(ByVal ResultCode As String, ByVal Data As String)
     End Sub
 
-    Private Sub ResultReceiveMessage(ByVal ResultCode As String, ByVal Data As String, ByVal Type As MessageDataType)
-    End Sub
-
-    Private Sub ShowDialogWindow(ByVal FromMenu As Boolean, ByVal SendFile As Boolean)
-    End Sub
-
     Private Sub ProcessMemoSend(ByVal FromMenu As Boolean)
     End Sub
 

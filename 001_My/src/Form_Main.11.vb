@@ -382,6 +382,108 @@ Partial Public Class Form_Main
 
 #End Region
 
+#Region "대화"
+
+    ' Opens a chat with what the tree has selected: 1:1 with one user, a group chat with the
+    ' online members of a group or of several users; SendFile then offers a file in it.
+    Private Sub ShowDialogWindow(ByVal FromMenu As Boolean, ByVal SendFile As Boolean)
+        Dim Tree As ExtensionTreeview = If(CompanyTree.Visible, CompanyTree, PrivateTree)
+        If Tree.SelectedNode Is Nothing Then Exit Sub
+        Dim Users As New List(Of String)
+        For Each Node As TreeNode In Tree.SelectedNodes
+            CollectOnlineUsers(Node, Users)
+        Next
+        If Users.Count = 0 Then Exit Sub
+
+        Dim Opened As Form_Dialog
+        If Tree.SelectedNodes.Count = 1 AndAlso Mid(CType(Tree.SelectedNode.Tag, UserInfoType).LoginID, 1, 1) = "U" Then
+            Form_PreDialog.PeerDialog(GetUserInfo(Users(0)))
+            Opened = UserDialogList.Values.FirstOrDefault(Function(Dialog) Dialog.DestinationID = Users(0))
+        Else
+            Form_PreDialog.GroupDialog(Users.ToArray())
+            Opened = UserDialogList.Values.LastOrDefault()
+        End If
+        If SendFile AndAlso Opened IsNot Nothing Then Opened.MainMenu_파일보내기.PerformClick()
+    End Sub
+
+    Private Sub CollectOnlineUsers(ByVal Node As TreeNode, ByVal Users As List(Of String))
+        Dim Info As UserInfoType = CType(Node.Tag, UserInfoType)
+        If Mid(Info.LoginID, 1, 1) = "G" Then
+            For Each Member As TreeNode In Node.Nodes
+                CollectOnlineUsers(Member, Users)
+            Next
+        ElseIf Info.LoginState <> 0 AndAlso Mid(Info.LoginID, 2) <> MyInfo.LoginID AndAlso Not Users.Contains(Mid(Info.LoginID, 2)) Then
+            Users.Add(Mid(Info.LoginID, 2))
+        End If
+    End Sub
+
+    ' AQ chat, AV notice, BD file offer, RA remote-control and SA video requests: dialog id,
+    ' sender, participants, font (name, size, style, colour) and text. The line goes to that
+    ' dialog's window, opened minimized when there is none; a window not in front alerts.
+    Private Sub ResultReceiveMessage(ByVal ResultCode As String, ByVal Data As String, ByVal Type As MessageDataType)
+        Dim Items() As String = Split(Data, Chr(2))
+        If ResultCode <> "1" OrElse Items.Length < 5 Then Exit Sub
+        Dim Sender As UserInfoType = GetUserInfo(Items(1))
+        Dim Dialog As Form_Dialog = Nothing
+
+        If Not UserDialogList.TryGetValue(Items(0), Dialog) Then
+            Dialog = New Form_Dialog
+            Dialog.DialogGuid = Items(0)
+            UserDialogList.Add(Items(0), Dialog)
+            For Each ID As String In Split(Items(2), Chr(3))
+                If ID = "" OrElse Dialog.List_Dialog.ContainsKey(ID) Then Continue For
+                Dialog.List_Dialog.Add(ID, Nothing)
+                Dialog.List_User.Add(ID, Nothing)
+                If ID = MyInfo.LoginID Then Continue For
+                If Not Socket.UserSocketList.ContainsKey(ID) Then Socket.UserSocketList.Add(ID, New Class_User)
+                If Not Socket.UserSocketList(ID).IsConnect Then Socket.UserSocketList(ID).Connect(Socket, ID)
+            Next
+            Dialog.Label4.Text = Dialog.List_Dialog.Count & "명"
+            If Dialog.List_Dialog.Count > 2 Then
+                Dialog.DialogType = 1
+                Dialog.DestinationID = ""
+                Dialog.Text = "다중 대화방"
+                Dialog.Panel5.Visible = True
+                Dialog.Panel_Main.Visible = False
+                Dialog.MainMenu_원격제어요청.Enabled = False
+                Dialog.MainMenu_화상채팅요청.Enabled = False
+            Else
+                Dialog.DestinationID = Items(1)
+                Dialog.Text = "[" & Sender.Position & "] " & Sender.LoginName & " 님과의 대화"
+                Dialog.Label_01.Text = Sender.NickName
+                Dialog.Label_02.Text = "[" & Sender.Position & "] " & Sender.LoginName
+            End If
+            Dialog.Label_Title.Text = Dialog.Text
+            Dialog.WindowState = FormWindowState.Minimized
+            Dialog.Show()
+        End If
+
+        Dim DisplayFont As New Font("돋움", 9)
+        Dim DisplayColor As Integer = Color.Black.ToArgb()
+        Dim FontItems() As String = Split(Items(3), Chr(3))
+        If FontItems.Length >= 4 Then
+            Try
+                DisplayFont = New Font(FontItems(0), CSng(FontItems(1)), CType(CInt(FontItems(2)), FontStyle))
+                DisplayColor = CInt(FontItems(3))
+            Catch
+            End Try
+        End If
+        Dialog.OutternalDisplayMessage(Items(1), Items(4), DisplayFont, DisplayColor, Type)
+
+        If Form.ActiveForm IsNot Dialog AndAlso EnvironmentInfo.DialogAlarm Then
+            Dim Prompts() As String = {Items(4), Items(4), "파일을 보내려고 합니다.", "원격제어를 요청 합니다.", "화상채팅을 요청 합니다."}
+            Dim Alarm As New Form_Popup
+            Alarm.DestinationForm = Dialog
+            Alarm.DelayTime = EnvironmentInfo.AlarmWindowHideSecond * 1000
+            Alarm.TitleLabel.Text = "[" & Sender.Position & "] " & Sender.LoginName
+            Alarm.PromptLabel.Text = Prompts(Type)
+            Alarm.Show()
+            Dialog.Timer.Start()
+        End If
+    End Sub
+
+#End Region
+
 #Region "프로필 / 알림"
 
     ' AT: a user's profile (id, name, position, part, phone, hp, nickname, state, picture).

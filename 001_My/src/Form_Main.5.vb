@@ -466,26 +466,26 @@ Partial Public Class Form_Main
     ''' 회사 검색
     ''' </summary>
     Private Sub Picture_Company_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Picture_Company.Click
-        Picture_Company.Image = Resource_Messenger.메인화면_조직도비활성화버튼
-        Picture_Private.Image = Resource_Messenger.메인화면_그룹활성화버튼
+        Picture_Company.Image = Resource_Messenger.메인화면_조직도활성화버튼
+        Picture_Private.Image = Resource_Messenger.메인화면_그룹비활성화버튼
 
-        PrivateTree.Visible = True
-        CompanyTree.Visible = False
+        PrivateTree.Visible = False
+        CompanyTree.Visible = True
         FavoriteTree.Visible = False
         Menu_친구추가.Enabled = False
         Menu_친구삭제.Enabled = False
-        Menu_그룹추가.Enabled = True
+        Menu_그룹추가.Enabled = False
         Menu_그룹이름변경.Enabled = False
         Menu_그룹삭제.Enabled = False
         PopupMenu_친구추가.Enabled = False
         PopupMenu_친구삭제.Enabled = False
-        PopupMenu_그룹추가.Enabled = True
+        PopupMenu_그룹추가.Enabled = False
         PopupMenu_그룹이름변경.Enabled = False
         PopupMenu_그룹삭제.Enabled = False
-        PopupMenu_전체그룹보기.Checked = False
-        PopupMenu_내그룹만보기.Checked = True
+        PopupMenu_전체그룹보기.Checked = True
+        PopupMenu_내그룹만보기.Checked = False
 
-        PrivateTree.Focus()
+        CompanyTree.Focus()
         SearchTextBox.Text = "업체 또는 사원을 검색합니다."
     End Sub
 

@@ -312,7 +312,7 @@ Public Class Form_PreDialog
 
     End Sub
 
-    Private Sub GroupDialog(UserList() As String)
+    Friend Sub GroupDialog(UserList() As String)
 
         Dim NewDialog As Form_Dialog
         Dim NewDialography As Guid
@@ -406,7 +406,7 @@ Public Class Form_PreDialog
 
     End Sub
 
-    Private Sub PeerDialog(UserInfo As UserInfoType)
+    Friend Sub PeerDialog(UserInfo As UserInfoType)
 
         Dim TempDialog As Form_Dialog
         Dim NewDialog As Form_Dialog

@@ -218,10 +218,14 @@ Module Server
                 Else
                     Send(Client, "AP0" & Data)
                 End If
-            Case "AQ", "AV", "BD", "RA", "SA", "BF", "BG", "RB", "SB"
+            Case "AQ", "AV", "BD", "RA", "SA", "BG", "RB", "SB"
                 Relay(Client, Command, Data, F(If(F.Length > 2, 2, F.Length - 1)))
             Case "BE"
-                Relay(Client, Command, Data, F(F.Length - 1))
+                ' Who left, and from which dialog.
+                If F.Length > 1 Then Relay(Client, Command, Client.User.ID & STX & F(0), F(1))
+            Case "BF"
+                ' Who is typing, in which dialog, and whether still typing.
+                If F.Length > 2 Then Relay(Client, Command, Client.User.ID & STX & F(0) & STX & F(1), F(2))
             Case "CA"
                 Client.User.Favorites = Data
                 Send(Client, "CA1" & Data)

@@ -7,7 +7,7 @@ int32_t SetWindowLong(void *hWnd, int32_t nIndex, int32_t dwNewLong) { return 0;
 int32_t GetWindowLong(void *hWnd, int32_t nIndex) { return 0; }
 int32_t FlashWindow(int32_t hWnd, int32_t bInvert) { return 0; }
 int32_t ReleaseCapture(void) { return 1; }
-intptr_t SendMessage(void *hWnd, int32_t Msg, intptr_t wParam, intptr_t lParam) { return 0; }
+intptr_t SendMessage(void *hWnd, int32_t Msg, intptr_t wParam, intptr_t lParam);
 
 /* winmm: one speaker and one microphone that play and record nothing. A device's caps hold its
    name after 8 bytes of ids and version, in UTF-16 when the caller's structure is that wide. */
@@ -43,3 +43,33 @@ int32_t waveOutPause(void *Handle) { return 0; }
 int32_t waveOutRestart(void *Handle) { return 0; }
 int32_t waveOutReset(void *Handle) { return 0; }
 int32_t waveOutClose(void *Handle) { return 0; }
+
+/* ole32 and the rich edit's OLE interface: every COM object handed out is the same minimal one,
+   whose methods answer success; its fourth method (GetClientSite for IRichEditOle) hands the
+   object out again through its argument. Nothing is drawn into the text. */
+typedef struct { void **Table; } ComObject;
+static ComObject Object;
+static int32_t QueryInterface(ComObject *This, void *Iid, void **Out) { *Out = This; return 0; }
+static uint32_t AddRef(ComObject *This) { return 1; }
+static int32_t Success(void) { return 0; }
+static int32_t HandOut(ComObject *This, void **Out) { if (Out) *Out = &Object; return 0; }
+static void *Methods[40] = { (void *)QueryInterface, (void *)AddRef, (void *)AddRef, (void *)HandOut };
+static ComObject *Get(void)
+{
+    int I;
+    for (I = 4; I < 40; I++) Methods[I] = (void *)Success;
+    Object.Table = Methods;
+    return &Object;
+}
+
+#define EM_GETOLEINTERFACE 0x43C
+intptr_t SendMessage(void *hWnd, int32_t Msg, intptr_t wParam, intptr_t lParam)
+{
+    /* Mono hands the interface back as the return value, whatever PreserveSig says. */
+    if (Msg == EM_GETOLEINTERFACE) return (intptr_t)Get();
+    return 0;
+}
+int32_t CreateILockBytesOnHGlobal(void *hGlobal, int32_t Delete, void **Out) { *Out = Get(); return 0; }
+int32_t StgCreateDocfileOnILockBytes(void *Bytes, uint32_t Mode, uint32_t Reserved, void **Out) { *Out = Get(); return 0; }
+int32_t OleCreateStaticFromData(void *Data, void *Iid, uint32_t Render, void *Format, void *Site, void *Storage, void **Out) { *Out = Get(); return 0; }
+int32_t OleSetContainedObject(void *Unknown, int32_t Contained) { return 0; }

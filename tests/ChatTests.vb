@@ -1,0 +1,141 @@
+Imports System.Reflection
+Imports Xunit
+
+' Chats: the chat window, sending and receiving, quick replies, group chats, typing, saving.
+Public Class ChatTests
+    Inherits Messenger
+
+    Private Const STX As String = ChrW(2)
+    Private Const ETX As String = ChrW(3)
+
+    Friend Shared Sub Raise(ByVal Target As Control, ByVal Name As String, ByVal Args As EventArgs)
+        Target.GetType().GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {Args.GetType()}, Nothing).Invoke(Target, {Args})
+    End Sub
+
+    ' The chat window opened from the org chart's menu with the given users selected.
+    Private Function OpenChat(ByVal Window As Form_Main, ByVal ParamArray IDs As String()) As Form_Dialog
+        Raise(Window.Picture_Company, "OnClick", EventArgs.Empty)
+        Assert.True(Window.CompanyTree.Visible)
+        Window.CompanyTree.SelectedNode = CompanyTreeNodeList("U" & IDs(0))
+        Dim Selected As List(Of TreeNode) = GetType(ExtensionTreeview).GetField("mSelectedNodes", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Window.CompanyTree)
+        For Each ID As String In IDs.Skip(1)
+            Selected.Add(CompanyTreeNodeList("U" & ID))
+        Next
+        Pick(Window.CompanyTree, Window.CompanyTree.SelectedNode)
+        Window.PopupMenu_대화하기.PerformClick()
+        Assert.True(UI.WaitFor(Function() UserDialogList.Count = 1))
+        Return UserDialogList.Values.First()
+    End Function
+
+    Private Shared Sub Type(ByVal Dialog As Form_Dialog, ByVal Text As String)
+        Dialog.TextBox.Text = Text
+        Raise(Dialog.SendButton, "OnClick", EventArgs.Empty)
+    End Sub
+
+    ' The text of a relayed chat frame: its fifth field.
+    Private Shared Function Said(ByVal Frame As String) As String
+        Return If(Frame Is Nothing, Nothing, Frame.Split(ChrW(2))(4))
+    End Function
+
+    <Fact>
+    Public Sub OneToOneLineGoesOverAndTheReplyComesBackWithAToast()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Using Bob As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+                       UI.WaitFor(Function() GetUserInfo("bob").LoginState = 1)
+                       Dim Dialog As Form_Dialog = OpenChat(Window, "bob")
+                       Assert.Equal("bob", Dialog.DestinationID)
+                       Type(Dialog, "안녕하세요")
+                       Dim Frame As String = Bob.WaitFrame("MSAQ1" & Dialog.DialogGuid)
+                       Assert.Equal("안녕하세요", Said(Frame))
+                       Assert.Contains("안녕하세요", Dialog.RichTextBox.Text)
+
+                       Window.Activate()
+                       Bob.Send("AQ" & Dialog.DialogGuid & STX & "bob" & STX & "alice" & ETX & "bob" & ETX & STX & "돋움" & ETX & "9" & ETX & "0" & ETX & "-16777216" & STX & "반가워요")
+                       Assert.True(UI.WaitFor(Function() Dialog.RichTextBox.Text.Contains("반가워요")))
+                       Assert.Single(UserDialogList)
+                       Assert.True(UI.WaitFor(Function() UI.OpenForm(Of Form_Popup)() IsNot Nothing))
+                       Assert.Equal("반가워요", UI.OpenForm(Of Form_Popup)().PromptLabel.Text)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub QuickRepliesGoByAltKeyAndByClickAndAnEditIsKept()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Using Bob As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+                       UI.WaitFor(Function() GetUserInfo("bob").LoginState = 1)
+                       EnvironmentInfo.AutoMsg1 = "잠시만요"
+                       Dim Dialog As Form_Dialog = OpenChat(Window, "bob")
+                       Raise(Dialog, "OnKeyDown", New KeyEventArgs(Keys.Alt Or Keys.D1))
+                       Assert.Equal("잠시만요", Said(Bob.WaitFrame("MSAQ1")))
+
+                       Raise(Dialog.PictureBox_매크로, "OnClick", EventArgs.Empty)
+                       Assert.True(Dialog.Panel4.Visible)
+                       Dialog.TextBox2.Text = "회의 중입니다"
+                       Raise(Dialog.TextBox2, "OnLostFocus", EventArgs.Empty)
+                       Assert.Equal("회의 중입니다", EnvironmentInfo.AutoMsg2)
+                       Assert.Equal("회의 중입니다", ReadRegKey(Key, "AutoMsg2", ""))
+                       Raise(Dialog.Label_2, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
+                       Assert.Equal("회의 중입니다", Said(Bob.WaitFrame("MSAQ1", 2)))
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GroupChatCarriesEachLineToBothAndShowsWhoLeftAndWhoTypes()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Using Bob As New ProtocolClient(Port), Carol As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+                       Carol.SignIn("carol", "carol1")
+                       UI.WaitFor(Function() GetUserInfo("carol").LoginState = 1)
+                       Dim Dialog As Form_Dialog = OpenChat(Window, "bob", "carol")
+                       Assert.Equal(1, Dialog.DialogType)
+                       Assert.Equal("3명", Dialog.Label4.Text)
+                       Type(Dialog, "모두 안녕")
+                       Assert.Equal("모두 안녕", Said(Bob.WaitFrame("MSAQ1" & Dialog.DialogGuid)))
+                       Assert.Equal("모두 안녕", Said(Carol.WaitFrame("MSAQ1" & Dialog.DialogGuid)))
+
+                       Bob.Send("BF" & Dialog.DialogGuid & STX & "1" & STX & "alice" & ETX & "carol" & ETX)
+                       Assert.True(UI.WaitFor(Function() Dialog.InfoLabel.Text = "[과장] 이준호 님이 메시지를 입력하고 있습니다."))
+                       Bob.Send("BF" & Dialog.DialogGuid & STX & "0" & STX & "alice" & ETX & "carol" & ETX)
+                       Assert.True(UI.WaitFor(Function() Dialog.InfoLabel.Text.StartsWith("마지막 메시지를 받은 시간")))
+
+                       Bob.Send("BE" & Dialog.DialogGuid & STX & "alice" & ETX & "bob" & ETX & "carol" & ETX)
+                       Assert.True(UI.WaitFor(Function() Dialog.RichTextBox.Text.Contains("[과장] 이준호 님이 대화방을 나갔습니다.")))
+                       Assert.Equal("2명", Dialog.Label4.Text)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingWithSaveStoresTheConversationForThePastConversationsPanel()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Using Bob As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+                       UI.WaitFor(Function() GetUserInfo("bob").LoginState = 1)
+                       Dim Dialog As Form_Dialog = OpenChat(Window, "bob")
+                       Type(Dialog, "keep this line")
+                       Bob.WaitFrame("MSAQ1")
+                       MainWindowTests.WhenShown(Of Form_QuetionBox)(Sub(Box)
+                                                                         Box.Result = True
+                                                                         Box.Close()
+                                                                     End Sub)
+                       Dialog.Close()
+                       Assert.Empty(UserDialogList)
+
+                       Raise(Window.Picture_Q11, "OnClick", EventArgs.Empty)
+                       Assert.True(Window.Panel5.Visible)
+                       Assert.True(UI.WaitFor(Function() DialogList.Count = 1))
+                       Assert.Equal("bob", DialogList(0).DialogUserID.Split(ChrW(3)).First(Function(ID) ID <> "alice"))
+                       Assert.Contains("keep this line", New RichTextBox With {.Rtf = DialogList(0).DialogData}.Text)
+                   End Using
+               End Sub)
+    End Sub
+
+End Class
