@@ -129,11 +129,70 @@ Public Class ChatTests
                        Dialog.Close()
                        Assert.Empty(UserDialogList)
 
+                       If Window.Panel5.Visible Then Raise(Window.Picture_Q11, "OnClick", EventArgs.Empty)
                        Raise(Window.Picture_Q11, "OnClick", EventArgs.Empty)
                        Assert.True(Window.Panel5.Visible)
                        Assert.True(UI.WaitFor(Function() DialogList.Count = 1))
                        Assert.Equal("bob", DialogList(0).DialogUserID.Split(ChrW(3)).First(Function(ID) ID <> "alice"))
                        Assert.Contains("keep this line", New RichTextBox With {.Rtf = DialogList(0).DialogData}.Text)
+                   End Using
+               End Sub)
+    End Sub
+
+    ' A conversation with one user, closed with "save".
+    Private Sub SaveChat(ByVal Window As Form_Main, ByVal Partner As ProtocolClient, ByVal ID As String, ByVal Line As String)
+        Dim Dialog As Form_Dialog = OpenChat(Window, ID)
+        Type(Dialog, Line)
+        Partner.WaitFrame("MSAQ1" & Dialog.DialogGuid)
+        MainWindowTests.WhenShown(Of Form_QuetionBox)(Sub(Box)
+                                                          Box.Result = True
+                                                          Box.Close()
+                                                      End Sub)
+        Dialog.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PastConversationsOpenSearchReorderContinueAndDelete()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Using Bob As New ProtocolClient(Port), Carol As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+                       Carol.SignIn("carol", "carol1")
+                       UI.WaitFor(Function() GetUserInfo("carol").LoginState = 1)
+                       SaveChat(Window, Bob, "bob", "first with bob")
+                       SaveChat(Window, Carol, "carol", "then carol")
+                       If Window.Panel5.Visible Then Raise(Window.Picture_Q11, "OnClick", EventArgs.Empty)
+                       Raise(Window.Picture_Q11, "OnClick", EventArgs.Empty)
+                       Assert.True(UI.WaitFor(Function() DialogList.Count = 2))
+                       Dim First As String = DialogList(0).DialogID
+
+                       ' Opened in the past-conversation window.
+                       Raise(Window.Data_A01, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 0))
+                       Dim Past As Form_PreDialog = My.MyProject.Forms.Form_PreDialog
+                       Assert.True(Past.Visible)
+                       Assert.Contains("first with bob", Past.RichTextBox.Text)
+
+                       ' Reordered, then searched by content.
+                       Raise(Window.Picture_X02, "OnClick", EventArgs.Empty)
+                       Assert.Equal(First, DialogList(1).DialogID)
+                       Window.Combo_X01.SelectedIndex = 1
+                       Window.Text_X01.Text = "then carol"
+                       Raise(Window.Picture_X01, "OnClick", EventArgs.Empty)
+                       Assert.Single(DialogList)
+                       Assert.NotEqual(First, DialogList(0).DialogID)
+
+                       ' Continued: the window for that conversation opens.
+                       Raise(Past.Icon_01, "OnClick", EventArgs.Empty)
+                       Assert.True(UI.WaitFor(Function() UserDialogList.Values.Any(Function(Dialog) Dialog.DestinationID = "bob")))
+
+                       ' Deleted after a question.
+                       MainWindowTests.WhenShown(Of Form_QuetionBox)(Sub(Box)
+                                                                         Box.Result = True
+                                                                         Box.Close()
+                                                                     End Sub)
+                       Raise(Past.Icon_03, "OnClick", EventArgs.Empty)
+                       Assert.True(UI.WaitFor(Function() DialogList.Count = 1))
+                       Assert.NotEqual(First, DialogList(0).DialogID)
                    End Using
                End Sub)
     End Sub

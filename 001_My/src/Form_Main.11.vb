@@ -65,6 +65,8 @@ Partial Public Class Form_Main
         PrivateTreeNodeList.Clear()
         FavoriteTreeNodeList.Clear()
         HiddenUserNodes.Clear()
+        DialogList.Clear()
+        List_A.Clear()
         Menu_친구추가.DropDownItems.Clear()
         PopupMenu_친구추가.DropDownItems.Clear()
 
