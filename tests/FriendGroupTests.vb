@@ -28,6 +28,7 @@ Public Class FriendGroupTests
     ' Two groups with bob in the first.
     Private Function TwoGroups() As Form_Main
         Dim Window As Form_Main = SignIn("alice", "alice1")
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Window.Picture_Private, {EventArgs.Empty})
         Window.Menu_그룹추가.PerformClick()
         Assert.True(UI.WaitFor(Function() Group("새 그룹 #1") IsNot Nothing))
         Window.Menu_그룹추가.PerformClick()
