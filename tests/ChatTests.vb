@@ -197,4 +197,30 @@ Public Class ChatTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub InvitingFromTheUserListTurnsAChatIntoAGroupChat()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Using Bob As New ProtocolClient(Port), Carol As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+                       Carol.SignIn("carol", "carol1")
+                       UI.WaitFor(Function() GetUserInfo("carol").LoginState = 1)
+                       Dim Dialog As Form_Dialog = OpenChat(Window, "bob")
+                       MainWindowTests.WhenShown(Of Form_UserList)(Sub(List)
+                                                                       List.SearchText.Text = "박서연"
+                                                                       Raise(List.SearchButton, "OnClick", EventArgs.Empty)
+                                                                       List.CompanyTree.SelectedNode.Checked = True
+                                                                       Raise(List.Ok_Button, "OnClick", EventArgs.Empty)
+                                                                   End Sub)
+                       Dialog.MainMenu_초대하기.PerformClick()
+                       Assert.Equal("3명", Dialog.Label4.Text)
+                       Assert.True(Dialog.Panel5.Visible)
+                       Assert.NotNull(Carol.WaitFrame("MSAV1" & Dialog.DialogGuid))
+                       Type(Dialog, "welcome carol")
+                       Assert.Equal("welcome carol", Said(Carol.WaitFrame("MSAQ1" & Dialog.DialogGuid)))
+                       Assert.Equal("welcome carol", Said(Bob.WaitFrame("MSAQ1" & Dialog.DialogGuid)))
+                   End Using
+               End Sub)
+    End Sub
+
 End Class
