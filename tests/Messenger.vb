@@ -120,7 +120,9 @@ Public Class ProtocolClient
                     End If
                 Next
             Else
-                Threading.Thread.Sleep(20)
+                ' The program's own window runs on this thread: it goes on while this waits.
+                Application.DoEvents()
+                Threading.Thread.Sleep(10)
             End If
         Loop
     End Function

@@ -17,7 +17,19 @@ Partial Public Class Form_Main
     Private Sub ResultGetMemoBox(ByVal ResultCode As String, ByVal Data As String)
     End Sub
 
+    ' BG, from the server or straight from the peer: 1 the receiver starts, 2 the sender cancels,
+    ' 3 a chunk is asked for, 4 a chunk, 5 the receiver cancels; each goes to its dialog's window.
     Private Sub ResultFileControllMessage(ByVal ResultCode As String, ByVal Data As String)
+        Dim Items() As String = Split(Data, Chr(2))
+        Dim Dialog As Form_Dialog = Nothing
+        If ResultCode <> "1" OrElse Items.Length < 5 OrElse Not UserDialogList.TryGetValue(Items(3), Dialog) Then Exit Sub
+        Select Case Items(0)
+            Case "1" : Dialog.FileSendStart(Data)
+            Case "2" : Dialog.FileSendCancel(Data)
+            Case "3" : Dialog.FileDataSend(Data)
+            Case "4" : Dialog.FileDataReceive(Data)
+            Case "5" : Dialog.FileDownloadCancel(Data)
+        End Select
     End Sub
 
     Private Sub ResultMemoFileData(ByVal ResultCode As String, ByVal Data As String)

@@ -284,7 +284,7 @@ Partial Module Module_Main
             .ToolTipViewType_UserTel = ReadRegKey(RegistryKey, "ToolTipViewType_UserTel", True)
             .ToolTipViewType_UserHP = ReadRegKey(RegistryKey, "ToolTipViewType_UserHP", True)
             .MemoReceiveCheck = ReadRegKey(RegistryKey, "MemoReceiveCheck", True)
-            .FileReceivePath = ReadRegKey(RegistryKey, "FileReceivePath", IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "받은 파일"))
+            .FileReceivePath = ReadRegKey(RegistryKey, "FileReceivePath", IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "받은 파일") & IO.Path.DirectorySeparatorChar)
             .MemoReceiveType = ReadRegKey(RegistryKey, "MemoReceiveType", 0)
             .MemoReceiveHideSecond = ReadRegKey(RegistryKey, "MemoReceiveHideSecond", 5)
             .AlarmWindowHideSecond = ReadRegKey(RegistryKey, "AlarmWindowHideSecond", 5)
@@ -308,6 +308,11 @@ Partial Module Module_Main
             .FontInfo = ReadRegKey(RegistryKey, "FontInfo", "")
             .FontColor = ReadRegKey(RegistryKey, "FontColor", Color.Black.ToArgb())
         End With
+
+        Try
+            My.Computer.FileSystem.CreateDirectory(EnvironmentInfo.FileReceivePath)
+        Catch
+        End Try
 
         MyInfo.LoginID = ReadRegKey(RegistryKey, "LoginID", "")
         MyInfo.LoginPassword = ReadRegKey(RegistryKey, "LoginPassword", "")
