@@ -156,6 +156,7 @@ Public Class SignInTests
     Public Sub ProfileFromTheContextMenuShowsThatUsersFields()
         UI.Run(Sub()
                    Dim Window As Form_Main = SignIn("alice", "alice1")
+                   ChatTests.Raise(Window.Picture_Company, "OnClick", EventArgs.Empty)
                    Pick(Window.CompanyTree, CompanyTreeNodeList("Ucarol"))
                    Window.PopupMenu_프로필.PerformClick()
                    Assert.Equal("[사원] 박서연\n영업팀  전화 02-100-2001  휴대폰 010-1000-2001", MessageShown())
