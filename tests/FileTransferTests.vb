@@ -42,4 +42,56 @@ Public Class FileTransferTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub OfferedFileGoesStraightToAConnectedPeerUntilItCancels()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Dim Content(100 * 1024 - 1) As Byte
+                   Call New Random(3).NextBytes(Content)
+                   Dim Offered As String = Path.Combine(Path.GetTempPath(), "plan-" & Guid.NewGuid().ToString("N") & ".bin")
+                   File.WriteAllBytes(Offered, Content)
+
+                   ' Bob takes direct connections on a port of his own.
+                   Dim Listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+                   Listener.Start()
+                   Using Bob As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1", CType(Listener.LocalEndpoint, Net.IPEndPoint).Port)
+                       UI.WaitFor(Function() GetUserInfo("bob").LoginState = 1)
+                       ChatTests.Raise(Window.Picture_Company, "OnClick", EventArgs.Empty)
+                       Pick(Window.CompanyTree, CompanyTreeNodeList("Ubob"))
+                       Window.PopupMenu_대화하기.PerformClick()
+                       Dim Dialog As Form_Dialog = UserDialogList.Values.First()
+                       Dim Accepting = Listener.AcceptTcpClientAsync()
+                       Assert.True(UI.WaitFor(Function() Accepting.IsCompleted))
+                       Using Peer As New ProtocolClient(Accepting.Result)
+                           Assert.NotNull(Peer.WaitFrame("MCAAalice"))
+                           Assert.True(UI.WaitFor(Function() Window.Socket.UserSocketList("bob").IsConnect))
+
+                           ' Dropped on the chat text: the offer goes out through the server.
+                           ChatTests.Raise(Dialog.RichTextBox, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {Offered}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+                           Dim Offer() As String = Bob.WaitFrame("MSBD1" & Dialog.DialogGuid).Split(ChrW(2))
+                           Dim Handle As String = Offer(4).Split(ChrW(3))(2)
+                           Assert.EndsWith(Path.GetFileName(Offered), Offer(4).Split(ChrW(3))(0))
+                           Assert.Equal(CStr(Content.Length), Offer(4).Split(ChrW(3))(1))
+
+                           ' Bob starts and asks for chunks over the direct connection.
+                           Dim Head As String = "BG{0}" & STX & "bob" & STX & "alice" & STX & Dialog.DialogGuid & STX & Handle & STX
+                           Peer.Send(String.Format(Head, 1))
+                           Peer.Send(String.Format(Head, 3) & "0")
+                           Dim Chunk() As String = Peer.WaitFrame("MCBG4").Split(ChrW(2))
+                           Assert.Equal("0", Chunk(5).Split(ChrW(3))(0))
+                           Assert.Equal(Content.Take(8192).ToArray(), Convert.FromBase64String(Chunk(5).Split(ChrW(3))(1)))
+                           Peer.Send(String.Format(Head, 3) & "8192")
+                           Chunk = Peer.WaitFrame("MCBG4", 2).Split(ChrW(2))
+                           Assert.Equal(Content.Skip(8192).Take(8192).ToArray(), Convert.FromBase64String(Chunk(5).Split(ChrW(3))(1)))
+
+                           ' Bob cancels: the window says so and sends no more.
+                           Peer.Send(String.Format(Head, 5))
+                           Assert.True(UI.WaitFor(Function() Dialog.RichTextBox.Text.Contains("취소")))
+                       End Using
+                   End Using
+                   Listener.Stop()
+               End Sub)
+    End Sub
+
 End Class

@@ -82,12 +82,18 @@ End Class
 Public Class ProtocolClient
     Implements IDisposable
 
-    Private ReadOnly Connection As New TcpClient()
+    Private ReadOnly Connection As TcpClient
     Private ReadOnly Pending As New List(Of Byte)
     Public ReadOnly Frames As New List(Of String)
 
     Public Sub New(ByVal Port As Integer)
+        Connection = New TcpClient()
         Connection.Connect("127.0.0.1", Port)
+    End Sub
+
+    ' A connection another messenger made to this one.
+    Public Sub New(ByVal Accepted As TcpClient)
+        Connection = Accepted
     End Sub
 
     Public Sub Send(ByVal Payload As String)
@@ -96,8 +102,8 @@ Public Class ProtocolClient
         Connection.GetStream().Write(Bytes.ToArray(), 0, Bytes.Count)
     End Sub
 
-    Public Sub SignIn(ByVal ID As String, ByVal Password As String)
-        Send("AB" & ID & ChrW(2) & MD5Encode(Password) & ChrW(2) & "127.0.0.1" & ChrW(2) & "1")
+    Public Sub SignIn(ByVal ID As String, ByVal Password As String, Optional ByVal PeerPort As Integer = 1)
+        Send("AB" & ID & ChrW(2) & MD5Encode(Password) & ChrW(2) & "127.0.0.1" & ChrW(2) & PeerPort)
         Assert.NotNull(WaitFrame("MSAG4"))
     End Sub
 
