@@ -94,4 +94,47 @@ Public Class FileTransferTests
                End Sub)
     End Sub
 
+    ' Bob offers a small file; the chat window that shows the offer.
+    Private Function Offer(ByVal Bob As ProtocolClient, ByVal Guid As String, ByVal Size As Integer) As Form_Dialog
+        Bob.Send("BD" & Guid & STX & "bob" & STX & "alice" & ETX & "bob" & ETX & STX & STX & "notes.txt" & ETX & Size & ETX & "1" & ETX)
+        Assert.True(UI.WaitFor(Function() UserDialogList.ContainsKey(Guid)))
+        Return UserDialogList(Guid)
+    End Function
+
+    <Fact>
+    Public Sub SaveAsWritesWhereChosenAndTheSendersCancelIsShown()
+        UI.Run(Sub()
+                   SignIn("alice", "alice1")
+                   Dim Chosen As String = Path.Combine(Path.GetTempPath(), "chosen-" & Guid.NewGuid().ToString("N") & ".txt")
+                   Using Bob As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+                       Dim Dialog As Form_Dialog = Offer(Bob, "g-save", 5)
+
+                       ' The save dialog: the chosen name typed and confirmed.
+                       Dim Poll As New Timer With {.Interval = 100}
+                       AddHandler Poll.Tick, Sub()
+                                                 Dim Box As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(Open) Open.Text = "다른 이름으로 저장")
+                                                 If Box Is Nothing Then Return
+                                                 Poll.Stop()
+                                                 Dim Owner As Object = Dialog.SaveFileDialog1
+                                                 Dim Field = Function(Name As String) GetType(FileDialog).GetField(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Owner)
+                                                 CType(Field("fileNameComboBox"), ComboBox).Text = Chosen
+                                                 CType(Field("openSaveButton"), Button).PerformClick()
+                                             End Sub
+                       Poll.Start()
+                       ChatTests.Raise(Dialog.RichTextBox, "OnLinkClicked", New LinkClickedEventArgs("(다른이름으로)" & Chr(1) & "H001"))
+                       Bob.WaitFrame("MSBG13" & STX & "alice")
+                       Bob.Send("BG4" & STX & "bob" & STX & "alice" & STX & "g-save" & STX & "1" & STX & "0" & ETX & Convert.ToBase64String(Text.Encoding.ASCII.GetBytes("hello")))
+                       Assert.True(UI.WaitFor(Function() File.Exists(Chosen) AndAlso New FileInfo(Chosen).Length = 5))
+                       UI.WaitFor(Function() False, 1)
+                       Assert.Equal("hello", File.ReadAllText(Chosen))
+
+                       ' A second offer that Bob takes back before it is fetched.
+                       Dim Second As Form_Dialog = Offer(Bob, "g-cancel", 5)
+                       Bob.Send("BG2" & STX & "bob" & STX & "alice" & ETX & "bob" & ETX & STX & "g-cancel" & STX & "1" & STX)
+                       Assert.True(UI.WaitFor(Function() Second.RichTextBox.Text.Contains("취소")))
+                   End Using
+               End Sub)
+    End Sub
+
 End Class
