@@ -19,6 +19,10 @@ Public Class UpdaterTests
     End Function
 
     Private Shared Sub RunUpdater(ByVal Folder As String, ByVal Url As String)
+        ' A single-instance pipe left by an earlier updater would take this one's arguments.
+        For Each Pipe As String In Directory.GetFiles(Path.GetTempPath(), "CoreFxPipe_*")
+            File.Delete(Pipe)
+        Next
         Dim Start As New ProcessStartInfo("mono", """" & Path.Combine(Folder, "Tax talk Messenger Updater.exe") & """ ""Update:" & Url & """") With {.UseShellExecute = False}
         Start.EnvironmentVariables("MONO_IOMAP") = "all"
         Start.EnvironmentVariables("STARTED_FILE") = Path.Combine(Folder, "started.txt")
@@ -38,15 +42,21 @@ Public Class UpdaterTests
         NewBuild = NewBuild.Concat(New Byte() {0, 1, 2, 3}).ToArray()
 
         Dim Listener As New HttpListener()
-        Dim Port As Integer = New Random().Next(20000, 40000)
+        Dim Port As Integer = GetPortNo()
         Listener.Prefixes.Add("http://127.0.0.1:" & Port & "/")
         Listener.Start()
-        Listener.BeginGetContext(Sub(Result)
-                                     Dim Context As HttpListenerContext = Listener.EndGetContext(Result)
-                                     Context.Response.ContentLength64 = NewBuild.Length
-                                     Context.Response.OutputStream.Write(NewBuild, 0, NewBuild.Length)
-                                     Context.Response.Close()
-                                 End Sub, Nothing)
+        Dim Serve As AsyncCallback = Nothing
+        Serve = Sub(Result)
+                    Try
+                        Dim Context As HttpListenerContext = Listener.EndGetContext(Result)
+                        Listener.BeginGetContext(Serve, Nothing)
+                        Context.Response.ContentLength64 = NewBuild.Length
+                        Context.Response.OutputStream.Write(NewBuild, 0, NewBuild.Length)
+                        Context.Response.Close()
+                    Catch
+                    End Try
+                End Sub
+        Listener.BeginGetContext(Serve, Nothing)
         Try
             RunUpdater(Folder, "http://127.0.0.1:" & Port & "/messenger.exe")
         Finally
