@@ -5,6 +5,8 @@ Partial Public Class Form_Main
         Socket.SendData(Data)
     End Sub
 
+    ' The memo replies below (AS, AZ, AX/BC, BA, BI, BK) and ProcessMemoSend are declared for the
+    ' build; the memo work fills them.
     Private Sub ResultReceiveMemo(ByVal ResultCode As String, ByVal Data As String)
     End Sub
 
@@ -38,7 +40,23 @@ Partial Public Class Form_Main
     Private Sub ResultMemoDownFileData(ByVal ResultCode As String, ByVal Data As String)
     End Sub
 
+    ' CA: my favourites as saved (name, address, …); the main window's favourites follow them.
     Private Sub ResultLinkUpdate(ByVal ResultCode As String, ByVal Data As String)
+        If ResultCode <> "1" OrElse FavoriteTree.Nodes.Count < 2 Then Exit Sub
+        Dim Group As TreeNode = FavoriteTree.Nodes("G00001")
+        For Each Node As TreeNode In Group.Nodes.Cast(Of TreeNode)().ToList()
+            FavoriteTreeNodeList.Remove(Node)
+            Node.Remove()
+        Next
+        Dim Items() As String = Split(Data, Chr(3))
+        For I As Integer = 0 To Items.Length - 2 Step 2
+            Dim Node As TreeNode = Group.Nodes.Add(Items(I))
+            Node.Tag = New UserInfoType With {.LoginID = "U" & Items(I), .LoginName = Items(I + 1), .Position = "1"}
+            Node.ImageIndex = 10
+            Node.SelectedImageIndex = 10
+            FavoriteTreeNodeList.Add(Node)
+        Next
+        Group.Expand()
     End Sub
 
     Private Sub ProcessMemoSend(ByVal FromMenu As Boolean)
