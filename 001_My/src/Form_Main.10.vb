@@ -5,20 +5,8 @@ Partial Public Class Form_Main
         Socket.SendData(Data)
     End Sub
 
-    ' The memo replies below (AS, AZ, AX/BC, BA, BI, BK) and ProcessMemoSend are declared for the
-    ' build; the memo work fills them.
-    Private Sub ResultReceiveMemo(ByVal ResultCode As String, ByVal Data As String)
-    End Sub
-
-    Private Sub ResultSendMemoCheck(ByVal ResultCode As String, ByVal Data As String)
-    End Sub
-
-    Private Sub ResultMemoDelete(ByVal ResultCode As String, ByVal Data As String)
-    End Sub
-
-    Private Sub ResultGetMemoBox(ByVal ResultCode As String, ByVal Data As String)
-    End Sub
-
+    ' The memo attachment replies (BI, BK) are declared for the build; attachments are not
+    ' written yet.
     ' BG, from the server or straight from the peer: 1 the receiver starts, 2 the sender cancels,
     ' 3 a chunk is asked for, 4 a chunk, 5 the receiver cancels; each goes to its dialog's window.
     Private Sub ResultFileControllMessage(ByVal ResultCode As String, ByVal Data As String)
@@ -57,9 +45,6 @@ Partial Public Class Form_Main
             FavoriteTreeNodeList.Add(Node)
         Next
         Group.Expand()
-    End Sub
-
-    Private Sub ProcessMemoSend(ByVal FromMenu As Boolean)
     End Sub
 
 End Class

@@ -384,6 +384,101 @@ Partial Public Class Form_Main
 
 #End Region
 
+#Region "쪽지"
+
+    ' A memo to what the tree has selected: its users, or every member of a group, signed in or not.
+    Private Sub ProcessMemoSend(ByVal FromMenu As Boolean)
+        Dim Tree As ExtensionTreeview = If(CompanyTree.Visible, CompanyTree, PrivateTree)
+        If Tree.SelectedNode Is Nothing Then Exit Sub
+        Dim Users As New List(Of String)
+        For Each Node As TreeNode In Tree.SelectedNodes
+            CollectMemoUsers(Node, Users)
+        Next
+        If Users.Count > 0 Then ShowMemoSend(String.Join(Chr(3), Users) & Chr(3))
+    End Sub
+
+    Private Sub CollectMemoUsers(ByVal Node As TreeNode, ByVal Users As List(Of String))
+        Dim ID As String = CType(Node.Tag, UserInfoType).LoginID
+        If Mid(ID, 1, 1) = "G" Then
+            For Each Member As TreeNode In Node.Nodes
+                CollectMemoUsers(Member, Users)
+            Next
+        ElseIf Mid(ID, 2) <> MyInfo.LoginID AndAlso Not Users.Contains(Mid(ID, 2)) Then
+            Users.Add(Mid(ID, 2))
+        End If
+    End Sub
+
+    ' The memo box's list again: the sent box first, as its first reply empties the list.
+    Private Sub RefreshMemoBox()
+        If Not My.Forms.Form_MemoBox.Visible Then Exit Sub
+        SendData("BB")
+        SendData("BA")
+    End Sub
+
+    ' AS: a memo (id, sender, time, body, font, files, read); the unread count is asked for again,
+    ' and the memo is announced by a toast or shown in the memo box, as the settings say.
+    Private Sub ResultReceiveMemo(ByVal ResultCode As String, ByVal Data As String)
+        Dim Items() As String = Split(Data, Chr(2))
+        If ResultCode <> "1" OrElse Items.Length < 7 Then Exit Sub
+        SendData("AA" & MyInfo.LoginID)
+        If EnvironmentInfo.MemoReceiveType = 0 Then
+            Dim Sender As UserInfoType = GetUserInfo(Items(1))
+            Dim Alarm As New Form_Popup
+            Alarm.DestinationForm = My.Forms.Form_MemoBox
+            Alarm.DelayTime = EnvironmentInfo.MemoReceiveHideSecond * 1000
+            Alarm.TitleLabel.Text = "쪽지"
+            Alarm.PromptLabel.Text = "[" & Sender.Position & "] " & Sender.LoginName & " 님의 쪽지가 도착했습니다."
+            Alarm.Show()
+            RefreshMemoBox()
+        ElseIf My.Forms.Form_MemoBox.Visible Then
+            RefreshMemoBox()
+        Else
+            My.Forms.Form_MemoBox.MemoIndex = 0
+            My.Forms.Form_MemoBox.Show()
+        End If
+    End Sub
+
+    ' AZ: a memo I sent was read; BA: my received memos, listed like the sent ones.
+    Private Sub ResultSendMemoCheck(ByVal ResultCode As String, ByVal Data As String)
+        RefreshMemoBox()
+    End Sub
+
+    ' AX, BC: memos left a box.
+    Private Sub ResultMemoDelete(ByVal ResultCode As String, ByVal Data As String)
+        If ResultCode = "1" Then RefreshMemoBox()
+    End Sub
+
+    Private Sub ResultGetMemoBox(ByVal ResultCode As String, ByVal Data As String)
+        Dim Items() As String = Split(Data, Chr(2))
+        With My.Forms.Form_MemoBox
+            Select Case ResultCode
+                Case "0"
+                    .ReceiveMemoList.Clear()
+                Case "1"
+                    If Items.Length < 7 Then Exit Sub
+                    Dim Memo As New MemoInfoType
+                    Memo.GuID = Items(0)
+                    Memo.SenderID = Items(1)
+                    Memo.ReceiveTime = Mid$(Items(2), 1, 4) & "년" & Mid$(Items(2), 5, 2) & "월" & Mid$(Items(2), 7, 2) & "일 " & Mid$(Items(2), 9, 2) & "시" & Mid$(Items(2), 11, 2) & "분" & Mid$(Items(2), 13, 2) & "초"
+                    Memo.ReadCheck = Val(Items(6))
+                    Memo.MemoData = Items(3)
+                    Memo.FileName = If(Items(5) = Chr(3), "", Items(5))
+                    .TempRichTextBox.Rtf = Items(3)
+                    Memo.RealData = .TempRichTextBox.Text
+                    Dim Sender As UserInfoType = GetUserInfo(Items(1))
+                    Dim Item As New ListViewItem({If(Memo.ReadCheck = 0, "확인안함", "확인"), "[" & Sender.Position & "] " & Sender.LoginName, Trim(.TempRichTextBox.Lines.FirstOrDefault()), Memo.ReceiveTime, If(Memo.FileName = "", "", "b")})
+                    Item.Tag = Memo
+                    .ReceiveMemoList.Add(Item)
+                    If .MemoIndex = 0 AndAlso .ComboBox.SelectedIndex <> 2 Then .ListView.Items.Add(Item)
+                Case Else
+                    .LabelInfo.Text = "받은 쪽지함에 " & .ReceiveMemoList.Count & "개의 쪽지가 있습니다."
+                    .ListView.ListViewItemSorter = New ListViewItemComparer(3, 0, SortOrder.Descending)
+            End Select
+        End With
+    End Sub
+
+#End Region
+
 #Region "대화"
 
     ' Opens a chat with what the tree has selected: 1:1 with one user, a group chat with the

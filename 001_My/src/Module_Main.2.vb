@@ -400,8 +400,11 @@ Partial Module Module_Main
 
 #Region "기타"
 
-    ' Opens the memo window for the Chr(3)-separated IDs.
+    ' Opens the memo window for the Chr(3)-separated IDs (or one bare ID).
     Public Sub ShowMemoSend(ByVal UserIDs As String)
+        Dim Memo As New Form_MemoSend
+        Memo.SetReceivers(UserIDs)
+        Memo.Show()
     End Sub
 
     ' Relabels the trees' users after the view settings change.

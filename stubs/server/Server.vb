@@ -39,6 +39,12 @@ Module Server
         Public ID, Owner, Users, Title, Rtf, Time As String
     End Class
 
+    ' One memo to one recipient.
+    Private Class Memo
+        Public Guid, Sender, Recipient, Time, Rtf, Font, Files As String
+        Public Read, Delivered, HiddenBySender, HiddenByRecipient As Boolean
+    End Class
+
     Private ReadOnly Users As New Dictionary(Of String, User)
     Private ReadOnly Groups As New List(Of String())
     Private ReadOnly Links As New List(Of String())
@@ -46,6 +52,7 @@ Module Server
     Private ReadOnly Ads As New List(Of String())
     Private ReadOnly PrivateGroups As New List(Of PrivateGroup)
     Private ReadOnly Dialogs As New List(Of Dialog)
+    Private ReadOnly Memos As New List(Of Memo)
     Private ReadOnly Sessions As New Dictionary(Of String, Session)
     Private ReadOnly Lock As New Object
     Private NextGroupID As Integer = 100000
@@ -149,7 +156,36 @@ Module Server
         Dim F() As String = Data.Split(ChrW(2))
         Select Case Command
             Case "AB" : Login(Client, F)
-            Case "AA" : Send(Client, "AA10")
+            Case "AA"
+                Send(Client, "AA1" & Memos.FindAll(Function(M) M.Recipient = Client.User.ID AndAlso Not M.Read AndAlso Not M.HiddenByRecipient).Count)
+            Case "AS"
+                If F.Length < 5 Then Return
+                For Each Recipient As String In F(1).Split(ChrW(3)).Select(Function(ID) ID.ToLower()).Distinct()
+                    If Not Users.ContainsKey(Recipient) Then Continue For
+                    Dim Sent As New Memo With {.Guid = F(0), .Sender = Client.User.ID, .Recipient = Recipient, .Time = Now.ToString("yyyyMMddHHmmss"), .Rtf = F(2), .Font = F(3), .Files = F(4)}
+                    Memos.Add(Sent)
+                    Deliver(Sent)
+                Next
+            Case "AZ"
+                For Each Opened As Memo In Memos.FindAll(Function(M) M.Guid = Data AndAlso M.Recipient = Client.User.ID AndAlso Not M.Read)
+                    Opened.Read = True
+                    SendTo(Opened.Sender, "AZ1" & Opened.Guid & STX & Client.User.ID & STX & Now.ToString("yyyyMMddHHmmss"))
+                Next
+            Case "BA", "BB"
+                Dim Box As List(Of Memo) = Memos.FindAll(Function(M) If(Command = "BA", M.Recipient = Client.User.ID AndAlso Not M.HiddenByRecipient, M.Sender = Client.User.ID AndAlso Not M.HiddenBySender))
+                Send(Client, Command & "0")
+                For Each Listed As Memo In Box
+                    Send(Client, Command & "1" & MemoRecord(Listed, If(Command = "BA", Listed.Sender, Listed.Recipient)))
+                Next
+                Send(Client, Command & If(Box.Count > 0, "4", "2"))
+            Case "AX", "BC"
+                For Each Guid As String In Data.Split(ChrW(3))
+                    For Each Hidden As Memo In Memos.FindAll(Function(M) M.Guid = Guid)
+                        If Command = "AX" AndAlso Hidden.Recipient = Client.User.ID Then Hidden.HiddenByRecipient = True
+                        If Command = "BC" AndAlso Hidden.Sender = Client.User.ID Then Hidden.HiddenBySender = True
+                    Next
+                Next
+                Send(Client, Command & "1" & Data)
             Case "AG" : SendTree(Client)
             Case "AD"
                 Client.User.NickName = Data
@@ -246,6 +282,18 @@ Module Server
         End Select
     End Sub
 
+    ' A memo as the AS, BA and BB frames carry it: id, the other user, time, body, font, files, read.
+    Private Function MemoRecord(ByVal Listed As Memo, ByVal Other As String) As String
+        Return String.Join(STX, {Listed.Guid, Other, Listed.Time, Listed.Rtf, Listed.Font, Listed.Files, If(Listed.Read, "1", "0")})
+    End Function
+
+    ' A memo reaches its recipient at once when signed in, else at the next sign-in.
+    Private Sub Deliver(ByVal Sent As Memo)
+        If Sent.Delivered OrElse Not Sessions.ContainsKey(Sent.Recipient) Then Return
+        Sent.Delivered = True
+        SendTo(Sent.Recipient, "AS1" & MemoRecord(Sent, Sent.Sender))
+    End Sub
+
     Private Function FindGroup(ByVal Client As Session, ByVal ID As String) As PrivateGroup
         Return PrivateGroups.Find(Function(Group) Group.ID = ID AndAlso Group.Owner = Client.User.ID)
     End Function
@@ -291,6 +339,9 @@ Module Server
             Send(Client, "EB1" & String.Join(STX, Notice.Skip(1)))
         Next
         Broadcast("AE1" & ID & STX & String.Join(STX, StateOf(ID)))
+        For Each Waiting As Memo In Memos.FindAll(Function(M) M.Recipient = ID AndAlso Not M.HiddenByRecipient)
+            Deliver(Waiting)
+        Next
     End Sub
 
     Private Sub Logout(ByVal Client As Session)

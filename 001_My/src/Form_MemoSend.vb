@@ -1,0 +1,40 @@
+' The memo window: to whom, the text, and "보내기", which sends AS to every recipient.
+Public Class Form_MemoSend
+    Inherits Form
+
+    Public UserIDs As String = ""
+
+    Friend ReceiverLabel As New Label With {.Dock = DockStyle.Top, .Height = 36, .Padding = New Padding(4)}
+    Friend MemoText As New RichTextBox With {.Dock = DockStyle.Fill, .Font = New Font("돋움", 9)}
+    Friend WithEvents SendButton As New Button With {.Text = "보내기", .Dock = DockStyle.Bottom, .Height = 28}
+
+    Public Sub New()
+        Me.Text = "쪽지 보내기"
+        Me.Size = New Size(360, 300)
+        Me.Icon = Resource_Messenger.대화목록_개인
+        Me.Controls.AddRange({MemoText, ReceiverLabel, SendButton})
+    End Sub
+
+    ' The recipients, Chr(3)-separated, shown by name.
+    Public Sub SetReceivers(ByVal IDs As String)
+        UserIDs = IDs
+        Dim Names As New List(Of String)
+        For Each ID As String In Split(IDs, Chr(3))
+            If ID = "" Then Continue For
+            Dim Info As UserInfoType = GetUserInfo(ID)
+            Names.Add(If(Info.LoginName <> "", "[" & Info.Position & "] " & Info.LoginName, ID))
+        Next
+        ReceiverLabel.Text = "받는 사람 : " & String.Join(", ", Names)
+    End Sub
+
+    Private Sub SendButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SendButton.Click
+        If Trim(MemoText.Text) = "" OrElse Trim(UserIDs.Replace(Chr(3), "")) = "" Then
+            ShowMessageBox("텍스톡 메신저", "쪽지 내용이나 받는 사람이 없습니다.", True)
+            Exit Sub
+        End If
+        Dim FontField As String = MemoText.Font.Name & Chr(3) & MemoText.Font.Size & Chr(3) & CInt(MemoText.Font.Style) & Chr(3) & MemoText.ForeColor.ToArgb()
+        Form_Main.Socket.SendData("AS" & Guid.NewGuid().ToString() & Chr(2) & UserIDs & Chr(2) & MemoText.Rtf & Chr(2) & FontField & Chr(2) & Chr(3))
+        Me.Close()
+    End Sub
+
+End Class

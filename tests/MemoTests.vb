@@ -1,0 +1,91 @@
+Imports Xunit
+
+' Memos: written from the org chart, received, read, listed in the memo box and deleted.
+Public Class MemoTests
+    Inherits Messenger
+
+    Private Const STX As String = ChrW(2)
+    Private Const ETX As String = ChrW(3)
+
+    ' A memo written in the program's memo window to the users picked in the org chart.
+    Private Shared Sub WriteMemo(ByVal Window As Form_Main, ByVal Text As String, ByVal ParamArray IDs As String())
+        ChatTests.Raise(Window.Picture_Company, "OnClick", EventArgs.Empty)
+        Window.CompanyTree.SelectedNode = CompanyTreeNodeList("U" & IDs(0))
+        Dim Selected As List(Of TreeNode) = GetType(ExtensionTreeview).GetField("mSelectedNodes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Window.CompanyTree)
+        For Each ID As String In IDs.Skip(1)
+            Selected.Add(CompanyTreeNodeList("U" & ID))
+        Next
+        Pick(Window.CompanyTree, Window.CompanyTree.SelectedNode)
+        Window.PopupMenu_쪽지보내기.PerformClick()
+        Dim Memo As Form_MemoSend = UI.OpenForm(Of Form_MemoSend)()
+        Memo.MemoText.Text = Text
+        Memo.SendButton.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub MemoToSignedOutUserReachesThemAtTheirNextSignInWithTheUnreadCount()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   WriteMemo(Window, "see you tomorrow", "dave")
+                   UI.WaitFor(Function() False, 1)
+                   Using Dave As New ProtocolClient(Port)
+                       Dave.SignIn("dave", "dave1")
+                       Dim Memo() As String = Dave.WaitFrame("MSAS1").Split(ChrW(2))
+                       Assert.Equal("alice", Memo(1))
+                       Assert.Contains("see you tomorrow", Memo(3))
+                       Dave.Send("AAdave")
+                       Assert.NotNull(Dave.WaitFrame("MSAA11"))
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MemoFromSignedInUserArrivesAtOnceAndIsCountedUntilRead()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Using Bob As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+                       Bob.Send("AS" & "m-1" & STX & "alice" & ETX & STX & "{\rtf1\ansi lunch at noon\par}" & STX & "돋움" & ETX & "9" & ETX & "0" & ETX & "-16777216" & STX & ETX)
+                       Assert.True(UI.WaitFor(Function() UI.OpenForm(Of Form_Popup)() IsNot Nothing))
+                       Assert.True(UI.WaitFor(Function() Window.MemoLabel.Text = "(1)"))
+
+                       ChatTests.Raise(Window.MemoLabel, "OnClick", EventArgs.Empty)
+                       Dim Box As Form_MemoBox = My.MyProject.Forms.Form_MemoBox
+                       Assert.True(UI.WaitFor(Function() Box.ReceiveMemoList.Count = 1))
+                       Box.ListView.Items(Box.ListView.Items.IndexOf(Box.ReceiveMemoList(0))).Selected = True
+                       Assert.Contains("lunch at noon", Box.RichTextBox.Text)
+                       Assert.NotNull(Bob.WaitFrame("MSAZ1m-1" & STX & "alice"))
+                       Assert.True(UI.WaitFor(Function() Window.MemoLabel.Text = "(0)"))
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MemoToTwoReachesBothAndReadingShowsInTheSentBoxThenDeleteRemovesIt()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Using Bob As New ProtocolClient(Port), Carol As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+                       Carol.SignIn("carol", "carol1")
+                       WriteMemo(Window, "meeting moved", "bob", "carol")
+                       Dim ToBob() As String = Bob.WaitFrame("MSAS1").Split(ChrW(2))
+                       Assert.Contains("meeting moved", Carol.WaitFrame("MSAS1"))
+
+                       ChatTests.Raise(Window.MemoLabel, "OnClick", EventArgs.Empty)
+                       Dim Box As Form_MemoBox = My.MyProject.Forms.Form_MemoBox
+                       Assert.True(UI.WaitFor(Function() SendMemoList.Count = 2))
+                       Bob.Send("AZ" & Mid(ToBob(0), 6))
+                       Assert.True(UI.WaitFor(Function() SendMemoList.Count = 2 AndAlso SendMemoList.Exists(Function(Item) Item.Text = "확인")))
+
+                       MainWindowTests.WhenShown(Of Form_QuetionBox)(Sub(Question)
+                                                                         Question.Result = True
+                                                                         Question.Close()
+                                                                     End Sub)
+                       Box.ListView.Items(Box.ListView.Items.IndexOf(SendMemoList(0))).Selected = True
+                       Box.DeleteButton.PerformClick()
+                       Assert.True(UI.WaitFor(Function() SendMemoList.Count = 0))
+                   End Using
+               End Sub)
+    End Sub
+
+End Class
