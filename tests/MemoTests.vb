@@ -9,6 +9,10 @@ Public Class MemoTests
 
     ' A memo written in the program's memo window to the users picked in the org chart.
     Private Shared Sub WriteMemo(ByVal Window As Form_Main, ByVal Text As String, ByVal ParamArray IDs As String())
+        WriteMemo(Window, Text, New String() {}, IDs)
+    End Sub
+
+    Private Shared Sub WriteMemo(ByVal Window As Form_Main, ByVal Text As String, ByVal Files As String(), ByVal ParamArray IDs As String())
         ChatTests.Raise(Window.Picture_Company, "OnClick", EventArgs.Empty)
         Window.CompanyTree.SelectedNode = CompanyTreeNodeList("U" & IDs(0))
         Dim Selected As List(Of TreeNode) = GetType(ExtensionTreeview).GetField("mSelectedNodes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Window.CompanyTree)
@@ -19,6 +23,7 @@ Public Class MemoTests
         Window.PopupMenu_쪽지보내기.PerformClick()
         Dim Memo As Form_MemoSend = UI.OpenForm(Of Form_MemoSend)()
         Memo.MemoText.Text = Text
+        Memo.Files.AddRange(Files)
         Memo.SendButton.PerformClick()
     End Sub
 
@@ -51,7 +56,7 @@ Public Class MemoTests
 
                        ChatTests.Raise(Window.MemoLabel, "OnClick", EventArgs.Empty)
                        Dim Box As Form_MemoBox = My.MyProject.Forms.Form_MemoBox
-                       Assert.True(UI.WaitFor(Function() Box.ReceiveMemoList.Count = 1))
+                       Assert.True(UI.WaitFor(Function() Box.ReceiveMemoList.Count = 1 AndAlso Box.ListView.Items.Contains(Box.ReceiveMemoList(0))))
                        Box.ListView.Items(Box.ListView.Items.IndexOf(Box.ReceiveMemoList(0))).Selected = True
                        Assert.Contains("lunch at noon", Box.RichTextBox.Text)
                        Assert.NotNull(Bob.WaitFrame("MSAZ1m-1" & STX & "alice"))
@@ -84,6 +89,45 @@ Public Class MemoTests
                        Box.ListView.Items(Box.ListView.Items.IndexOf(SendMemoList(0))).Selected = True
                        Box.DeleteButton.PerformClick()
                        Assert.True(UI.WaitFor(Function() SendMemoList.Count = 0))
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AttachedFileTravelsWithTheMemoBothWays()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Dim Content(20000) As Byte
+                   Call New Random(5).NextBytes(Content)
+                   Dim Attached As String = IO.Path.Combine(IO.Path.GetTempPath(), "budget-" & Guid.NewGuid().ToString("N") & ".xls")
+                   IO.File.WriteAllBytes(Attached, Content)
+                   Dim Name As String = IO.Path.GetFileName(Attached)
+                   Using Bob As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+
+                       ' Sent with the memo: Bob fetches it chunk by chunk.
+                       WriteMemo(Window, "the numbers", {Attached}, "bob")
+                       Dim Memo() As String = Bob.WaitFrame("MSAS1").Split(ChrW(2))
+                       Assert.Equal(Name & ETX, Memo(5))
+                       Dim Fetched As New List(Of Byte)
+                       Do While Fetched.Count < Content.Length
+                           Bob.Send("BK" & Mid(Memo(0), 6) & STX & Name & STX & Fetched.Count)
+                           Dim Chunk() As String = Bob.WaitFrame("MSBK1", Fetched.Count \ 8192 + 1).Split(ChrW(2))
+                           Fetched.AddRange(Convert.FromBase64String(Chunk(3).Split(ChrW(3))(1)))
+                       Loop
+                       Assert.Equal(Content, Fetched.ToArray())
+
+                       ' Received with a memo: "파일 받기" puts it in the receive folder.
+                       Bob.Send("BI" & "m-file" & STX & "plan.bin" & STX & "5" & STX & "0" & ETX & Convert.ToBase64String({1, 2, 3, 4, 5}))
+                       Bob.Send("AS" & "m-file" & STX & "alice" & ETX & STX & "{\rtf1\ansi see attached\par}" & STX & "돋움" & ETX & "9" & ETX & "0" & ETX & "0" & STX & "plan.bin" & ETX)
+                       ChatTests.Raise(Window.MemoLabel, "OnClick", EventArgs.Empty)
+                       Dim Box As Form_MemoBox = My.MyProject.Forms.Form_MemoBox
+                       Assert.True(UI.WaitFor(Function() Box.ReceiveMemoList.Count = 1 AndAlso Box.ListView.Items.Contains(Box.ReceiveMemoList(0))))
+                       Box.ListView.Items(Box.ListView.Items.IndexOf(Box.ReceiveMemoList(0))).Selected = True
+                       Box.FileButton.PerformClick()
+                       Dim Saved As String = IO.Path.Combine(EnvironmentInfo.FileReceivePath, "plan.bin")
+                       Assert.True(UI.WaitFor(Function() IO.File.Exists(Saved) AndAlso New IO.FileInfo(Saved).Length = 5))
+                       Assert.Equal(New Byte() {1, 2, 3, 4, 5}, IO.File.ReadAllBytes(Saved))
                    End Using
                End Sub)
     End Sub

@@ -5,8 +5,6 @@ Partial Public Class Form_Main
         Socket.SendData(Data)
     End Sub
 
-    ' The memo attachment replies (BI, BK) are declared for the build; attachments are not
-    ' written yet.
     ' BG, from the server or straight from the peer: 1 the receiver starts, 2 the sender cancels,
     ' 3 a chunk is asked for, 4 a chunk, 5 the receiver cancels; each goes to its dialog's window.
     Private Sub ResultFileControllMessage(ByVal ResultCode As String, ByVal Data As String)
@@ -22,10 +20,29 @@ Partial Public Class Form_Main
         End Select
     End Sub
 
+    ' BI: a chunk of a memo's attachment was stored (id, name, stored size).
     Private Sub ResultMemoFileData(ByVal ResultCode As String, ByVal Data As String)
+        If ResultCode <> "1" Then ShowMessageBox("텍스톡 메신저", "첨부 파일을 올리지 못했습니다.", True)
     End Sub
 
+    ' BK: a chunk of a memo's attachment (id, name, size, offset␃data), written into the receive
+    ' folder; the next one is asked for until the file is whole.
     Private Sub ResultMemoDownFileData(ByVal ResultCode As String, ByVal Data As String)
+        Dim Items() As String = Split(Data, Chr(2))
+        If ResultCode <> "1" OrElse Items.Length < 4 Then
+            ShowMessageBox("텍스톡 메신저", "첨부 파일을 받지 못했습니다.", True)
+            Exit Sub
+        End If
+        Dim Chunk() As String = Split(Items(3), Chr(3))
+        Dim Content() As Byte = Convert.FromBase64String(Chunk(1))
+        Dim Offset As Long = Val(Chunk(0))
+        Using Stream As New IO.FileStream(IO.Path.Combine(EnvironmentInfo.FileReceivePath, IO.Path.GetFileName(Items(1))), IO.FileMode.OpenOrCreate)
+            Stream.Seek(Offset, IO.SeekOrigin.Begin)
+            Stream.Write(Content, 0, Content.Length)
+        End Using
+        If Content.Length > 0 AndAlso Offset + Content.Length < Val(Items(2)) Then
+            SendData("BK" & Items(0) & Chr(2) & Items(1) & Chr(2) & (Offset + Content.Length))
+        End If
     End Sub
 
     ' CA: my favourites as saved (name, address, …); the main window's favourites follow them.

@@ -21,6 +21,7 @@ Public Class Form_MemoBox
     Friend WithEvents NewButton As New Button With {.Text = "새 쪽지", .Width = 70, .Dock = DockStyle.Left}
     Friend WithEvents ReplyButton As New Button With {.Text = "답장", .Width = 70, .Dock = DockStyle.Left}
     Friend WithEvents DeleteButton As New Button With {.Text = "삭제", .Width = 70, .Dock = DockStyle.Left}
+    Friend WithEvents FileButton As New Button With {.Text = "파일 받기", .Width = 80, .Dock = DockStyle.Left}
 
     Public Sub New()
         Dim Header As New Panel With {.Dock = DockStyle.Top, .Height = 44}
@@ -28,7 +29,7 @@ Public Class Form_MemoBox
         Me.Text = "쪽지함"
         Me.Size = New Size(520, 520)
         Dim Buttons As New Panel With {.Dock = DockStyle.Top, .Height = 26}
-        Buttons.Controls.AddRange({DeleteButton, ReplyButton, NewButton})
+        Buttons.Controls.AddRange({FileButton, DeleteButton, ReplyButton, NewButton})
         Me.Controls.AddRange({RichTextBox, Header, UserListView, ListView, Buttons, UserComboBox, ComboBox, LabelInfo, TempRichTextBox})
         ComboBox.Items.AddRange({"전체 쪽지", "받은 쪽지", "보낸 쪽지"})
         ListView.Columns.AddRange({New ColumnHeader With {.Text = "상태"}, New ColumnHeader With {.Text = "보낸 사람", .Width = 100}, New ColumnHeader With {.Text = "내용", .Width = 200}, New ColumnHeader With {.Text = "시간", .Width = 120}, New ColumnHeader With {.Text = "파일"}})
@@ -66,6 +67,15 @@ Public Class Form_MemoBox
             Form_Main.Socket.SendData("AZ" & Memo.GuID)
             Form_Main.Socket.SendData("AA" & MyInfo.LoginID)
         End If
+    End Sub
+
+    ' The picked memo's attachments are fetched into the receive folder, 8 KB at a time (BK).
+    Private Sub FileButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileButton.Click
+        If ListView.SelectedItems.Count = 0 Then Exit Sub
+        Dim Memo As MemoInfoType = CType(ListView.SelectedItems(0).Tag, MemoInfoType)
+        For Each Name As String In Split(Memo.FileName, Chr(3))
+            If Name <> "" Then Form_Main.Socket.SendData("BK" & Memo.GuID & Chr(2) & Name & Chr(2) & "0")
+        Next
     End Sub
 
     Private Sub NewButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles NewButton.Click

@@ -53,6 +53,7 @@ Module Server
     Private ReadOnly PrivateGroups As New List(Of PrivateGroup)
     Private ReadOnly Dialogs As New List(Of Dialog)
     Private ReadOnly Memos As New List(Of Memo)
+    Private ReadOnly MemoFiles As New Dictionary(Of String, List(Of Byte))
     Private ReadOnly Sessions As New Dictionary(Of String, Session)
     Private ReadOnly Lock As New Object
     Private NextGroupID As Integer = 100000
@@ -178,6 +179,25 @@ Module Server
                     Send(Client, Command & "1" & MemoRecord(Listed, If(Command = "BA", Listed.Sender, Listed.Recipient)))
                 Next
                 Send(Client, Command & If(Box.Count > 0, "4", "2"))
+            Case "BI"
+                ' A chunk of a memo's attachment: id, name, size, offset␃base64.
+                If F.Length < 4 Then Return
+                Dim Key As String = F(0) & "|" & F(1)
+                If Not MemoFiles.ContainsKey(Key) Then MemoFiles(Key) = New List(Of Byte)
+                Dim Chunk() As String = F(3).Split(ChrW(3))
+                If CLng(Val(Chunk(0))) = MemoFiles(Key).Count Then MemoFiles(Key).AddRange(Convert.FromBase64String(Chunk(1)))
+                Send(Client, "BI1" & F(0) & STX & F(1) & STX & MemoFiles(Key).Count)
+            Case "BK"
+                ' A chunk of an attachment asked for: id, name, offset.
+                Dim Key As String = F(0) & "|" & If(F.Length > 1, F(1), "")
+                If F.Length < 3 OrElse Not MemoFiles.ContainsKey(Key) Then
+                    Send(Client, "BK0" & Data)
+                    Return
+                End If
+                Dim Whole() As Byte = MemoFiles(Key).ToArray()
+                Dim Offset As Integer = CInt(Val(F(2)))
+                Dim Size As Integer = Math.Max(0, Math.Min(8192, Whole.Length - Offset))
+                Send(Client, "BK1" & F(0) & STX & F(1) & STX & Whole.Length & STX & Offset & ETX & Convert.ToBase64String(Whole, Offset, Size))
             Case "AX", "BC"
                 For Each Guid As String In Data.Split(ChrW(3))
                     For Each Hidden As Memo In Memos.FindAll(Function(M) M.Guid = Guid)
