@@ -223,4 +223,21 @@ Public Class ChatTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub PastConversationsFromTheChatWindowListTheSavedOnes()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Using Bob As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+                       UI.WaitFor(Function() GetUserInfo("bob").LoginState = 1)
+                       SaveChat(Window, Bob, "bob", "saved before")
+                       Dim Dialog As Form_Dialog = OpenChat(Window, "bob")
+                       Dialog.MainMenu_지난대화보기.PerformClick()
+                       Dim Box As Form_MemoBox = My.MyProject.Forms.Form_MemoBox
+                       Assert.True(Box.UserListView.Visible)
+                       Assert.True(UI.WaitFor(Function() Box.UserListView.Items.Count = 1))
+                   End Using
+               End Sub)
+    End Sub
+
 End Class

@@ -32,6 +32,7 @@ Public Class Form_MemoBox
         Buttons.Controls.AddRange({FileButton, DeleteButton, ReplyButton, NewButton})
         Me.Controls.AddRange({RichTextBox, Header, UserListView, ListView, Buttons, UserComboBox, ComboBox, LabelInfo, TempRichTextBox})
         ComboBox.Items.AddRange({"전체 쪽지", "받은 쪽지", "보낸 쪽지"})
+        UserComboBox.Items.Add("전체 대화")
         ListView.Columns.AddRange({New ColumnHeader With {.Text = "상태"}, New ColumnHeader With {.Text = "보낸 사람", .Width = 100}, New ColumnHeader With {.Text = "내용", .Width = 200}, New ColumnHeader With {.Text = "시간", .Width = 120}, New ColumnHeader With {.Text = "파일"}})
         UserListView.Columns.AddRange({New ColumnHeader With {.Text = "대화상대", .Width = 120}, New ColumnHeader With {.Text = "제목", .Width = 180}, New ColumnHeader With {.Text = "날짜", .Width = 120}, New ColumnHeader With {.Text = "크기"}})
     End Sub
