@@ -1,0 +1,54 @@
+Imports Xunit
+
+' The main window's other jobs: settings and the daily notice.
+Public Class SettingsTests
+    Inherits Messenger
+
+    <Fact>
+    Public Sub ViewSettingRelabelsTheTreeAndSurvivesARestart()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Try
+                       MainWindowTests.WhenShown(Of Form_Setting)(Sub(Settings)
+                                                                      Settings.UserViewTypeCombo.SelectedIndex = 2
+                                                                      Settings.Ok_Button1.PerformClick()
+                                                                  End Sub)
+                       Window.Menu_환경설정.PerformClick()
+                       Assert.Equal("이준호 ", CompanyTreeNodeList("Ubob").Text)
+                       EnvironmentInfo.UserViewType = 0
+                       ReadEnvironmentInfo()
+                       Assert.Equal(2, EnvironmentInfo.UserViewType)
+                   Finally
+                       WriteRegKey(Key, "UserViewType", 0)
+                       EnvironmentInfo.UserViewType = 0
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DailyNoticeShowsOnceADay()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = Main()
+                   EnvironmentInfo.Today = ""
+                   Dim Shown As Integer
+                   MainWindowTests.WhenShown(Of Form_gonji3)(Sub(Notice)
+                                                                 Shown += 1
+                                                                 Notice.Ux_Check.UxCheck = True
+                                                                 Notice.Close()
+                                                             End Sub)
+                   Window.LoginID.Text = "alice"
+                   Window.LoginPassword.Text = "alice1"
+                   ChatTests.Raise(Window.LoginPassword, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                   Assert.Equal(1, Shown)
+                   Assert.Equal(Format(Now, "yyyyMMdd"), ReadRegKey(Key, "Today", ""))
+                   Assert.True(UI.WaitFor(Function() Window.Panel_Main.Visible))
+
+                   Window.Menu_로그아웃.PerformClick()
+                   Window.LoginPassword.Text = "alice1"
+                   ChatTests.Raise(Window.LoginPassword, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                   Assert.True(UI.WaitFor(Function() Window.Panel_Main.Visible))
+                   Assert.Null(UI.OpenForm(Of Form_gonji3)())
+               End Sub)
+    End Sub
+
+End Class
