@@ -51,4 +51,40 @@ Public Class SettingsTests
                End Sub)
     End Sub
 
+    ' The favourites of the main window's favourites tree, by name.
+    Private Shared Function Favourites(ByVal Window As Form_Main) As String()
+        Return Window.FavoriteTree.Nodes("G00001").Nodes.Cast(Of TreeNode)().Select(Function(Node) Node.Text).ToArray()
+    End Function
+
+    Private Shared Sub AnswerYes()
+        MainWindowTests.WhenShown(Of Form_QuetionBox)(Sub(Box)
+                                                            Box.Result = True
+                                                            Box.Close()
+                                                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FavouriteAddedShowsInBothViewsAndIsKept()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Window.Menu_즐겨찾기.PerformClick()
+                   Dim Favor As Form_Favor = My.MyProject.Forms.Form_Favor
+                   MainWindowTests.WhenShown(Of Form_FavorAdd)(Sub(Add)
+                                                                   Add.LinkText.Text = "사내 게시판"
+                                                                   Add.LinkURLText.Text = "http://127.0.0.1/board"
+                                                                   AnswerYes()
+                                                                   Add.Ok_Button1.PerformClick()
+                                                               End Sub)
+                   Favor.Ok_Button1.PerformClick()
+                   Assert.Contains("사내 게시판", Favor.FavoriteTree.Nodes("G00001").Nodes.Cast(Of TreeNode)().Select(Function(Node) Node.Text))
+                   Assert.True(UI.WaitFor(Function() Favourites(Window).Contains("사내 게시판")))
+
+                   ' Kept across a new sign-in.
+                   Favor.Close()
+                   Window.Menu_로그아웃.PerformClick()
+                   SignIn("alice", "alice1")
+                   Assert.True(UI.WaitFor(Function() Favourites(Window).SequenceEqual({"사내 게시판"})))
+               End Sub)
+    End Sub
+
 End Class
