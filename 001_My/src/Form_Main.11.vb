@@ -16,6 +16,14 @@ Partial Public Class Form_Main
         End If
 
         Dim Items() As String = Split(Data, Chr(2))
+
+        ' A newer messenger on the server: the updater beside this one fetches and starts it.
+        Dim Latest As Version = Nothing
+        If UpdateFlag AndAlso Items.Length > 9 AndAlso Version.TryParse(Items(8), Latest) AndAlso Latest > New Version(MessengerVersion) Then
+            Process.Start(IO.Path.Combine(Application.StartupPath, "Tax talk Messenger Updater.exe"), "Update:" & Items(9))
+            End
+        End If
+
         With MyInfo
             .LoginName = Items(1)
             .Position = Items(2)

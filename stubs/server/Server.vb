@@ -57,6 +57,7 @@ Module Server
     Private ReadOnly Sessions As New Dictionary(Of String, Session)
     Private ReadOnly Lock As New Object
     Private NextGroupID As Integer = 100000
+    Private Latest() As String = {"", "", ""}
 
     Sub Main(ByVal Args As String())
         ReadDirectory(If(Args.Length > 1, Args(1), IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "directory.txt")))
@@ -80,6 +81,7 @@ Module Server
                 Case "L" : Links.Add(F)
                 Case "N" : Notices.Add(F)
                 Case "A" : Ads.Add(F)
+                Case "V" : Latest = F
             End Select
         Next
     End Sub
@@ -350,7 +352,8 @@ Module Server
         Client.IP = F(2)
         Client.Port = F(3)
         Sessions(ID) = Client
-        Send(Client, "AB1" & ID & STX & UserFields(Person) & STX & "1")
+        ' After the state: the newest messenger's version and where to fetch it.
+        Send(Client, "AB1" & ID & STX & UserFields(Person) & STX & "1" & STX & Latest(1) & STX & Latest(2))
         SendTree(Client)
         For Each Ad As String() In Ads
             Send(Client, "EC1" & String.Join(STX, Ad.Skip(1)))
