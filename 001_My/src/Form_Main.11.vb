@@ -66,13 +66,7 @@ Partial Public Class Form_Main
 
         MyInfo.LoginFlag = False
         MyInfo.LoginState = 0
-        CompanyTree.Nodes.Clear()
-        PrivateTree.Nodes.Clear()
-        FavoriteTree.Nodes.Clear()
-        CompanyTreeNodeList.Clear()
-        PrivateTreeNodeList.Clear()
-        FavoriteTreeNodeList.Clear()
-        HiddenUserNodes.Clear()
+        ClearTrees()
         DialogList.Clear()
         List_A.Clear()
         Menu_친구추가.DropDownItems.Clear()
@@ -184,13 +178,7 @@ Partial Public Class Form_Main
     Private Sub ResultRefreshUserList(ByVal ResultCode As String, ByVal Data As String)
         Select Case ResultCode
             Case "0"
-                CompanyTree.Nodes.Clear()
-                PrivateTree.Nodes.Clear()
-                FavoriteTree.Nodes.Clear()
-                CompanyTreeNodeList.Clear()
-                PrivateTreeNodeList.Clear()
-                FavoriteTreeNodeList.Clear()
-                HiddenUserNodes.Clear()
+                ClearTrees()
                 For Each Group As String In {"G00000", "G00001"}
                     Dim GroupInfo As New UserInfoType With {.LoginID = Group, .LoginName = If(Group = "G00000", "바로가기", "즐겨찾기")}
                     AddGroupNode(FavoriteTree.Nodes, GroupInfo)
@@ -253,6 +241,17 @@ Partial Public Class Form_Main
                 FavoriteTree.ExpandAll()
                 BuildFriendAddMenus()
         End Select
+    End Sub
+
+    ' The three trees and their node lists, emptied.
+    Private Sub ClearTrees()
+        CompanyTree.Nodes.Clear()
+        PrivateTree.Nodes.Clear()
+        FavoriteTree.Nodes.Clear()
+        CompanyTreeNodeList.Clear()
+        PrivateTreeNodeList.Clear()
+        FavoriteTreeNodeList.Clear()
+        HiddenUserNodes.Clear()
     End Sub
 
     Private Function AddGroupNode(ByVal Nodes As TreeNodeCollection, ByVal Info As UserInfoType) As TreeNode
@@ -396,24 +395,8 @@ Partial Public Class Form_Main
 
     ' A memo to what the tree has selected: its users, or every member of a group, signed in or not.
     Private Sub ProcessMemoSend(ByVal FromMenu As Boolean)
-        Dim Tree As ExtensionTreeview = If(CompanyTree.Visible, CompanyTree, PrivateTree)
-        If Tree.SelectedNode Is Nothing Then Exit Sub
-        Dim Users As New List(Of String)
-        For Each Node As TreeNode In Tree.SelectedNodes
-            CollectMemoUsers(Node, Users)
-        Next
+        Dim Users As List(Of String) = SelectedUsers(False)
         If Users.Count > 0 Then ShowMemoSend(String.Join(Chr(3), Users) & Chr(3))
-    End Sub
-
-    Private Sub CollectMemoUsers(ByVal Node As TreeNode, ByVal Users As List(Of String))
-        Dim ID As String = CType(Node.Tag, UserInfoType).LoginID
-        If Mid(ID, 1, 1) = "G" Then
-            For Each Member As TreeNode In Node.Nodes
-                CollectMemoUsers(Member, Users)
-            Next
-        ElseIf Mid(ID, 2) <> MyInfo.LoginID AndAlso Not Users.Contains(Mid(ID, 2)) Then
-            Users.Add(Mid(ID, 2))
-        End If
     End Sub
 
     ' The memo box's list again: the sent box first, as its first reply empties the list.
@@ -493,11 +476,7 @@ Partial Public Class Form_Main
     ' online members of a group or of several users; SendFile then offers a file in it.
     Private Sub ShowDialogWindow(ByVal FromMenu As Boolean, ByVal SendFile As Boolean)
         Dim Tree As ExtensionTreeview = If(CompanyTree.Visible, CompanyTree, PrivateTree)
-        If Tree.SelectedNode Is Nothing Then Exit Sub
-        Dim Users As New List(Of String)
-        For Each Node As TreeNode In Tree.SelectedNodes
-            CollectOnlineUsers(Node, Users)
-        Next
+        Dim Users As List(Of String) = SelectedUsers(True)
         If Users.Count = 0 Then Exit Sub
 
         Dim Opened As Form_Dialog
@@ -511,13 +490,26 @@ Partial Public Class Form_Main
         If SendFile AndAlso Opened IsNot Nothing Then Opened.MainMenu_파일보내기.PerformClick()
     End Sub
 
-    Private Sub CollectOnlineUsers(ByVal Node As TreeNode, ByVal Users As List(Of String))
+    ' The users the shown tree has selected, a group standing for its members at every depth,
+    ' without me; OnlineOnly leaves out those signed out.
+    Private Function SelectedUsers(ByVal OnlineOnly As Boolean) As List(Of String)
+        Dim Tree As ExtensionTreeview = If(CompanyTree.Visible, CompanyTree, PrivateTree)
+        Dim Users As New List(Of String)
+        If Tree.SelectedNode IsNot Nothing Then
+            For Each Node As TreeNode In Tree.SelectedNodes
+                CollectUsers(Node, Users, OnlineOnly)
+            Next
+        End If
+        Return Users
+    End Function
+
+    Private Sub CollectUsers(ByVal Node As TreeNode, ByVal Users As List(Of String), ByVal OnlineOnly As Boolean)
         Dim Info As UserInfoType = CType(Node.Tag, UserInfoType)
         If Mid(Info.LoginID, 1, 1) = "G" Then
             For Each Member As TreeNode In Node.Nodes
-                CollectOnlineUsers(Member, Users)
+                CollectUsers(Member, Users, OnlineOnly)
             Next
-        ElseIf Info.LoginState <> 0 AndAlso Mid(Info.LoginID, 2) <> MyInfo.LoginID AndAlso Not Users.Contains(Mid(Info.LoginID, 2)) Then
+        ElseIf (Info.LoginState <> 0 OrElse Not OnlineOnly) AndAlso Mid(Info.LoginID, 2) <> MyInfo.LoginID AndAlso Not Users.Contains(Mid(Info.LoginID, 2)) Then
             Users.Add(Mid(Info.LoginID, 2))
         End If
     End Sub
