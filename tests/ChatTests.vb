@@ -14,14 +14,8 @@ Public Class ChatTests
 
     ' The chat window opened from the org chart's menu with the given users selected.
     Private Function OpenChat(ByVal Window As Form_Main, ByVal ParamArray IDs As String()) As Form_Dialog
-        Raise(Window.Picture_Company, "OnClick", EventArgs.Empty)
+        PickUsers(Window, IDs)
         Assert.True(Window.CompanyTree.Visible)
-        Window.CompanyTree.SelectedNode = CompanyTreeNodeList("U" & IDs(0))
-        Dim Selected As List(Of TreeNode) = GetType(ExtensionTreeview).GetField("mSelectedNodes", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Window.CompanyTree)
-        For Each ID As String In IDs.Skip(1)
-            Selected.Add(CompanyTreeNodeList("U" & ID))
-        Next
-        Pick(Window.CompanyTree, Window.CompanyTree.SelectedNode)
         Window.PopupMenu_대화하기.PerformClick()
         Assert.True(UI.WaitFor(Function() UserDialogList.Count = 1))
         Return UserDialogList.Values.First()

@@ -86,9 +86,7 @@ Public Class FriendGroupTests
                    Assert.Equal("내 자신은 친구로 추가할 수 없습니다.\n", MessageShown())
 
                    ' Two at once: one question, both added.
-                   Dim Selected As List(Of TreeNode) = GetType(ExtensionTreeview).GetField("mSelectedNodes", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Window.CompanyTree)
-                   Window.CompanyTree.SelectedNode = CompanyTreeNodeList("Ucarol")
-                   Selected.Add(CompanyTreeNodeList("Udave"))
+                   PickUsers(Window, "carol", "dave")
                    AnswerYes()
                    Window.Menu_친구추가.DropDownItems(1).PerformClick()
                    Assert.True(UI.WaitFor(Function() Group("새 그룹 #2").Nodes.Count = 2))

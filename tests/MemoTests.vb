@@ -13,13 +13,7 @@ Public Class MemoTests
     End Sub
 
     Private Shared Sub WriteMemo(ByVal Window As Form_Main, ByVal Text As String, ByVal Files As String(), ByVal ParamArray IDs As String())
-        ChatTests.Raise(Window.Picture_Company, "OnClick", EventArgs.Empty)
-        Window.CompanyTree.SelectedNode = CompanyTreeNodeList("U" & IDs(0))
-        Dim Selected As List(Of TreeNode) = GetType(ExtensionTreeview).GetField("mSelectedNodes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Window.CompanyTree)
-        For Each ID As String In IDs.Skip(1)
-            Selected.Add(CompanyTreeNodeList("U" & ID))
-        Next
-        Pick(Window.CompanyTree, Window.CompanyTree.SelectedNode)
+        PickUsers(Window, IDs)
         Window.PopupMenu_쪽지보내기.PerformClick()
         Dim Memo As Form_MemoSend = UI.OpenForm(Of Form_MemoSend)()
         Memo.MemoText.Text = Text

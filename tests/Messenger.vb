@@ -57,6 +57,17 @@ Public MustInherit Class Messenger
         ChatTests.Raise(Tree, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
     End Sub
 
+    ' Users of the org chart picked together, as Ctrl-clicks pick them: the first is the selected node.
+    Protected Shared Sub PickUsers(ByVal Window As Form_Main, ByVal ParamArray IDs As String())
+        ChatTests.Raise(Window.Picture_Company, "OnClick", EventArgs.Empty)
+        Window.CompanyTree.SelectedNode = CompanyTreeNodeList("U" & IDs(0))
+        Dim Selected As List(Of TreeNode) = GetType(ExtensionTreeview).GetField("mSelectedNodes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Window.CompanyTree)
+        For Each ID As String In IDs.Skip(1)
+            Selected.Add(CompanyTreeNodeList("U" & ID))
+        Next
+        Pick(Window.CompanyTree, Window.CompanyTree.SelectedNode)
+    End Sub
+
     ' The text of the newest message box.
     Protected Function MessageShown() As String
         UI.WaitFor(Function() UI.OpenForm(Of Form_MessageBox)() IsNot Nothing)
