@@ -13,7 +13,7 @@ Public Class ChatTests
     End Sub
 
     ' The chat window opened from the org chart's menu with the given users selected.
-    Private Function OpenChat(ByVal Window As Form_Main, ByVal ParamArray IDs As String()) As Form_Dialog
+    Friend Shared Function OpenChat(ByVal Window As Form_Main, ByVal ParamArray IDs As String()) As Form_Dialog
         PickUsers(Window, IDs)
         Assert.True(Window.CompanyTree.Visible)
         Window.PopupMenu_대화하기.PerformClick()

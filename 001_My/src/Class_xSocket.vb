@@ -3,8 +3,8 @@ Imports System.Net.Sockets
 Imports System.Text
 
 ' The call window's socket, modelled on Class_Socket but binary: each frame is a 2-byte
-' instruction, a 4-byte length and that many bytes. A text frame (the relay's greeting) is
-' UTF-8 ending in &H7F. Events come on a socket thread.
+' instruction, a 4-byte length and that many bytes. Text (the relay's greeting) goes as
+' instruction 0 in UTF-8. Events come on a socket thread.
 Public Class Class_xSocket
 
     Public RemoteHost As String
@@ -102,7 +102,7 @@ Public Class Class_xSocket
     End Sub
 
     Public Sub SendData(ByVal Data As String)
-        Send(Encoding.UTF8.GetBytes(Data + Chr(&H7F)))
+        SendData(0, Encoding.UTF8.GetBytes(Data))
     End Sub
 
     Private Sub Send(ByVal Frame As Byte())

@@ -93,7 +93,7 @@ Partial Public Class Form_Setting
     End Sub
 
     '콤보박스 해상도 본떠 가기
-    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As System.EventArgs)
+    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
 
         ' Emptied first so resolutions left from the previously chosen camera do not remain in the
         ' list.

@@ -1,5 +1,6 @@
 ' Stand-in for the remote-control viewer, a remote-desktop program that is not rebuilt here. It
-' shows which session it was asked to join; it draws no remote screen.
+' shows which session it was asked to join; it draws no remote screen. Closing it ends the
+' session (RB4 to the partner).
 Public Class Form_Control
     Inherits Form
 
@@ -15,6 +16,13 @@ Public Class Form_Control
     Public Sub Connect(ByVal Data As String)
         Dim Fields() As String = Split(Data, ChrW(2))
         Label_State.Text = If(Fields.Length > 2, Fields(1) & " ↔ " & Fields(2), Data)
+    End Sub
+
+    Private Sub Form_Control_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If IsRemoteControl Then
+            IsRemoteControl = False
+            Form_Main.Socket.SendData("RB4" & Chr(2) & MyInfo.LoginID & Chr(2) & IsExtendDestinationID & Chr(2) & IsExtendGuID & Chr(2))
+        End If
     End Sub
 
 End Class

@@ -63,6 +63,8 @@ Module Server
         ReadDirectory(If(Args.Length > 1, Args(1), IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "directory.txt")))
         Dim Listener As New TcpListener(IPAddress.Any, CInt(Args(0)))
         Listener.Start()
+        Dim VideoRelay As New Thread(Sub() ServeRelay(CInt(Args(0)) + 1)) With {.IsBackground = True}
+        VideoRelay.Start()
         Console.WriteLine("listening on " & Args(0))
         Do
             Dim Client As New Session With {.Socket = Listener.AcceptSocket()}
@@ -325,6 +327,69 @@ Module Server
         For Each Target As String In Targets.Split(ChrW(3)).Distinct()
             If Target <> "" AndAlso Target.ToLower() <> Client.User.ID Then SendTo(Target.ToLower(), Command & "1" & Data)
         Next
+    End Sub
+
+    ' The call relay on the next port. Each side's first message is instruction 0 with "AA" + own
+    ' ID + Chr(2) + partner ID; once both sides are in, each gets the other's greeting and the bytes
+    ' are copied both ways until one side closes.
+    Private ReadOnly RelayWaiting As New Dictionary(Of String, KeyValuePair(Of Socket, Byte()))
+
+    Private Sub ServeRelay(ByVal RelayPort As Integer)
+        Dim Listener As New TcpListener(IPAddress.Any, RelayPort)
+        Listener.Start()
+        Do
+            Dim Connection As Socket = Listener.AcceptSocket()
+            Dim Worker As New Thread(Sub() PairRelay(Connection)) With {.IsBackground = True}
+            Worker.Start()
+        Loop
+    End Sub
+
+    Private Sub PairRelay(ByVal Connection As Socket)
+        Try
+            Dim Header() As Byte = ReceiveExactly(Connection, 6)
+            Dim Hello() As Byte = Header.Concat(ReceiveExactly(Connection, BitConverter.ToInt32(Header, 2))).ToArray()
+            Dim Names() As String = Encoding.UTF8.GetString(Hello, 6, Hello.Length - 6).Substring(2).Split(ChrW(2))
+            Dim Partner As KeyValuePair(Of Socket, Byte())
+            SyncLock RelayWaiting
+                If Not RelayWaiting.TryGetValue(Names(1) & STX & Names(0), Partner) Then
+                    RelayWaiting(Names(0) & STX & Names(1)) = New KeyValuePair(Of Socket, Byte())(Connection, Hello)
+                    Return
+                End If
+                RelayWaiting.Remove(Names(1) & STX & Names(0))
+            End SyncLock
+            Partner.Key.Send(Hello)
+            Connection.Send(Partner.Value)
+            Dim Back As New Thread(Sub() CopyRelay(Partner.Key, Connection)) With {.IsBackground = True}
+            Back.Start()
+            CopyRelay(Connection, Partner.Key)
+        Catch
+            Connection.Close()
+        End Try
+    End Sub
+
+    Private Function ReceiveExactly(ByVal Connection As Socket, ByVal Count As Integer) As Byte()
+        Dim Buffer(Count - 1) As Byte
+        Dim Offset As Integer = 0
+        Do While Offset < Count
+            Dim Size As Integer = Connection.Receive(Buffer, Offset, Count - Offset, SocketFlags.None)
+            If Size = 0 Then Throw New SocketException()
+            Offset += Size
+        Loop
+        Return Buffer
+    End Function
+
+    Private Sub CopyRelay(ByVal Source As Socket, ByVal Target As Socket)
+        Dim Buffer(65535) As Byte
+        Try
+            Do
+                Dim Size As Integer = Source.Receive(Buffer)
+                If Size = 0 Then Exit Do
+                Target.Send(Buffer, Size, SocketFlags.None)
+            Loop
+        Catch
+        End Try
+        Source.Close()
+        Target.Close()
     End Sub
 
     Private Sub Login(ByVal Client As Session, ByVal F() As String)
