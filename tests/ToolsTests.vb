@@ -1,0 +1,49 @@
+Imports System.IO
+Imports Xunit
+
+' The quick bar's tools: the screen capture window and the tools that are not installed here.
+Public Class ToolsTests
+    Inherits Messenger
+
+    ' The first open window of a type the program does not name (the system's dialogs), once shown.
+    Private Shared Sub WhenDialogShown(ByVal TypeName As String, ByVal Action As Action(Of Form))
+        Dim Poll As New Timer With {.Interval = 100}
+        AddHandler Poll.Tick, Sub()
+                                  Dim Shown As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(Open) Open.GetType().Name = TypeName AndAlso Open.Visible)
+                                  If Shown Is Nothing Then Return
+                                  Poll.Stop()
+                                  Action(Shown)
+                              End Sub
+        Poll.Start()
+    End Sub
+
+    Private Shared Function Descendants(ByVal Parent As Control) As IEnumerable(Of Control)
+        Return Parent.Controls.Cast(Of Control)().SelectMany(Function(Child) {Child}.Concat(Descendants(Child)))
+    End Function
+
+    <Fact>
+    Public Sub ScreenCaptureIsSavedAsTheChosenType()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   ChatTests.Raise(Window.Picture_Q09, "OnClick", EventArgs.Empty)
+                   Dim Capture As Form_cap = UI.OpenForm(Of Form_cap)()
+                   Assert.NotNull(Capture)
+
+                   ' Saved through the save dialog as a bitmap: the second type in its list.
+                   Dim Saved As String = Path.Combine(Path.GetTempPath(), "capture-" & Guid.NewGuid().ToString("N") & ".bmp")
+                   WhenDialogShown("DialogForm", Sub(Dialog)
+                                                     Dim Boxes As List(Of ComboBox) = Descendants(Dialog).OfType(Of ComboBox)().ToList()
+                                                     Boxes.First(Function(Box) Box.DropDownStyle = ComboBoxStyle.DropDownList).SelectedIndex = 1
+                                                     Boxes.First(Function(Box) Box.DropDownStyle = ComboBoxStyle.DropDown).Text = Saved
+                                                     Descendants(Dialog).OfType(Of Button)().First(Function(Button) Button.Text.Contains("Save")).PerformClick()
+                                                 End Sub)
+                   Capture.btnSaveAs.PerformClick()
+                   Assert.True(File.Exists(Saved))
+                   Using Picture As Image = Image.FromFile(Saved)
+                       Assert.Equal(Imaging.ImageFormat.Bmp, Picture.RawFormat)
+                       Assert.Equal(Capture.pic.Width, Picture.Width)
+                   End Using
+               End Sub)
+    End Sub
+
+End Class
