@@ -26,6 +26,49 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub OtherTabsKeepTheirChoicesAcrossARestartAndTakeEffect()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Dim Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "received-" & Guid.NewGuid().ToString("N")) & IO.Path.DirectorySeparatorChar
+                   Dim OldFolder As String = EnvironmentInfo.FileReceivePath
+                   Dim Resolutions As New List(Of String)
+                   Try
+                       MainWindowTests.WhenShown(Of Form_Setting)(Sub(Settings)
+                                                                      Settings.WaitFlagCheck.UxCheck = True
+                                                                      Settings.WaitFlagMinute.SelectedItem = "8"
+                                                                      Settings.FileReceivePath.Text = Folder
+                                                                      Settings.AutoStartCheck.UxCheck = True
+                                                                      Settings.Ux_Radio1.UxCheck = False
+                                                                      Settings.ComboBox1.SelectedItem = "Stand-in Camera"
+                                                                      Resolutions.AddRange(Settings.ComboBox2.Items.Cast(Of String)())
+                                                                      Settings.ComboBox2.SelectedItem = "640 x 480"
+                                                                      Settings.Ok_Button1.PerformClick()
+                                                                  End Sub)
+                       Window.Menu_환경설정.PerformClick()
+                       Assert.Equal({"기본값", "320 x 240", "640 x 480"}, Resolutions)
+                       Assert.NotEqual("", ReadRegKey("Software\Microsoft\Windows\CurrentVersion\Run", "Tax Talk Messenger", ""))
+
+                       EnvironmentInfo = Nothing
+                       ReadEnvironmentInfo()
+                       Assert.Equal(8, EnvironmentInfo.WaitFlagMinute)
+                       Assert.Equal("640 x 480", EnvironmentInfo.Resolution)
+                       Assert.True(EnvironmentInfo.AutoStart)
+                       Assert.True(GetDragAuth())
+                       Assert.True(IO.Directory.Exists(Folder))
+                       Dim Tick = Sub(Clock As Timer) GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Clock, {EventArgs.Empty})
+                       Tick(Window.StateTimer)
+                       Tick(Window.StateTimer)
+                       Assert.Equal(8, CInt(Window.WaitTimer.Tag))
+                   Finally
+                       For Each Setting As String() In {({"FileReceivePath", OldFolder}), ({"VideoCaptureDevice", "장치 없음"}), ({"Resolution", "기본값"}), ({"WaitFlag", "False"}), ({"AutoStart", "False"}), ({"DragAuth", "False"})}
+                           WriteRegKey(Key, Setting(0), Setting(1))
+                       Next
+                       ReadEnvironmentInfo()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DailyNoticeShowsOnceADay()
         UI.Run(Sub()
                    Dim Window As Form_Main = Main()
