@@ -46,4 +46,28 @@ Public Class ToolsTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ToolsNotInstalledHereSayWhatIsMissingAndProgramInfoShowsTheVersion()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Dim Said As New List(Of String)
+                   For Each Tool As PictureBox In {Window.Picture_Q03, Window.Picture_Q04}
+                       WhenDialogShown("MessageBoxForm", Sub(Box)
+                                                             Said.Add(Box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Box))
+                                                             Box.Close()
+                                                         End Sub)
+                       ChatTests.Raise(Tool, "OnClick", EventArgs.Empty)
+                   Next
+                   Assert.Equal({"메모 프로그램을 설치하지 않았거나 찾을 수 없습니다.", "옵션을 추가 하세요.옵션문의 000-000-0000"}, Said)
+
+                   Dim Version As String = Nothing
+                   MainWindowTests.WhenShown(Of Form_ProgramInfo)(Sub(Info)
+                                                                      Version = Info.Label3.Text
+                                                                      Info.Close()
+                                                                  End Sub)
+                   Window.Menu_메신저정보.PerformClick()
+                   Assert.Equal(MessengerVersion, Version)
+               End Sub)
+    End Sub
+
 End Class
