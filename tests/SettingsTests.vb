@@ -69,6 +69,29 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub ServerAddressChangedWhileSignedOutIsUsedAndKept()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = Main()
+                   MessengerServerIP = ""
+                   Try
+                       MainWindowTests.WhenShown(Of Form_Setting)(Sub(Settings)
+                                                                      Assert.True(Settings.MessengerServerIPText.Enabled)
+                                                                      Settings.MessengerServerIPText.Text = "localhost"
+                                                                      Settings.Ok_Button1.PerformClick()
+                                                                  End Sub)
+                       Window.Menu_환경설정.PerformClick()
+                       Assert.Equal("localhost", ReadRegKey(Key, "MessengerServerIP", ""))
+                       Window.LoginID.Text = "alice"
+                       Window.LoginPassword.Text = "alice1"
+                       Window.Button_Login.PerformClick()
+                       Assert.True(UI.WaitFor(Function() Window.Panel_Main.Visible))
+                   Finally
+                       WriteRegKey(Key, "MessengerServerIP", "127.0.0.1")
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DailyNoticeShowsOnceADay()
         UI.Run(Sub()
                    Dim Window As Form_Main = Main()
@@ -127,6 +150,13 @@ Public Class SettingsTests
                    Window.Menu_로그아웃.PerformClick()
                    SignIn("alice", "alice1")
                    Assert.True(UI.WaitFor(Function() Favourites(Window).SequenceEqual({"사내 게시판"})))
+
+                   ' Found by a part of its name.
+                   Window.Menu_즐겨찾기.PerformClick()
+                   Favor = My.MyProject.Forms.Form_Favor
+                   Favor.SearchTextBox.Text = "게시판"
+                   ChatTests.Raise(Favor.SearchButton, "OnClick", EventArgs.Empty)
+                   Assert.Equal("사내 게시판", Favor.FavoriteTree.SelectedNode.Text)
                End Sub)
     End Sub
 
