@@ -118,6 +118,23 @@ Public Class SettingsTests
     End Sub
 
     ' The favourites of the main window's favourites tree, by name.
+    <Fact>
+    Public Sub ThirtyTwoFavouritesAreTheMost()
+        UI.Run(Sub()
+                   Using Earlier As New ProtocolClient(Port)
+                       Earlier.SignIn("alice", "alice1")
+                       Earlier.Send("CA" & String.Concat(Enumerable.Range(1, 32).Select(Function(N) "링크" & N & ChrW(3) & "http://127.0.0.1/" & N & ChrW(3))))
+                       Assert.NotNull(Earlier.WaitFrame("MSCA1"))
+                   End Using
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Assert.True(UI.WaitFor(Function() Favourites(Window).Length = 32))
+                   Window.Menu_즐겨찾기.PerformClick()
+                   My.MyProject.Forms.Form_Favor.Ok_Button1.PerformClick()
+                   Assert.Contains("최대 32개", MessageShown())
+                   Assert.Null(UI.OpenForm(Of Form_FavorAdd)())
+               End Sub)
+    End Sub
+
     Private Shared Function Favourites(ByVal Window As Form_Main) As String()
         Return Window.FavoriteTree.Nodes("G00001").Nodes.Cast(Of TreeNode)().Select(Function(Node) Node.Text).ToArray()
     End Function
