@@ -56,7 +56,6 @@ Public Class FileTransferTests
                    Listener.Start()
                    Using Bob As New ProtocolClient(Port)
                        Bob.SignIn("bob", "bob1", CType(Listener.LocalEndpoint, Net.IPEndPoint).Port)
-                       UI.WaitFor(Function() GetUserInfo("bob").LoginState = 1)
                        ChatTests.Raise(Window.Picture_Company, "OnClick", EventArgs.Empty)
                        Pick(Window.CompanyTree, CompanyTreeNodeList("Ubob"))
                        Window.PopupMenu_대화하기.PerformClick()

@@ -116,6 +116,8 @@ Public Class ProtocolClient
     Public Sub SignIn(ByVal ID As String, ByVal Password As String, Optional ByVal PeerPort As Integer = 1)
         Send("AB" & ID & ChrW(2) & MD5Encode(Password) & ChrW(2) & "127.0.0.1" & ChrW(2) & PeerPort)
         Assert.NotNull(WaitFrame("MSAG4"))
+        ' Seen online by the program's main window, when that is signed in as someone else.
+        If MyInfo.LoginFlag AndAlso ID <> MyInfo.LoginID Then UI.WaitFor(Function() GetUserInfo(ID).LoginState = 1)
     End Sub
 
     ' The Count-th frame received that starts with Prefix, waiting up to 10 seconds.
