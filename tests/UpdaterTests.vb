@@ -19,13 +19,10 @@ Public Class UpdaterTests
     End Function
 
     Private Shared Sub RunUpdater(ByVal Folder As String, ByVal Url As String)
-        ' A single-instance pipe left by an earlier updater would take this one's arguments.
-        For Each Pipe As String In Directory.GetFiles(Path.GetTempPath(), "CoreFxPipe_*")
-            File.Delete(Pipe)
-        Next
         Dim Start As New ProcessStartInfo("mono", """" & Path.Combine(Folder, "Tax talk Messenger Updater.exe") & """ ""Update:" & Url & """") With {.UseShellExecute = False}
         Start.EnvironmentVariables("MONO_IOMAP") = "all"
-        Start.EnvironmentVariables("STARTED_FILE") = Path.Combine(Folder, "started.txt")
+        ' Its single-instance pipe in the folder too, where no other updater finds it.
+        Start.EnvironmentVariables("TMPDIR") = Folder
         Using Updater As Process = Process.Start(Start)
             Assert.True(Updater.WaitForExit(60000))
         End Using
@@ -59,12 +56,12 @@ Public Class UpdaterTests
         Listener.BeginGetContext(Serve, Nothing)
         Try
             RunUpdater(Folder, "http://127.0.0.1:" & Port & "/messenger.exe")
+            Assert.Equal(NewBuild, File.ReadAllBytes(Path.Combine(Folder, Messenger)))
+            Assert.Equal("started ", File.ReadAllText(Path.Combine(Folder, "started.txt")))
         Finally
             Listener.Close()
+            Directory.Delete(Folder, True)
         End Try
-
-        Assert.Equal(NewBuild, File.ReadAllBytes(Path.Combine(Folder, Messenger)))
-        Assert.Equal("started ", File.ReadAllText(Path.Combine(Folder, "started.txt")))
     End Sub
 
     <Fact>
@@ -72,10 +69,13 @@ Public Class UpdaterTests
         Dim Folder As String = Install()
         Dim OldBuild() As Byte = File.ReadAllBytes(Path.Combine(Folder, Messenger))
 
-        RunUpdater(Folder, "http://127.0.0.1:1/messenger.exe")
-
-        Assert.Equal(OldBuild, File.ReadAllBytes(Path.Combine(Folder, Messenger)))
-        Assert.Equal("started NoUpdate", File.ReadAllText(Path.Combine(Folder, "started.txt")))
+        Try
+            RunUpdater(Folder, "http://127.0.0.1:1/messenger.exe")
+            Assert.Equal(OldBuild, File.ReadAllBytes(Path.Combine(Folder, Messenger)))
+            Assert.Equal("started NoUpdate", File.ReadAllText(Path.Combine(Folder, "started.txt")))
+        Finally
+            Directory.Delete(Folder, True)
+        End Try
     End Sub
 
 End Class

@@ -25,7 +25,7 @@ Public Class Form_Main
 
                 Threading.Thread.Sleep(1000)
 
-                Process.Start(Application.StartupPath & "\" & "Tax talk Messenger.exe")
+                Process.Start(IO.Path.Combine(Application.StartupPath, "Tax talk Messenger.exe"))
 
                 Application.Exit()
 
@@ -36,7 +36,7 @@ Public Class Form_Main
                 Threading.Thread.Sleep(1000)
 
                 If System.IO.File.Exists(Application.StartupPath & "\" & "Tax talk Messenger.exe") = True Then
-                    Process.Start(Application.StartupPath & "\" & "Tax talk Messenger.exe", "NoUpdate")
+                    Process.Start(IO.Path.Combine(Application.StartupPath, "Tax talk Messenger.exe"), "NoUpdate")
                 End If
 
                 Application.Exit()
@@ -50,7 +50,7 @@ Public Class Form_Main
             Threading.Thread.Sleep(1000)
 
             If System.IO.File.Exists(Application.StartupPath & "\" & "Tax talk Messenger.exe") = True Then
-                Process.Start(Application.StartupPath & "\" & "Tax talk Messenger.exe", "NoUpdate")
+                Process.Start(IO.Path.Combine(Application.StartupPath, "Tax talk Messenger.exe"), "NoUpdate")
             End If
 
             Application.Exit()
