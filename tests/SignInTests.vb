@@ -133,6 +133,9 @@ Public Class SignInTests
                    Assert.True(UI.WaitFor(Function() Window.Label_Relogin1.Visible))
                    Assert.True(Window.LoginPanel.Visible)
                    Assert.True(Window.ReLoginTimer.Enabled)
+                   ' Away longer than the first retry: the refused retry keeps reconnecting.
+                   UI.WaitFor(Function() False, 7)
+                   Assert.True(Window.ReLoginTimer.Enabled)
                    StartServer()
                    Assert.True(UI.WaitFor(Function() Window.Panel_Main.Visible, 20))
                    Assert.False(Window.ReLoginTimer.Enabled)

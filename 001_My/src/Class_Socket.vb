@@ -121,6 +121,7 @@ Public Class Class_Socket
 
     Private Sub ConnectComplete(ByVal ar As IAsyncResult)
         Try
+            UserSocket.EndConnect(ar)
             LocalEP = UserSocket.LocalEndPoint
 
             UserSocket.BeginReceive(InternalReceiveBuffer, 0, InternalReceiveBuffer.Length, SocketFlags.None, New AsyncCallback(AddressOf ReceiveComplete), Nothing)
