@@ -174,6 +174,30 @@ Public Class SettingsTests
                    Favor.SearchTextBox.Text = "게시판"
                    ChatTests.Raise(Favor.SearchButton, "OnClick", EventArgs.Empty)
                    Assert.Equal("사내 게시판", Favor.FavoriteTree.SelectedNode.Text)
+
+                   ' Edited in place of the old one, then deleted; each change kept across a sign-in.
+                   MainWindowTests.WhenShown(Of Form_FavorAdd)(Sub(Add)
+                                                                   Add.LinkText.Text = "게시판"
+                                                                   AnswerYes()
+                                                                   Add.Ok_Button1.PerformClick()
+                                                               End Sub)
+                   Favor.Menu_즐겨찾기수정.PerformClick()
+                   Assert.True(UI.WaitFor(Function() Favourites(Window).SequenceEqual({"게시판"})))
+                   Favor.Close()
+                   Window.Menu_로그아웃.PerformClick()
+                   SignIn("alice", "alice1")
+                   Assert.True(UI.WaitFor(Function() Favourites(Window).SequenceEqual({"게시판"})))
+                   Window.Menu_즐겨찾기.PerformClick()
+                   Favor = My.MyProject.Forms.Form_Favor
+                   Favor.FavoriteTree.SelectedNode = Favor.FavoriteTree.Nodes("G00001").Nodes(0)
+                   AnswerYes()
+                   Favor.Cancel_Button1.PerformClick()
+                   Assert.True(UI.WaitFor(Function() Favourites(Window).Length = 0))
+                   Favor.Close()
+                   Window.Menu_로그아웃.PerformClick()
+                   SignIn("alice", "alice1")
+                   UI.WaitFor(Function() False, 1)
+                   Assert.Empty(Favourites(Window))
                End Sub)
     End Sub
 

@@ -511,7 +511,7 @@ Public Class Form_Favor
 
                 '즐겨찾기 설정
                 For Each Node As TreeNode In FavoriteTree.SelectedNodes
-                    FavoriteTree.Nodes.Remove(Node)
+                    Node.Remove()
                 Next
 
                 '즐겨찾기 추가

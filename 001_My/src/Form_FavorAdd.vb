@@ -113,7 +113,7 @@ Public Class Form_FavorAdd
 
             ' The old node is removed only after confirmation, and the new one is appended under
             ' G00001, so an edited favorite moves to the end.
-            Form_Favor.FavoriteTree.Nodes.Remove(SelectNode)
+            SelectNode.Remove()
         End If
 
         Dim StartCount As TreeNode = New TreeNode(Trim(LinkText.Text), 9, 9)
