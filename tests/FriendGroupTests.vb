@@ -56,6 +56,8 @@ Public Class FriendGroupTests
                    Dim Node As TreeNode = Group("새 그룹 #2")
                    GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Window.Picture_Private, {EventArgs.Empty})
                    Assert.True(Window.PrivateTree.Visible)
+                   ' Shown inside its panel, not apart from it.
+                   Assert.True(Window.TreePanel.RectangleToScreen(Window.TreePanel.ClientRectangle).Contains(Window.PrivateTree.PointToScreen(Point.Empty)))
                    Pick(Window.PrivateTree, Node)
                    ' The name typed into the tree's edit box, then the edit ended as Enter ends it.
                    Dim Rename = Sub(Name As String)

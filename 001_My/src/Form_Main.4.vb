@@ -323,7 +323,9 @@ Partial Public Class Form_Main
         TrayIcon.Icon = Resource_Messenger.오프라인아이콘
 
         ' VB precedence makes this (style And Not &H100000) Or &H8000: one style bit is cleared
-        ' and another set on each tree.
+        ' and another set on each tree. The trees' panels are hidden until sign-in: their windows
+        ' are made first, so that each tree's window is made inside them.
+        Dim TreeParents() As IntPtr = {Panel_Main.Handle, TreePanel.Handle}
         SetWindowLong(CompanyTree.Handle, -16, GetWindowLong(CompanyTree.Handle, -16) And Not &H100000 Or &H8000)
         SetWindowLong(PrivateTree.Handle, -16, GetWindowLong(PrivateTree.Handle, -16) And Not &H100000 Or &H8000)
         SetWindowLong(FavoriteTree.Handle, -16, GetWindowLong(FavoriteTree.Handle, -16) And Not &H100000 Or &H8000)
