@@ -51,4 +51,21 @@ Public Class MainWindowTests
                End Sub)
     End Sub
 
+    ' The crash report's window saves the report in Exception beside the program.
+    <Fact>
+    Public Sub CrashReportIsSavedInTheExceptionFolder()
+        UI.Run(Sub()
+                   Dim Folder As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Exception")
+                   Dim Report As New Form_Exception With {.ExceptionMessage = "System.Exception: crash"}
+                   Report.Show()
+                   ' Closing it would end the program.
+                   Report.Dispose()
+                   Try
+                       Assert.Equal("System.Exception: crash", IO.File.ReadAllText(IO.Directory.GetFiles(Folder, "exc.*.Txt").Single()))
+                   Finally
+                       IO.Directory.Delete(Folder, True)
+                   End Try
+               End Sub)
+    End Sub
+
 End Class

@@ -68,11 +68,11 @@ Public Class VideoCallTests
                            Camera.Send(24, BlankJpeg())
                            Assert.NotNull(Camera.Receive(25))
 
-                           ' The program names it ".\Chat_<time>.Jpg" after the folder; GDI+ here keeps the backslash in the name.
-                           Dim Saved As Integer = Directory.GetFiles(EnvironmentInfo.FileReceivePath, "*Chat_*.Jpg").Length
+                           ' Saved in the receive folder as Chat_<time>.Jpg.
+                           Dim Saved As Integer = Directory.GetFiles(EnvironmentInfo.FileReceivePath, "Chat_*.Jpg").Length
                            UI.OpenForm(Of Form_Video)().MainMenu_이미지저장.PerformClick()
-                           Assert.Equal(Saved + 1, Directory.GetFiles(EnvironmentInfo.FileReceivePath, "*Chat_*.Jpg").Length)
-                           Dim Picture As String = Directory.GetFiles(EnvironmentInfo.FileReceivePath, "*Chat_*.Jpg").OrderBy(Function(Name) File.GetLastWriteTime(Name)).Last()
+                           Assert.Equal(Saved + 1, Directory.GetFiles(EnvironmentInfo.FileReceivePath, "Chat_*.Jpg").Length)
+                           Dim Picture As String = Directory.GetFiles(EnvironmentInfo.FileReceivePath, "Chat_*.Jpg").OrderBy(Function(Name) File.GetLastWriteTime(Name)).Last()
                            Using Image As New Bitmap(Picture)
                                Assert.Equal(160, Image.Width)
                            End Using

@@ -82,10 +82,10 @@ Public Class Form_Exception
         Try
 
             '폴더 생성
-            My.Computer.FileSystem.CreateDirectory(Path & ".\Exception")
+            My.Computer.FileSystem.CreateDirectory(IO.Path.Combine(Path, "Exception"))
 
             '파일 생성
-            Dim ExceptionTxtFile As New System.IO.FileStream(Path & ".\Exception\exc." & Format(Now, "yyyyMMddHHmmss") & ".Txt", System.IO.FileMode.Create, System.IO.FileAccess.ReadWrite)
+            Dim ExceptionTxtFile As New System.IO.FileStream(IO.Path.Combine(Path, "Exception", "exc." & Format(Now, "yyyyMMddHHmmss") & ".Txt"), System.IO.FileMode.Create, System.IO.FileAccess.ReadWrite)
             ' The file name is stamped to the second with 14 digits. Two errors in the same second
             ' share a name, and FileMode.Create overwrites the earlier file.
             Dim ExceptionbinaryWriter As New System.IO.BinaryWriter(ExceptionTxtFile)

@@ -572,7 +572,7 @@ Partial Public Class Form_Video
 			Try
 				' Names have one-second resolution, so two saves within the same second write to
 				' the same file. Save errors are ignored.
-				BufferBitmap.Save(EnvironmentInfo.FileReceivePath + ".\Chat_" + Format(Now, "yyyyMMddHHmmss") + ".Jpg", Imaging.ImageFormat.Jpeg)
+				BufferBitmap.Save(IO.Path.Combine(EnvironmentInfo.FileReceivePath, "Chat_" + Format(Now, "yyyyMMddHHmmss") + ".Jpg"), Imaging.ImageFormat.Jpeg)
 			Catch
 			End Try
 		End If
