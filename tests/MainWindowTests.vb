@@ -51,6 +51,21 @@ Public Class MainWindowTests
                End Sub)
     End Sub
 
+    ' The login window's check boxes draw their text.
+    <Fact>
+    Public Sub LoginCheckBoxesShowTheirText()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = Main()
+                   For Each Box As Ux_Check In {Window.IDSaveCheckBox, Window.AutoLoginCheckBox}
+                       Dim Label As Label = Box.Label_01
+                       Using Picture As New Bitmap(Label.Width, Label.Height)
+                           Label.DrawToBitmap(Picture, New Rectangle(Point.Empty, Label.Size))
+                           Assert.True(Enumerable.Range(0, Label.Width * Label.Height).Any(Function(I) Picture.GetPixel(I Mod Label.Width, I \ Label.Width).ToArgb() <> Color.White.ToArgb()), Box.UxText)
+                       End Using
+                   Next
+               End Sub)
+    End Sub
+
     ' The crash report's window saves the report in Exception beside the program.
     <Fact>
     Public Sub CrashReportIsSavedInTheExceptionFolder()
