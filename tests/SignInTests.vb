@@ -166,23 +166,38 @@ Public Class SignInTests
                End Sub)
     End Sub
 
+    ' Auto-login ticked in Settings and the password changed twice in one session; started again,
+    ' the program signs in by itself with the newest password.
     <Fact>
-    Public Sub PasswordChangeSucceedsAndTheOldOneIsThenRefused()
+    Public Sub PasswordChangesTwiceAndAutoLoginFromSettingsUsesTheNewest()
         UI.Run(Sub()
                    Dim Window As Form_Main = SignIn("alice", "alice1")
-                   MainWindowTests.WhenShown(Of Form_Setting)(Sub(Settings)
-                                                                  Settings.TextBox_PrevPassword.Text = "alice1"
-                                                                  Settings.TextBox_ChangePassword.Text = "secret2"
-                                                                  Settings.Ok_Button1.PerformClick()
-                                                              End Sub)
-                   Window.Menu_환경설정.PerformClick()
-                   Assert.Equal("비밀번호를 변경 했습니다.\n", MessageShown())
-                   Window.Menu_로그아웃.PerformClick()
-                   UI.OpenForm(Of Form_MessageBox)().Dispose()
-                   Window.LoginPassword.Text = "alice1"
-                   Window.Button_Login.PerformClick()
-                   Assert.Equal("아이디 또는 비밀번호가 맞지 않습니다.\n", MessageShown())
-                   SignIn("alice", "secret2")
+                   Try
+                       For Each Change As String() In {({"alice1", "alice2"}), ({"alice2", "alice3"})}
+                           MainWindowTests.WhenShown(Of Form_Setting)(Sub(Settings)
+                                                                          Settings.AutoLoginCheck.UxCheck = True
+                                                                          Settings.TextBox_PrevPassword.Text = Change(0)
+                                                                          Settings.TextBox_ChangePassword.Text = Change(1)
+                                                                          Settings.Ok_Button1.PerformClick()
+                                                                      End Sub)
+                           Window.Menu_환경설정.PerformClick()
+                           Assert.Equal("비밀번호를 변경 했습니다.\n", MessageShown())
+                           UI.OpenForm(Of Form_MessageBox)().Dispose()
+                           ' The session's own check of the current password now takes the new one.
+                           Assert.Equal(Change(1), MyInfo.LoginPassword)
+                       Next
+                       Window.Menu_로그아웃.PerformClick()
+                       WriteRegKey(Key, "MessengerServerIP", "127.0.0.1")
+                       WriteRegKey(Key, "MessengerServerPortNo", Port)
+                       My.MyProject.Forms.Form_Main = Nothing
+                       Window = My.MyProject.Forms.Form_Main
+                       Window.Show()
+                       Assert.True(UI.WaitFor(Function() Window.Panel_Main.Visible))
+                   Finally
+                       WriteRegKey(Key, "AutoLogin", False)
+                       WriteRegKey(Key, "LoginPassword", "")
+                       EnvironmentInfo.AutoLogin = False
+                   End Try
                End Sub)
     End Sub
 

@@ -33,7 +33,8 @@ Partial Public Class Form_Main
             .NickName = Items(6)
             .LoginFlag = True
         End With
-        If EnvironmentInfo.LoginIDSaveFlag Then WriteRegKey("Software\Brinotia\Tax Talk Messenger", "LoginID", MyInfo.LoginID)
+        ' Auto-login, also when set in Settings, needs the ID kept.
+        If EnvironmentInfo.LoginIDSaveFlag OrElse EnvironmentInfo.AutoLogin Then WriteRegKey("Software\Brinotia\Tax Talk Messenger", "LoginID", MyInfo.LoginID)
         If EnvironmentInfo.AutoLogin Then WriteRegKey("Software\Brinotia\Tax Talk Messenger", "LoginPassword", MyInfo.LoginPassword)
 
         MyName.Text = "[" & MyInfo.Position & "] " & MyInfo.LoginName
@@ -611,9 +612,14 @@ Partial Public Class Form_Main
         ShowMessageBox("텍스톡 메신저", If(ResultCode = "1", "내 사진을 변경 했습니다.", "내 사진을 변경하지 못했습니다."), True)
     End Sub
 
-    ' CC: the password change.
+    ' The new password of the change the server has not yet answered (Form_Setting).
+    Friend ChangedPassword As String
+
+    ' CC: the password change; once made, the session and auto-login use the new password.
     Private Sub ResultPasswordChange(ByVal ResultCode As String)
         If ResultCode = "1" Then
+            MyInfo.LoginPassword = ChangedPassword
+            If EnvironmentInfo.AutoLogin Then WriteRegKey("Software\Brinotia\Tax Talk Messenger", "LoginPassword", MyInfo.LoginPassword)
             ShowMessageBox("텍스톡 메신저", "비밀번호를 변경 했습니다.", True)
         Else
             ShowMessageBox("텍스톡 메신저", "비밀번호를 변경하지 못했습니다.\n현재 비밀번호를 확인해 주세요.", True)

@@ -234,6 +234,11 @@ Partial Public Class Form_Setting
                     DeleteRegKey("Software\Microsoft\Windows\CurrentVersion\Run", "Tax Talk Messenger")
                 End If
                 WriteRegKey("Software\Brinotia\Tax Talk Messenger", "AutoLogin", .AutoLogin)
+                ' Signed in, auto-login keeps this session's ID and password for the next start.
+                If .AutoLogin AndAlso MyInfo.LoginFlag Then
+                    WriteRegKey("Software\Brinotia\Tax Talk Messenger", "LoginID", MyInfo.LoginID)
+                    WriteRegKey("Software\Brinotia\Tax Talk Messenger", "LoginPassword", MyInfo.LoginPassword)
+                End If
 
                 WriteRegKey("Software\Brinotia\Tax Talk Messenger", "AutoOrgnExpandAll", .AutoOrgnExpandAll)
 
@@ -351,6 +356,7 @@ Partial Public Class Form_Setting
                     End If
 
                     SendData = "CC" & MD5Encode(MyInfo.LoginPassword) & Chr(3) & MD5Encode(Trim(TextBox_ChangePassword.Text))
+                    Form_Main.ChangedPassword = Trim(TextBox_ChangePassword.Text)
                     Form_Main.Socket.SendData(SendData)
 
                     TextBox_PrevPassword.Text = ""
