@@ -103,32 +103,6 @@ Public Class ChatTests
                End Sub)
     End Sub
 
-    <Fact>
-    Public Sub ClosingWithSaveStoresTheConversationForThePastConversationsPanel()
-        UI.Run(Sub()
-                   Dim Window As Form_Main = SignIn("alice", "alice1")
-                   Using Bob As New ProtocolClient(Port)
-                       Bob.SignIn("bob", "bob1")
-                       Dim Dialog As Form_Dialog = OpenChat(Window, "bob")
-                       Type(Dialog, "keep this line")
-                       Bob.WaitFrame("MSAQ1")
-                       MainWindowTests.WhenShown(Of Form_QuetionBox)(Sub(Box)
-                                                                         Box.Result = True
-                                                                         Box.Close()
-                                                                     End Sub)
-                       Dialog.Close()
-                       Assert.Empty(UserDialogList)
-
-                       If Window.Panel5.Visible Then Raise(Window.Picture_Q11, "OnClick", EventArgs.Empty)
-                       Raise(Window.Picture_Q11, "OnClick", EventArgs.Empty)
-                       Assert.True(Window.Panel5.Visible)
-                       Assert.True(UI.WaitFor(Function() DialogList.Count = 1))
-                       Assert.Equal("bob", DialogList(0).DialogUserID.Split(ChrW(3)).First(Function(ID) ID <> "alice"))
-                       Assert.Contains("keep this line", New RichTextBox With {.Rtf = DialogList(0).DialogData}.Text)
-                   End Using
-               End Sub)
-    End Sub
-
     ' A conversation with one user, closed with "save".
     Private Sub SaveChat(ByVal Window As Form_Main, ByVal Partner As ProtocolClient, ByVal ID As String, ByVal Line As String)
         Dim Dialog As Form_Dialog = OpenChat(Window, ID)
@@ -150,9 +124,11 @@ Public Class ChatTests
                        Carol.SignIn("carol", "carol1")
                        SaveChat(Window, Bob, "bob", "first with bob")
                        SaveChat(Window, Carol, "carol", "then carol")
+                       Assert.Empty(UserDialogList)
                        If Window.Panel5.Visible Then Raise(Window.Picture_Q11, "OnClick", EventArgs.Empty)
                        Raise(Window.Picture_Q11, "OnClick", EventArgs.Empty)
                        Assert.True(UI.WaitFor(Function() DialogList.Count = 2))
+                       Assert.Equal("bob", DialogList(0).DialogUserID.Split(ChrW(3)).First(Function(ID) ID <> "alice"))
                        Dim First As String = DialogList(0).DialogID
 
                        ' Opened in the past-conversation window.

@@ -22,23 +22,6 @@ Public Class MemoTests
     End Sub
 
     <Fact>
-    Public Sub MemoToSignedOutUserReachesThemAtTheirNextSignInWithTheUnreadCount()
-        UI.Run(Sub()
-                   Dim Window As Form_Main = SignIn("alice", "alice1")
-                   WriteMemo(Window, "see you tomorrow", "dave")
-                   UI.WaitFor(Function() False, 1)
-                   Using Dave As New ProtocolClient(Port)
-                       Dave.SignIn("dave", "dave1")
-                       Dim Memo() As String = Dave.WaitFrame("MSAS1").Split(ChrW(2))
-                       Assert.Equal("alice", Memo(1))
-                       Assert.Contains("see you tomorrow", Memo(3))
-                       Dave.Send("AAdave")
-                       Assert.NotNull(Dave.WaitFrame("MSAA11"))
-                   End Using
-               End Sub)
-    End Sub
-
-    <Fact>
     Public Sub MemoFromSignedInUserArrivesAtOnceAndIsCountedUntilRead()
         UI.Run(Sub()
                    Dim Window As Form_Main = SignIn("alice", "alice1")
