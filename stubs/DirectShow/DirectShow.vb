@@ -238,8 +238,7 @@ Namespace DirectShow
             MyBase.New("캡쳐")
         End Sub
         Public Function GetNumberOfCapabilities(ByRef Count As Integer, ByRef Size As Integer) As Integer Implements IAMStreamConfig.GetNumberOfCapabilities
-            ' The messenger loops from 0 to Count, so it is told one less than it may ask for.
-            Count = Sizes.Length - 1
+            Count = Sizes.Length
             Size = Marshal.SizeOf(GetType(VideoStreamConfigCaps))
             Return 0
         End Function
