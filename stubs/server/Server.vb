@@ -4,9 +4,9 @@ Imports System.Security.Cryptography
 Imports System.Text
 Imports System.Threading
 
-' Stand-in for the messenger server, which is not in the sources. It speaks the client's protocol
-' (../shared/PROTOCOL.md): "MC" frames in, "MS" frames out, each ending in the byte &H7F, fields
-' split by Chr(2) and lists by Chr(3). The company directory, notices and ads come from
+' Stand-in for the messenger server, which is not in the sources. It speaks the client's protocol:
+' "MC" frames in, "MS" frames out, each ending in the byte &H7F, fields split by Chr(2) and lists
+' by Chr(3). The company directory, notices and ads come from
 ' directory.txt; everything else is kept in memory while it runs.
 '
 '     mono Server.exe <port> [directory file]
