@@ -122,8 +122,8 @@ Public Class ChatTests
                    Using Bob As New ProtocolClient(Port), Carol As New ProtocolClient(Port)
                        Bob.SignIn("bob", "bob1")
                        Carol.SignIn("carol", "carol1")
-                       SaveChat(Window, Bob, "bob", "first with bob")
-                       SaveChat(Window, Carol, "carol", "then carol")
+                       SaveChat(Window, Bob, "bob", "밥과 처음")
+                       SaveChat(Window, Carol, "carol", "캐롤과 점심")
                        Assert.Empty(UserDialogList)
                        If Window.Panel5.Visible Then Raise(Window.Picture_Q11, "OnClick", EventArgs.Empty)
                        Raise(Window.Picture_Q11, "OnClick", EventArgs.Empty)
@@ -135,13 +135,13 @@ Public Class ChatTests
                        Raise(Window.Data_A01, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 0))
                        Dim Past As Form_PreDialog = My.MyProject.Forms.Form_PreDialog
                        Assert.True(Past.Visible)
-                       Assert.Contains("first with bob", Past.RichTextBox.Text)
+                       Assert.Contains("밥과 처음", Past.RichTextBox.Text)
 
                        ' Reordered, then searched by content.
                        Raise(Window.Picture_X02, "OnClick", EventArgs.Empty)
                        Assert.Equal(First, DialogList(1).DialogID)
                        Window.Combo_X01.SelectedIndex = 1
-                       Window.Text_X01.Text = "then carol"
+                       Window.Text_X01.Text = "점심"
                        Raise(Window.Picture_X01, "OnClick", EventArgs.Empty)
                        Assert.Single(DialogList)
                        Assert.NotEqual(First, DialogList(0).DialogID)

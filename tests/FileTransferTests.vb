@@ -22,6 +22,7 @@ Public Class FileTransferTests
                        Assert.True(UI.WaitFor(Function() UserDialogList.ContainsKey(Guid)))
                        Dim Dialog As Form_Dialog = UserDialogList(Guid)
                        Assert.Contains("report.bin", Dialog.RichTextBox.Text)
+                       Assert.Contains("(다운로드) (다른이름으로) (취소)", Dialog.RichTextBox.Text)
 
                        ' The download link, as the chat text hands it over when clicked.
                        ChatTests.Raise(Dialog.RichTextBox, "OnLinkClicked", New LinkClickedEventArgs("(다운로드)" & Chr(1) & "B001"))

@@ -49,13 +49,16 @@ Public Class MemoTests
                    Using Bob As New ProtocolClient(Port), Carol As New ProtocolClient(Port)
                        Bob.SignIn("bob", "bob1")
                        Carol.SignIn("carol", "carol1")
-                       WriteMemo(Window, "meeting moved", "bob", "carol")
+                       WriteMemo(Window, "안녕하세요 bob", "bob", "carol")
                        Dim ToBob() As String = Bob.WaitFrame("MSAS1").Split(ChrW(2))
-                       Assert.Contains("meeting moved", Carol.WaitFrame("MSAS1"))
+                       ' Read back as the recipient's memo box reads it.
+                       Assert.Equal("안녕하세요 bob", New RichTextBox With {.Rtf = Carol.WaitFrame("MSAS1").Split(ChrW(2))(3)}.Text.TrimEnd())
 
                        ChatTests.Raise(Window.MemoLabel, "OnClick", EventArgs.Empty)
                        Dim Box As Form_MemoBox = My.MyProject.Forms.Form_MemoBox
                        Assert.True(UI.WaitFor(Function() SendMemoList.Count = 2))
+                       Box.ListView.Items(Box.ListView.Items.IndexOf(SendMemoList(0))).Selected = True
+                       Assert.Equal("안녕하세요 bob", Box.RichTextBox.Text.TrimEnd())
                        Bob.Send("AZ" & Mid(ToBob(0), 6))
                        Assert.True(UI.WaitFor(Function() SendMemoList.Count = 2 AndAlso SendMemoList.Exists(Function(Item) Item.Text = "확인")))
 

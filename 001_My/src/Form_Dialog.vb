@@ -43,7 +43,7 @@ Partial Public Class Form_Dialog
             ' Fields are separated by Chr(2) in this order: "DA" with the GUID, own login ID, user
             ' list, title, then the log as RTF. The user list here comes from List_User, while the
             ' close notices use List_Dialog.
-            SendData = "DA" & DialogGuid & Chr(2) & MyInfo.LoginID & Chr(2) & DestinationIDStr & Chr(2) & DialogTitleData & Chr(2) & RichTextBox.Rtf
+            SendData = "DA" & DialogGuid & Chr(2) & MyInfo.LoginID & Chr(2) & DestinationIDStr & Chr(2) & DialogTitleData & Chr(2) & EscapeRtf(RichTextBox.Rtf, RichTextBox.Text)
             Form_Main.Socket.SendData(SendData)
         Catch
         End Try

@@ -47,7 +47,7 @@ Public Class Form_MemoSend
             Names &= Name & Chr(3)
         Next
         Dim FontField As String = MemoText.Font.Name & Chr(3) & MemoText.Font.Size & Chr(3) & CInt(MemoText.Font.Style) & Chr(3) & MemoText.ForeColor.ToArgb()
-        Form_Main.Socket.SendData("AS" & MemoGuid & Chr(2) & UserIDs & Chr(2) & MemoText.Rtf & Chr(2) & FontField & Chr(2) & If(Names = "", Chr(3), Names))
+        Form_Main.Socket.SendData("AS" & MemoGuid & Chr(2) & UserIDs & Chr(2) & EscapeRtf(MemoText.Rtf, MemoText.Text) & Chr(2) & FontField & Chr(2) & If(Names = "", Chr(3), Names))
         Me.Close()
     End Sub
 

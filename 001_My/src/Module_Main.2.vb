@@ -447,6 +447,25 @@ Partial Module Module_Main
         Return BitConverter.ToString(Hash).Replace("-", "").ToLower()
     End Function
 
+    ' RTF whose characters past ASCII are \uN? escapes, which every reader takes back: raw ones,
+    ' and those of Text that Mono's RichTextBox writes as \' and the character's code in hex, which
+    ' no reader takes back. RTF without either, such as .NET Framework's, stays as it is.
+    Public Function EscapeRtf(ByVal Rtf As String, Optional ByVal Text As String = "") As String
+        Dim Position As Integer = 0
+        For Each Character As Char In Text
+            Dim Written As String = "\'" & Hex(AscW(Character))
+            If AscW(Character) > 127 AndAlso Rtf.IndexOf(Written, Position, StringComparison.Ordinal) >= 0 Then
+                Position = Rtf.IndexOf(Written, Position, StringComparison.Ordinal)
+                Rtf = Rtf.Remove(Position, Written.Length).Insert(Position, Character)
+            End If
+        Next
+        Dim Escaped As New System.Text.StringBuilder
+        For Each Character As Char In Rtf
+            Escaped.Append(If(AscW(Character) > 127, "\u" & AscW(Character) & "?", Character))
+        Next
+        Return Escaped.ToString()
+    End Function
+
     ' A TCP port that is free now, for a listening socket.
     Public Function GetPortNo() As Integer
         Dim Listener As New Net.Sockets.TcpListener(Net.IPAddress.Any, 0)

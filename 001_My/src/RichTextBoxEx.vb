@@ -340,8 +340,8 @@ Public Class RichTextBoxEx
             Me.SelectionFont = Font
             ' Wrapping the target in \v and \v0 hides it, and Chr(1) separates it from the visible
             ' text. Text and HyperLink are inserted as raw RTF, so any braces or backslashes in
-            ' them are read as RTF.
-            Me.SelectedRtf = "{\rtf1\ansicpg949 " & Text & "\v " & Chr(1) & HyperLink & "\v0}"
+            ' them are read as RTF; their characters past ASCII are escaped.
+            Me.SelectedRtf = EscapeRtf("{\rtf1\ansicpg949 " & Text & "\v " & Chr(1) & HyperLink & "\v0}")
             Me.Select(Position, Text.Length + HyperLink.Length + 1)
             ' The link effect covers the whole span, hidden target included, so both belong to one
             ' link run.
