@@ -54,6 +54,41 @@ Public Class ChatTests
                End Sub)
     End Sub
 
+    ' The chat window's font dialog and its copy and paste menus.
+    <Fact>
+    Public Sub ChosenFontStaysAfterTheDialogIsCancelledAndCopyAndPasteKeepTheText()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Using Bob As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+                       Dim Dialog As Form_Dialog = OpenChat(Window, "bob")
+                       ' Size 12 chosen with OK; then size 14 looked at and the dialog cancelled.
+                       For Each Answer As DialogResult In {DialogResult.OK, DialogResult.Cancel}
+                           Dim Poll As New Timer With {.Interval = 100}
+                           AddHandler Poll.Tick, Sub()
+                                                     Dim Shown As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(Open) Open.GetType().Name = "DialogForm")
+                                                     If Shown Is Nothing Then Return
+                                                     Poll.Stop()
+                                                     Shown.Controls.OfType(Of ListBox)().First(Function(List) List.Items.Contains("14")).SelectedItem = If(Answer = DialogResult.OK, "12", "14")
+                                                     Shown.DialogResult = Answer
+                                                 End Sub
+                           Poll.Start()
+                           Raise(Dialog.PictureBox_글꼴, "OnClick", EventArgs.Empty)
+                       Next
+                       Type(Dialog, "안녕하세요")
+                       Assert.Contains(ETX & "12" & ETX, Bob.WaitFrame("MSAQ1" & Dialog.DialogGuid))
+
+                       Dialog.PopupMenu_대화내용모두선택.PerformClick()
+                       Dialog.PopupMenu_대화내용복사.PerformClick()
+                       Assert.Equal(Dialog.RichTextBox.Text, Clipboard.GetText())
+                       ' Pasted into the input box as it was copied.
+                       Dialog.TextBox.Text = ""
+                       Dialog.MiniPopupMenu_붙여넣기.PerformClick()
+                       Assert.Contains("안녕하세요", Dialog.TextBox.Text)
+                   End Using
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub QuickRepliesGoByAltKeyAndByClickAndAnEditIsKept()
         UI.Run(Sub()

@@ -204,7 +204,8 @@ Partial Public Class Form_Dialog
 
             If FontDialog.ShowDialog(Me) = DialogResult.OK Then
                 Dim FontStyle As Integer
-                DisplayFont = FontDialog.Font
+                ' A font of its own: the dialog's may be disposed when the dialog is used again.
+                DisplayFont = FontDialog.Font.Clone()
                 DisplayColor = FontDialog.Color
 
                 ' The bits match System.Drawing.FontStyle: Bold 1, Italic 2, Underline 4,
@@ -491,7 +492,7 @@ Partial Public Class Form_Dialog
     Private Sub PopupMenu_대화내용모두선택_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenu_대화내용모두선택.Click
         ' Focus comes first because a RichTextBox hides its selection while unfocused by default.
         RichTextBox.Focus()
-        RichTextBox.SelectAll()
+        RichTextBox.Select(0, RichTextBox.TextLength)
     End Sub
 #End Region
 
@@ -501,7 +502,7 @@ Partial Public Class Form_Dialog
     End Sub
 
     Private Sub MiniPopupMenu_붙여넣기_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MiniPopupMenu_붙여넣기.Click
-        TextBox.Paste()
+        TextBox.Paste(DataFormats.GetFormat(DataFormats.UnicodeText))
     End Sub
 
     Private Sub MiniPopupMenu_모두선택_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MiniPopupMenu_모두선택.Click
