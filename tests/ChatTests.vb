@@ -223,6 +223,24 @@ Public Class ChatTests
     End Sub
 
     <Fact>
+    Public Sub TheInvitationThePartnerMakesJoinsTheNewcomerToTheOpenWindow()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Using Bob As New ProtocolClient(Port), Carol As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+                       Carol.SignIn("carol", "carol1")
+                       Dim Dialog As Form_Dialog = OpenChat(Window, "bob")
+                       Bob.Send("AV" & Dialog.DialogGuid & STX & "bob" & STX & "alice" & ETX & "bob" & ETX & "carol" & ETX & STX & "돋움" & ETX & "9" & ETX & "0" & ETX & "-16777216" & STX & "[사원] 박서연 님을 대화에 초대 했습니다.")
+                       Assert.True(UI.WaitFor(Function() Dialog.Label4.Text = "3명"))
+                       Assert.True(Dialog.Panel5.Visible)
+                       Type(Dialog, "hello both")
+                       Assert.Equal("hello both", Said(Carol.WaitFrame("MSAQ1" & Dialog.DialogGuid)))
+                       Assert.Equal("hello both", Said(Bob.WaitFrame("MSAQ1" & Dialog.DialogGuid)))
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PastConversationsFromTheChatWindowListTheSavedOnes()
         UI.Run(Sub()
                    Dim Window As Form_Main = SignIn("alice", "alice1")

@@ -524,18 +524,23 @@ Partial Public Class Form_Main
         Dim Sender As UserInfoType = GetUserInfo(Items(1))
         Dim Dialog As Form_Dialog = Nothing
 
-        If Not UserDialogList.TryGetValue(Items(0), Dialog) Then
+        Dim Created As Boolean = Not UserDialogList.TryGetValue(Items(0), Dialog)
+        If Created Then
             Dialog = New Form_Dialog
             Dialog.DialogGuid = Items(0)
             UserDialogList.Add(Items(0), Dialog)
-            For Each ID As String In Split(Items(2), Chr(3))
-                If ID = "" OrElse Dialog.List_Dialog.ContainsKey(ID) Then Continue For
-                Dialog.List_Dialog.Add(ID, Nothing)
-                Dialog.List_User.Add(ID, Nothing)
-                If ID = MyInfo.LoginID Then Continue For
-                If Not Socket.UserSocketList.ContainsKey(ID) Then Socket.UserSocketList.Add(ID, New Class_User)
-                If Not Socket.UserSocketList(ID).IsConnect Then Socket.UserSocketList(ID).Connect(Socket, ID)
-            Next
+        End If
+        ' The participants named; those the partner has invited join a window already open.
+        Dim Known As Integer = Dialog.List_Dialog.Count
+        For Each ID As String In Split(Items(2), Chr(3))
+            If ID = "" OrElse Dialog.List_Dialog.ContainsKey(ID) Then Continue For
+            Dialog.List_Dialog.Add(ID, Nothing)
+            Dialog.List_User.Add(ID, Nothing)
+            If ID = MyInfo.LoginID Then Continue For
+            If Not Socket.UserSocketList.ContainsKey(ID) Then Socket.UserSocketList.Add(ID, New Class_User)
+            If Not Socket.UserSocketList(ID).IsConnect Then Socket.UserSocketList(ID).Connect(Socket, ID)
+        Next
+        If Dialog.List_Dialog.Count <> Known Then
             Dialog.Label4.Text = Dialog.List_Dialog.Count & "명"
             If Dialog.List_Dialog.Count > 2 Then
                 Dialog.DialogType = 1
@@ -552,6 +557,8 @@ Partial Public Class Form_Main
                 Dialog.Label_02.Text = "[" & Sender.Position & "] " & Sender.LoginName
             End If
             Dialog.Label_Title.Text = Dialog.Text
+        End If
+        If Created Then
             Dialog.WindowState = FormWindowState.Minimized
             Dialog.Show()
         End If
