@@ -26,6 +26,9 @@ Public Class ChatTests
         Raise(Dialog.SendButton, "OnClick", EventArgs.Empty)
     End Sub
 
+    ' The window of a common dialog (font, file) under Mono.
+    Friend Shared ReadOnly CommonDialog As Func(Of Form, Boolean) = Function(Open) Open.GetType().Name = "DialogForm"
+
     ' The text of a relayed chat frame: its fifth field.
     Private Shared Function Said(ByVal Frame As String) As String
         Return If(Frame Is Nothing, Nothing, Frame.Split(ChrW(2))(4))
@@ -64,15 +67,10 @@ Public Class ChatTests
                        Dim Dialog As Form_Dialog = OpenChat(Window, "bob")
                        ' Size 12 chosen with OK; then size 14 looked at and the dialog cancelled.
                        For Each Answer As DialogResult In {DialogResult.OK, DialogResult.Cancel}
-                           Dim Poll As New Timer With {.Interval = 100}
-                           AddHandler Poll.Tick, Sub()
-                                                     Dim Shown As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(Open) Open.GetType().Name = "DialogForm")
-                                                     If Shown Is Nothing Then Return
-                                                     Poll.Stop()
-                                                     Shown.Controls.OfType(Of ListBox)().First(Function(List) List.Items.Contains("14")).SelectedItem = If(Answer = DialogResult.OK, "12", "14")
-                                                     Shown.DialogResult = Answer
-                                                 End Sub
-                           Poll.Start()
+                           MainWindowTests.WhenShown(CommonDialog, Sub(Shown)
+                                                                       Shown.Controls.OfType(Of ListBox)().First(Function(List) List.Items.Contains("14")).SelectedItem = If(Answer = DialogResult.OK, "12", "14")
+                                                                       Shown.DialogResult = Answer
+                                                                   End Sub)
                            Raise(Dialog.PictureBox_글꼴, "OnClick", EventArgs.Empty)
                        Next
                        Type(Dialog, "안녕하세요")

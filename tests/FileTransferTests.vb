@@ -94,6 +94,30 @@ Public Class FileTransferTests
                End Sub)
     End Sub
 
+    ' A file sent to several users is offered in the chat just opened for them, also when a closed
+    ' chat has left room before the others in the list of open ones.
+    <Fact>
+    Public Sub FileToSeveralIsOfferedInTheChatJustOpenedForThem()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Using Bob As New ProtocolClient(Port), Carol As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+                       Carol.SignIn("carol", "carol1")
+                       Dim First As Form_Dialog = ChatTests.OpenChat(Window, "bob")
+                       PickUsers(Window, "carol")
+                       Window.PopupMenu_대화하기.PerformClick()
+                       MainWindowTests.WhenShown(Of Form_QuetionBox)(Sub(Box) Box.Close())
+                       First.Close()
+
+                       MainWindowTests.WhenShown(ChatTests.CommonDialog, Sub(Shown) Shown.DialogResult = DialogResult.Cancel)
+                       PickUsers(Window, "bob", "carol")
+                       Window.PopupMenu_파일보내기.PerformClick()
+                       Dim Asked As Form_Dialog = UserDialogList.Values.Single(Function(Dialog) Dialog.OpenFileDialog.Title = "파일")
+                       Assert.Equal(3, Asked.List_Dialog.Count)
+                   End Using
+               End Sub)
+    End Sub
+
     ' Bob offers a small file; the chat window that shows the offer.
     Private Function Offer(ByVal Bob As ProtocolClient, ByVal Guid As String, ByVal Size As Integer) As Form_Dialog
         Bob.Send("BD" & Guid & STX & "bob" & STX & "alice" & ETX & "bob" & ETX & STX & STX & "notes.txt" & ETX & Size & ETX & "1" & ETX)

@@ -6,9 +6,14 @@ Public Class MainWindowTests
 
     ' Runs Action on the window that a modal dialog shows, once it is up.
     Friend Shared Sub WhenShown(Of T As Form)(ByVal Action As Action(Of T))
+        WhenShown(Function(Open) TypeOf Open Is T, Sub(Shown) Action(Shown))
+    End Sub
+
+    ' The same for the window Which picks, such as a common dialog's (of type DialogForm here).
+    Friend Shared Sub WhenShown(ByVal Which As Func(Of Form, Boolean), ByVal Action As Action(Of Form))
         Dim Poll As New Timer With {.Interval = 100}
         AddHandler Poll.Tick, Sub()
-                                  Dim Shown As T = UI.OpenForm(Of T)()
+                                  Dim Shown As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Which)
                                   If Shown Is Nothing OrElse Not Shown.Visible Then Return
                                   Poll.Stop()
                                   Action(Shown)

@@ -485,8 +485,10 @@ Partial Public Class Form_Main
             Form_PreDialog.PeerDialog(GetUserInfo(Users(0)))
             Opened = UserDialogList.Values.FirstOrDefault(Function(Dialog) Dialog.DestinationID = Users(0))
         Else
+            Dim Open() As Form_Dialog = UserDialogList.Values.ToArray()
             Form_PreDialog.GroupDialog(Users.ToArray())
-            Opened = UserDialogList.Values.LastOrDefault()
+            ' The window just made: after removals the list does not keep it last.
+            Opened = UserDialogList.Values.Except(Open).FirstOrDefault()
         End If
         If SendFile AndAlso Opened IsNot Nothing Then Opened.MainMenu_파일보내기.PerformClick()
     End Sub
