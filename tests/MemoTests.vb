@@ -104,8 +104,10 @@ Public Class MemoTests
                        Dim Box As Form_MemoBox = My.MyProject.Forms.Form_MemoBox
                        Assert.True(UI.WaitFor(Function() Box.ReceiveMemoList.Count = 1 AndAlso Box.ListView.Items.Contains(Box.ReceiveMemoList(0))))
                        Box.ListView.Items(Box.ListView.Items.IndexOf(Box.ReceiveMemoList(0))).Selected = True
-                       Box.FileButton.PerformClick()
+                       ' Over a larger file of that name, which leaves no tail behind.
                        Dim Saved As String = IO.Path.Combine(EnvironmentInfo.FileReceivePath, "plan.bin")
+                       IO.File.WriteAllBytes(Saved, New Byte(99) {})
+                       Box.FileButton.PerformClick()
                        Assert.True(UI.WaitFor(Function() IO.File.Exists(Saved) AndAlso New IO.FileInfo(Saved).Length = 5))
                        Assert.Equal(New Byte() {1, 2, 3, 4, 5}, IO.File.ReadAllBytes(Saved))
                    End Using

@@ -26,7 +26,7 @@ Partial Public Class Form_Main
     End Sub
 
     ' BK: a chunk of a memo's attachment (id, name, size, offset␃data), written into the receive
-    ' folder; the next one is asked for until the file is whole.
+    ' folder, the first one into a fresh file; the next one is asked for until the file is whole.
     Private Sub ResultMemoDownFileData(ByVal ResultCode As String, ByVal Data As String)
         Dim Items() As String = Split(Data, Chr(2))
         If ResultCode <> "1" OrElse Items.Length < 4 Then
@@ -36,7 +36,7 @@ Partial Public Class Form_Main
         Dim Chunk() As String = Split(Items(3), Chr(3))
         Dim Content() As Byte = Convert.FromBase64String(Chunk(1))
         Dim Offset As Long = Val(Chunk(0))
-        Using Stream As New IO.FileStream(IO.Path.Combine(EnvironmentInfo.FileReceivePath, IO.Path.GetFileName(Items(1))), IO.FileMode.OpenOrCreate)
+        Using Stream As New IO.FileStream(IO.Path.Combine(EnvironmentInfo.FileReceivePath, IO.Path.GetFileName(Items(1))), If(Offset = 0, IO.FileMode.Create, IO.FileMode.OpenOrCreate))
             Stream.Seek(Offset, IO.SeekOrigin.Begin)
             Stream.Write(Content, 0, Content.Length)
         End Using
