@@ -136,9 +136,9 @@ Public Class ChatTests
                End Sub)
     End Sub
 
-    ' A conversation with one user, closed with "save".
-    Private Sub SaveChat(ByVal Window As Form_Main, ByVal Partner As ProtocolClient, ByVal ID As String, ByVal Line As String)
-        Dim Dialog As Form_Dialog = OpenChat(Window, ID)
+    ' A conversation with these users, closed with "save".
+    Private Sub SaveChat(ByVal Window As Form_Main, ByVal Partner As ProtocolClient, ByVal Line As String, ByVal ParamArray IDs As String())
+        Dim Dialog As Form_Dialog = OpenChat(Window, IDs)
         Type(Dialog, Line)
         Partner.WaitFrame("MSAQ1" & Dialog.DialogGuid)
         MainWindowTests.WhenShown(Of Form_QuetionBox)(Sub(Box)
@@ -155,8 +155,8 @@ Public Class ChatTests
                    Using Bob As New ProtocolClient(Port), Carol As New ProtocolClient(Port)
                        Bob.SignIn("bob", "bob1")
                        Carol.SignIn("carol", "carol1")
-                       SaveChat(Window, Bob, "bob", "밥과 처음")
-                       SaveChat(Window, Carol, "carol", "캐롤과 점심")
+                       SaveChat(Window, Bob, "밥과 처음", "bob")
+                       SaveChat(Window, Carol, "캐롤과 점심", "carol")
                        Assert.Empty(UserDialogList)
                        If Window.Panel5.Visible Then Raise(Window.Picture_Q11, "OnClick", EventArgs.Empty)
                        Raise(Window.Picture_Q11, "OnClick", EventArgs.Empty)
@@ -191,6 +191,31 @@ Public Class ChatTests
                        Raise(Past.Icon_03, "OnClick", EventArgs.Empty)
                        Assert.True(UI.WaitFor(Function() DialogList.Count = 1))
                        Assert.NotEqual(First, DialogList(0).DialogID)
+                   End Using
+               End Sub)
+    End Sub
+
+    ' A past group conversation lists its other participants, whose profile a double-click opens.
+    <Fact>
+    Public Sub PastGroupConversationListsItsParticipantsAndOpensTheirProfile()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Using Bob As New ProtocolClient(Port), Carol As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+                       Carol.SignIn("carol", "carol1")
+                       SaveChat(Window, Bob, "group line", "bob", "carol")
+                       If Window.Panel5.Visible Then Raise(Window.Picture_Q11, "OnClick", EventArgs.Empty)
+                       Raise(Window.Picture_Q11, "OnClick", EventArgs.Empty)
+                       Assert.True(UI.WaitFor(Function() DialogList.Count = 1))
+                       Raise(Window.Data_A01, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 0))
+                       Dim Past As Form_PreDialog = My.MyProject.Forms.Form_PreDialog
+                       Raise(Past.Icon_02, "OnClick", EventArgs.Empty)
+                       Assert.Equal(2, Past.Data_A01.Rows.Count)
+                       Using Picture As New Bitmap(Past.Data_A01.Width, Past.Data_A01.Height)
+                           Past.Data_A01.DrawToBitmap(Picture, New Rectangle(Point.Empty, Picture.Size))
+                       End Using
+                       Raise(Past.Data_A01, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 1))
+                       Assert.Contains("박서연", MessageShown())
                    End Using
                End Sub)
     End Sub
@@ -244,7 +269,7 @@ Public Class ChatTests
                    Dim Window As Form_Main = SignIn("alice", "alice1")
                    Using Bob As New ProtocolClient(Port)
                        Bob.SignIn("bob", "bob1")
-                       SaveChat(Window, Bob, "bob", "saved before")
+                       SaveChat(Window, Bob, "saved before", "bob")
                        Dim Dialog As Form_Dialog = OpenChat(Window, "bob")
                        Dialog.MainMenu_지난대화보기.PerformClick()
                        Dim Box As Form_MemoBox = My.MyProject.Forms.Form_MemoBox

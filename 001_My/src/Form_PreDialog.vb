@@ -654,7 +654,7 @@ Public Class Form_PreDialog
             Select Case e.ColumnIndex
                 Case 0
                     Dim Check_Image As Bitmap = Nothing
-                    Dim DialogUserID_Temp() As String = Split(DialogList(e.RowIndex).DialogUserID, Chr(3))
+                    Dim DialogUserID_Temp() As String = Split(DialogUserID, Chr(3))
                     If GetUserInfo(List_01(e.RowIndex).ID).LoginState = "0" Then
                         Check_Image = Resource_Messenger.단일대화오프라인
                     Else
