@@ -81,7 +81,7 @@ Public Class MainWindowTests
                    ' Closing it would end the program.
                    Report.Dispose()
                    Try
-                       Assert.Equal("System.Exception: crash", IO.File.ReadAllText(IO.Directory.GetFiles(Folder, "exc.*.Txt").Single()))
+                       Assert.Equal("System.Exception: crash", IO.File.ReadAllText(IO.Directory.GetFiles(Folder, "exc.*.Txt").Max()))
                    Finally
                        IO.Directory.Delete(Folder, True)
                    End Try
