@@ -211,6 +211,8 @@ Public Class ChatTests
                        Dim Past As Form_PreDialog = My.MyProject.Forms.Form_PreDialog
                        Raise(Past.Icon_02, "OnClick", EventArgs.Empty)
                        Assert.Equal(2, Past.Data_A01.Rows.Count)
+                       ' Only its picture and name columns, the name painted at the width it fills.
+                       Assert.Equal(2, Past.Data_A01.Columns.Count)
                        Using Picture As New Bitmap(Past.Data_A01.Width, Past.Data_A01.Height)
                            Past.Data_A01.DrawToBitmap(Picture, New Rectangle(Point.Empty, Picture.Size))
                        End Using

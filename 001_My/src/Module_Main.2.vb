@@ -91,10 +91,10 @@ Partial Module Module_Main
     End Structure
 
     ' A participant row of a stored conversation.
-    Public Class DialogUserType
-        Public Property ID As String
-        Public Property Name As String
-    End Class
+    Public Structure DialogUserType
+        Public ID As String
+        Public Name As String
+    End Structure
 
     ' A memo, kept in ListViewItem.Tag.
     Public Class MemoInfoType
