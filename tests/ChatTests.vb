@@ -222,45 +222,33 @@ Public Class ChatTests
                End Sub)
     End Sub
 
+    ' Bob invites Carol into Alice's 1:1 chat, then Alice invites Dave from the user list.
     <Fact>
-    Public Sub InvitingFromTheUserListTurnsAChatIntoAGroupChat()
+    Public Sub InvitationsFromEitherSideTurnTheChatIntoAGroupChat()
         UI.Run(Sub()
                    Dim Window As Form_Main = SignIn("alice", "alice1")
-                   Using Bob As New ProtocolClient(Port), Carol As New ProtocolClient(Port)
+                   Using Bob As New ProtocolClient(Port), Carol As New ProtocolClient(Port), Dave As New ProtocolClient(Port)
                        Bob.SignIn("bob", "bob1")
                        Carol.SignIn("carol", "carol1")
+                       Dave.SignIn("dave", "dave1")
                        Dim Dialog As Form_Dialog = OpenChat(Window, "bob")
+                       Bob.Send("AV" & Dialog.DialogGuid & STX & "bob" & STX & "alice" & ETX & "bob" & ETX & "carol" & ETX & STX & "돋움" & ETX & "9" & ETX & "0" & ETX & "-16777216" & STX & "[사원] 박서연 님을 대화에 초대 했습니다.")
+                       Assert.True(UI.WaitFor(Function() Dialog.Label4.Text = "3명"))
+                       Assert.True(Dialog.Panel5.Visible)
+
                        MainWindowTests.WhenShown(Of Form_UserList)(Sub(List)
-                                                                       List.SearchText.Text = "박서연"
+                                                                       List.SearchText.Text = "최영수"
                                                                        Raise(List.SearchButton, "OnClick", EventArgs.Empty)
                                                                        List.CompanyTree.SelectedNode.Checked = True
                                                                        Raise(List.Ok_Button, "OnClick", EventArgs.Empty)
                                                                    End Sub)
                        Dialog.MainMenu_초대하기.PerformClick()
-                       Assert.Equal("3명", Dialog.Label4.Text)
-                       Assert.True(Dialog.Panel5.Visible)
-                       Assert.NotNull(Carol.WaitFrame("MSAV1" & Dialog.DialogGuid))
-                       Type(Dialog, "welcome carol")
-                       Assert.Equal("welcome carol", Said(Carol.WaitFrame("MSAQ1" & Dialog.DialogGuid)))
-                       Assert.Equal("welcome carol", Said(Bob.WaitFrame("MSAQ1" & Dialog.DialogGuid)))
-                   End Using
-               End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub TheInvitationThePartnerMakesJoinsTheNewcomerToTheOpenWindow()
-        UI.Run(Sub()
-                   Dim Window As Form_Main = SignIn("alice", "alice1")
-                   Using Bob As New ProtocolClient(Port), Carol As New ProtocolClient(Port)
-                       Bob.SignIn("bob", "bob1")
-                       Carol.SignIn("carol", "carol1")
-                       Dim Dialog As Form_Dialog = OpenChat(Window, "bob")
-                       Bob.Send("AV" & Dialog.DialogGuid & STX & "bob" & STX & "alice" & ETX & "bob" & ETX & "carol" & ETX & STX & "돋움" & ETX & "9" & ETX & "0" & ETX & "-16777216" & STX & "[사원] 박서연 님을 대화에 초대 했습니다.")
-                       Assert.True(UI.WaitFor(Function() Dialog.Label4.Text = "3명"))
-                       Assert.True(Dialog.Panel5.Visible)
-                       Type(Dialog, "hello both")
-                       Assert.Equal("hello both", Said(Carol.WaitFrame("MSAQ1" & Dialog.DialogGuid)))
-                       Assert.Equal("hello both", Said(Bob.WaitFrame("MSAQ1" & Dialog.DialogGuid)))
+                       Assert.Equal("4명", Dialog.Label4.Text)
+                       Assert.NotNull(Dave.WaitFrame("MSAV1" & Dialog.DialogGuid))
+                       Type(Dialog, "welcome")
+                       For Each Other As ProtocolClient In {Bob, Carol, Dave}
+                           Assert.Equal("welcome", Said(Other.WaitFrame("MSAQ1" & Dialog.DialogGuid)))
+                       Next
                    End Using
                End Sub)
     End Sub
