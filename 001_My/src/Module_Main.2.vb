@@ -451,18 +451,21 @@ Partial Module Module_Main
     ' and those of Text that Mono's RichTextBox writes as \' and the character's code in hex, which
     ' no reader takes back. RTF without either, such as .NET Framework's, stays as it is.
     Public Function EscapeRtf(ByVal Rtf As String, Optional ByVal Text As String = "") As String
+        Dim Escaped As New System.Text.StringBuilder
+        Dim Add = Sub(Part As String)
+                      For Each Character As Char In Part
+                          Escaped.Append(If(AscW(Character) > 127, "\u" & AscW(Character) & "?", Character))
+                      Next
+                  End Sub
         Dim Position As Integer = 0
         For Each Character As Char In Text
             Dim Written As String = "\'" & Hex(AscW(Character))
-            If AscW(Character) > 127 AndAlso Rtf.IndexOf(Written, Position, StringComparison.Ordinal) >= 0 Then
-                Position = Rtf.IndexOf(Written, Position, StringComparison.Ordinal)
-                Rtf = Rtf.Remove(Position, Written.Length).Insert(Position, Character)
-            End If
+            Dim Found As Integer = If(AscW(Character) > 127, Rtf.IndexOf(Written, Position, StringComparison.Ordinal), -1)
+            If Found < 0 Then Continue For
+            Add(Rtf.Substring(Position, Found - Position) & Character)
+            Position = Found + Written.Length
         Next
-        Dim Escaped As New System.Text.StringBuilder
-        For Each Character As Char In Rtf
-            Escaped.Append(If(AscW(Character) > 127, "\u" & AscW(Character) & "?", Character))
-        Next
+        Add(Rtf.Substring(Position))
         Return Escaped.ToString()
     End Function
 
