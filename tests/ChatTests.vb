@@ -141,10 +141,7 @@ Public Class ChatTests
         Dim Dialog As Form_Dialog = OpenChat(Window, IDs)
         Type(Dialog, Line)
         Partner.WaitFrame("MSAQ1" & Dialog.DialogGuid)
-        MainWindowTests.WhenShown(Of Form_QuetionBox)(Sub(Box)
-                                                          Box.Result = True
-                                                          Box.Close()
-                                                      End Sub)
+        AnswerYes()
         Dialog.Close()
     End Sub
 
@@ -184,10 +181,7 @@ Public Class ChatTests
                        Assert.True(UI.WaitFor(Function() UserDialogList.Values.Any(Function(Dialog) Dialog.DestinationID = "bob")))
 
                        ' Deleted after a question.
-                       MainWindowTests.WhenShown(Of Form_QuetionBox)(Sub(Box)
-                                                                         Box.Result = True
-                                                                         Box.Close()
-                                                                     End Sub)
+                       AnswerYes()
                        Raise(Past.Icon_03, "OnClick", EventArgs.Empty)
                        Assert.True(UI.WaitFor(Function() DialogList.Count = 1))
                        Assert.NotEqual(First, DialogList(0).DialogID)

@@ -13,14 +13,6 @@ Public Class FriendGroupTests
         Return Node.Nodes.Cast(Of TreeNode)().Select(Function(Member) CType(Member.Tag, UserInfoType).LoginID).ToArray()
     End Function
 
-    ' Answers the next question with OK, as its button would.
-    Private Shared Sub AnswerYes()
-        MainWindowTests.WhenShown(Of Form_QuetionBox)(Sub(Box)
-                                                            Box.Result = True
-                                                            Box.Close()
-                                                        End Sub)
-    End Sub
-
     Private Shared Sub Raise(ByVal Tree As TreeView, ByVal Name As String, ByVal Args As EventArgs)
         GetType(TreeView).GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Tree, {Args})
     End Sub

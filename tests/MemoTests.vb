@@ -62,10 +62,7 @@ Public Class MemoTests
                        Bob.Send("AZ" & Mid(ToBob(0), 6))
                        Assert.True(UI.WaitFor(Function() SendMemoList.Count = 2 AndAlso SendMemoList.Exists(Function(Item) Item.Text = "확인")))
 
-                       MainWindowTests.WhenShown(Of Form_QuetionBox)(Sub(Question)
-                                                                         Question.Result = True
-                                                                         Question.Close()
-                                                                     End Sub)
+                       AnswerYes()
                        Box.ListView.Items(Box.ListView.Items.IndexOf(SendMemoList(0))).Selected = True
                        Box.DeleteButton.PerformClick()
                        Assert.True(UI.WaitFor(Function() SendMemoList.Count = 0))

@@ -68,6 +68,14 @@ Public MustInherit Class Messenger
         Pick(Window.CompanyTree, Window.CompanyTree.SelectedNode)
     End Sub
 
+    ' Answers the next question with OK, as its button would.
+    Protected Shared Sub AnswerYes()
+        MainWindowTests.WhenShown(Of Form_QuetionBox)(Sub(Box)
+                                                          Box.Result = True
+                                                          Box.Close()
+                                                      End Sub)
+    End Sub
+
     ' The text of the newest message box.
     Protected Function MessageShown() As String
         UI.WaitFor(Function() UI.OpenForm(Of Form_MessageBox)() IsNot Nothing)

@@ -139,13 +139,6 @@ Public Class SettingsTests
         Return Window.FavoriteTree.Nodes("G00001").Nodes.Cast(Of TreeNode)().Select(Function(Node) Node.Text).ToArray()
     End Function
 
-    Private Shared Sub AnswerYes()
-        MainWindowTests.WhenShown(Of Form_QuetionBox)(Sub(Box)
-                                                            Box.Result = True
-                                                            Box.Close()
-                                                        End Sub)
-    End Sub
-
     <Fact>
     Public Sub FavouriteAddedShowsInBothViewsAndIsKept()
         UI.Run(Sub()
