@@ -33,9 +33,8 @@ Partial Public Class Form_Main
             .NickName = Items(6)
             .LoginFlag = True
         End With
-        ' Auto-login, also when set in Settings, needs the ID kept.
-        If EnvironmentInfo.LoginIDSaveFlag OrElse EnvironmentInfo.AutoLogin Then WriteRegKey("Software\Brinotia\Tax Talk Messenger", "LoginID", MyInfo.LoginID)
-        If EnvironmentInfo.AutoLogin Then WriteRegKey("Software\Brinotia\Tax Talk Messenger", "LoginPassword", MyInfo.LoginPassword)
+        If EnvironmentInfo.LoginIDSaveFlag Then WriteRegKey("Software\Brinotia\Tax Talk Messenger", "LoginID", MyInfo.LoginID)
+        If EnvironmentInfo.AutoLogin Then KeepAutoLogin()
 
         MyName.Text = "[" & MyInfo.Position & "] " & MyInfo.LoginName
         MyNickNameLabel.Text = MyInfo.NickName
@@ -628,7 +627,7 @@ Partial Public Class Form_Main
     Private Sub ResultPasswordChange(ByVal ResultCode As String)
         If ResultCode = "1" Then
             MyInfo.LoginPassword = ChangedPassword
-            If EnvironmentInfo.AutoLogin Then WriteRegKey("Software\Brinotia\Tax Talk Messenger", "LoginPassword", MyInfo.LoginPassword)
+            If EnvironmentInfo.AutoLogin Then KeepAutoLogin()
             ShowMessageBox("텍스톡 메신저", "비밀번호를 변경 했습니다.", True)
         Else
             ShowMessageBox("텍스톡 메신저", "비밀번호를 변경하지 못했습니다.\n현재 비밀번호를 확인해 주세요.", True)

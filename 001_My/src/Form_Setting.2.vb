@@ -235,10 +235,7 @@ Partial Public Class Form_Setting
                 End If
                 WriteRegKey("Software\Brinotia\Tax Talk Messenger", "AutoLogin", .AutoLogin)
                 ' Signed in, auto-login keeps this session's ID and password for the next start.
-                If .AutoLogin AndAlso MyInfo.LoginFlag Then
-                    WriteRegKey("Software\Brinotia\Tax Talk Messenger", "LoginID", MyInfo.LoginID)
-                    WriteRegKey("Software\Brinotia\Tax Talk Messenger", "LoginPassword", MyInfo.LoginPassword)
-                End If
+                If .AutoLogin AndAlso MyInfo.LoginFlag Then KeepAutoLogin()
 
                 WriteRegKey("Software\Brinotia\Tax Talk Messenger", "AutoOrgnExpandAll", .AutoOrgnExpandAll)
 

@@ -324,6 +324,12 @@ Partial Module Module_Main
         MiniDialogBoxList(0, 1) = Screen.PrimaryScreen.WorkingArea.Bottom
     End Sub
 
+    ' What auto-login signs in with at the next start: this session's ID and password.
+    Public Sub KeepAutoLogin()
+        WriteRegKey(RegistryKey, "LoginID", MyInfo.LoginID)
+        WriteRegKey(RegistryKey, "LoginPassword", MyInfo.LoginPassword)
+    End Sub
+
     ' Keeps every open window above others, or lets them go, and remembers the choice.
     Public Sub SetAlwaysOnTop(ByVal Flag As Boolean)
         EnvironmentInfo.AlwaysOnTopFlag = Flag
