@@ -56,16 +56,21 @@ Public Class MainWindowTests
                End Sub)
     End Sub
 
-    ' The login window's check boxes draw their text.
+    ' The labels sized for Windows' 돋움 draw their text: the login window's check boxes and a message
+    ' box's title and lines (a label that its line does not fit stays blank).
     <Fact>
-    Public Sub LoginCheckBoxesShowTheirText()
+    Public Sub LabelsShowTheirText()
         UI.Run(Sub()
                    Dim Window As Form_Main = Main()
-                   For Each Box As Ux_Check In {Window.IDSaveCheckBox, Window.AutoLoginCheckBox}
-                       Dim Label As Label = Box.Label_01
+                   Window.LoginID.Text = ""
+                   Window.Button_Login.PerformClick()
+                   MessageShown()
+                   Dim Box As Form_MessageBox = UI.OpenForm(Of Form_MessageBox)()
+                   For Each Label As Label In {Window.IDSaveCheckBox.Label_01, Window.AutoLoginCheckBox.Label_01, Box.Label_Title, Box.Description_Label1}
                        Using Picture As New Bitmap(Label.Width, Label.Height)
                            Label.DrawToBitmap(Picture, New Rectangle(Point.Empty, Label.Size))
-                           Assert.True(Enumerable.Range(0, Label.Width * Label.Height).Any(Function(I) Picture.GetPixel(I Mod Label.Width, I \ Label.Width).ToArgb() <> Color.White.ToArgb()), Box.UxText)
+                           Dim Colours As Integer = Enumerable.Range(0, Label.Width * Label.Height).Select(Function(I) Picture.GetPixel(I Mod Label.Width, I \ Label.Width).ToArgb()).Distinct().Count()
+                           Assert.True(Colours > 1, Label.Text)
                        End Using
                    Next
                End Sub)

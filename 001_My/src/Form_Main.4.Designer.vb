@@ -198,10 +198,6 @@ Partial Class Form_Main
         Me.Panel4.Controls.Add(Me.LoginPassword)
         Me.IDSaveCheckBox = New Ux_Check With {.Location = New Point(75, 224), .Size = New Size(95, 18), .UxText = "아이디 저장"}
         Me.AutoLoginCheckBox = New Ux_Check With {.Location = New Point(180, 224), .Size = New Size(95, 18), .UxText = "자동 로그인"}
-        ' Their labels as tall as the boxes: Ux_Check's label keeps its designed 14 pixels, too low for
-        ' a 9 point line in the fonts here, and a line that does not fit is not drawn.
-        Me.IDSaveCheckBox.Label_01.Height = 18
-        Me.AutoLoginCheckBox.Label_01.Height = 18
         Me.Button_Login = New Button With {.Text = "로그인", .Location = New Point(75, 252), .Size = New Size(200, 30)}
         Me.Button_Register = New Button With {.Text = "회원가입", .Location = New Point(75, 288), .Size = New Size(200, 26)}
         Me.Label_Relogin1 = New Label With {.Text = "서버와의 연결이 끊어졌습니다.", .AutoSize = False, .TextAlign = ContentAlignment.MiddleCenter, .Location = New Point(0, 20), .Size = New Size(200, 20), .Visible = False}
