@@ -22,7 +22,7 @@ Public Class FileTransferTests
                        Assert.True(UI.WaitFor(Function() UserDialogList.ContainsKey(Guid)))
                        Dim Dialog As Form_Dialog = UserDialogList(Guid)
                        Assert.Contains("report.bin", Dialog.RichTextBox.Text)
-                       Assert.Contains("(다운로드) (다른이름으로) (취소)", Dialog.RichTextBox.Text)
+                       Assert.Contains("(다운로드)" & Chr(1) & "B001 (다른이름으로)" & Chr(1) & "H001 (취소)" & Chr(1) & "C001", Dialog.RichTextBox.Text)
 
                        ' The download link, as the chat text hands it over when clicked.
                        ChatTests.Raise(Dialog.RichTextBox, "OnLinkClicked", New LinkClickedEventArgs("(다운로드)" & Chr(1) & "B001"))
@@ -157,6 +157,51 @@ Public Class FileTransferTests
                        Dim Second As Form_Dialog = Offer(Bob, "g-cancel", 5)
                        Bob.Send("BG2" & STX & "bob" & STX & "alice" & ETX & "bob" & ETX & STX & "g-cancel" & STX & "1" & STX)
                        Assert.True(UI.WaitFor(Function() Second.RichTextBox.Text.Contains("취소")))
+                   End Using
+               End Sub)
+    End Sub
+
+    ' Of an offer of three files, one is cancelled before it is fetched, one while it runs and one
+    ' is taken back by the sender: each status line says so and the other lines stay whole, the
+    ' hidden link targets and the progress control counting in the positions as the status lines
+    ' expect. Alice's own offer, cancelled, says so in the text's colour.
+    <Fact>
+    Public Sub CancelledFilesLeaveTheOtherLinesWhole()
+        UI.Run(Sub()
+                   SignIn("alice", "alice1")
+                   Using Bob As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+                       Bob.Send("BD" & "g-three" & STX & "bob" & STX & "alice" & ETX & "bob" & ETX & STX & STX & "one.bin" & ETX & "5" & ETX & "1" & ETX & "two.bin" & ETX & "5" & ETX & "2" & ETX & "three.bin" & ETX & "5" & ETX & "3" & ETX)
+                       Assert.True(UI.WaitFor(Function() UserDialogList.ContainsKey("g-three")))
+                       Dim Dialog As Form_Dialog = UserDialogList("g-three")
+                       Dim Before() As String = Dialog.RichTextBox.Lines
+                       ChatTests.Raise(Dialog.RichTextBox, "OnLinkClicked", New LinkClickedEventArgs("(취소)" & Chr(1) & "C001"))
+                       ChatTests.Raise(Dialog.RichTextBox, "OnLinkClicked", New LinkClickedEventArgs("(다운로드)" & Chr(1) & "B002"))
+                       Bob.WaitFrame("MSBG13")
+                       Bob.Send("BG4" & STX & "bob" & STX & "alice" & STX & "g-three" & STX & "2" & STX & "0" & ETX & Convert.ToBase64String({1, 2}))
+                       Assert.True(UI.WaitFor(Function() Dialog.RichTextBox.Text.Contains(Chr(1) & "D002")))
+                       ChatTests.Raise(Dialog.RichTextBox, "OnLinkClicked", New LinkClickedEventArgs("(취소)" & Chr(1) & "D002"))
+                       Bob.Send("BG2" & STX & "bob" & STX & "alice" & ETX & "bob" & ETX & STX & "g-three" & STX & "3" & STX)
+                       Assert.True(UI.WaitFor(Function() Dialog.RichTextBox.Text.Contains("되었습니다")))
+                       Dim After() As String = Dialog.RichTextBox.Lines
+                       Assert.Equal(Before.Length, After.Length)
+                       For Index As Integer = 0 To Before.Length - 1
+                           If Before(Index).Contains(Chr(1)) Then
+                               Assert.StartsWith(If(Before(Index).Contains("C003"), "파일 다운로드가 취소 되었습니다.", "파일 다운로드를 취소 했습니다."), After(Index))
+                           Else
+                               Assert.Equal(Before(Index), After(Index))
+                           End If
+                       Next
+
+                       Dim Sent As String = Path.Combine(Path.GetTempPath(), "sent-" & Guid.NewGuid().ToString("N") & ".bin")
+                       File.WriteAllBytes(Sent, {1, 2})
+                       ChatTests.Raise(Dialog.RichTextBox, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {Sent}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+                       ChatTests.Raise(Dialog.RichTextBox, "OnLinkClicked", New LinkClickedEventArgs("(취소)" & Chr(1) & "A001"))
+                       Dim Cancelled As Integer = Dialog.RichTextBox.Text.IndexOf("파일 전송을 취소 했습니다.")
+                       Assert.True(Cancelled >= 0)
+                       Dialog.RichTextBox.Select(Cancelled, 4)
+                       Assert.NotEqual(Dialog.RichTextBox.BackColor, Dialog.RichTextBox.SelectionColor)
+                       File.Delete(Sent)
                    End Using
                End Sub)
     End Sub

@@ -35,7 +35,7 @@ Public Class VideoCallTests
                        Bob.SignIn("bob", "bob1")
                        Dim Dialog As Form_Dialog = Asked(Bob, "SA", "g-video")
                        Assert.Contains("화상채팅 허용을 요청했습니다", Dialog.RichTextBox.Text)
-                       Assert.Contains("(허용) (거부)", Dialog.RichTextBox.Text)
+                       Assert.Contains("(허용)" & Chr(1) & "M000 (거부)" & Chr(1) & "N000", Dialog.RichTextBox.Text)
                        Click(Dialog, "N000")
                        Assert.NotNull(Bob.WaitFrame("MSSB13" & STX & "alice" & STX & "bob" & STX & "g-video"))
                        Assert.Contains("화상채팅 요청을 거부 했습니다", Dialog.RichTextBox.Text)

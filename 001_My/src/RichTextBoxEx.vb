@@ -200,7 +200,8 @@ Public Class RichTextBoxEx
             If Control Is Nothing Then Exit Sub
 
             ' Every failure is swallowed, so the caller cannot tell whether the control was
-            ' inserted.
+            ' inserted; where the object cannot be embedded (no OLE, as under Mono) a space takes
+            ' its one character, so that the positions after it count as with the object.
             Try
                 ' The class id comes from the control's type, so all controls of one type share
                 ' the same clsid.
@@ -240,6 +241,8 @@ Public Class RichTextBoxEx
                 System.Runtime.InteropServices.Marshal.ReleaseComObject(stgDefault)
 
             Catch
+                _RichEdit.Select(Position, 0)
+                _RichEdit.SelectedText = " "
             End Try
 
         End Sub
@@ -325,6 +328,21 @@ Public Class RichTextBoxEx
         Editor.InsertImage(data, Position)
     End Sub
 
+    ' Text put in place of a selection that ends in a link's hidden part takes, in Mono's box, the
+    ' background colour that InsertLink gives that part; it gets the box's text colour instead.
+    Public Overrides Property SelectedText As String
+        Get
+            Return MyBase.SelectedText
+        End Get
+        Set(ByVal value As String)
+            Dim Start As Integer = Me.SelectionStart
+            MyBase.SelectedText = value
+            Me.Select(Start, value.Length)
+            If Me.SelectionColor = Me.BackColor Then Me.SelectionColor = Me.ForeColor
+            Me.Select(Start + value.Length, 0)
+        End Set
+    End Property
+
     Public Sub InsertLink(ByVal Font As Font, ByVal Text As String, ByVal HyperLink As String)
         InsertLink(Font, Text, HyperLink, Me.TextLength)
     End Sub
@@ -341,6 +359,7 @@ Public Class RichTextBoxEx
             ' Wrapping the target in \v and \v0 hides it, and Chr(1) separates it from the visible
             ' text. Text and HyperLink are inserted as raw RTF, so any braces or backslashes in
             ' them are read as RTF; their characters past ASCII are escaped.
+            Dim Expected As Integer = Me.TextLength - Me.SelectionLength + Text.Length + HyperLink.Length + 1
             Me.SelectedRtf = EscapeRtf("{\rtf1\ansicpg949 " & Text & "\v " & Chr(1) & HyperLink & "\v0}")
             Me.Select(Position, Text.Length + HyperLink.Length + 1)
             ' The link effect covers the whole span, hidden target included, so both belong to one
@@ -349,6 +368,19 @@ Public Class RichTextBoxEx
             ' Collapses the selection just after the link. For example, Position 10 with the
             ' 8-character span above puts the caret at 18.
             Me.Select(Position + Text.Length + HyperLink.Length + 1, 0)
+            ' A reader that drops hidden text (Mono's) gets the link written again as plain text, its
+            ' separator and target in the background colour, so that they still count in every
+            ' position after the link; the caret then takes the text colour for what follows.
+            If Me.TextLength < Expected Then
+                Me.Select(Position, Text.Length)
+                MyBase.SelectedText = Text & Chr(1) & HyperLink
+                Me.Select(Position, Text.Length)
+                Me.SelectionColor = Me.ForeColor
+                Me.Select(Position + Text.Length, HyperLink.Length + 1)
+                Me.SelectionColor = Me.BackColor
+                Me.Select(Position + Text.Length + HyperLink.Length + 1, 0)
+                Me.SelectionColor = Me.ForeColor
+            End If
         End If
 
     End Sub
