@@ -146,6 +146,42 @@ Public Class VideoCallTests
                End Sub)
     End Sub
 
+    ' Settings opened from the call window and cancelled while a partner's frame is drawn (its
+    ' Delay pumps the messages): the dialog ends and is gone. Were its loop left running, a quit
+    ' message (WM_QUIT, Mono's internal PostMessage) ends it after two seconds and the test fails.
+    <Fact>
+    Public Sub SettingsFromTheCallWindowEndWhileAFrameIsDrawn()
+        UI.Run(Sub()
+                   SignIn("alice", "alice1")
+                   Using Bob As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+                       Click(Asked(Bob, "SA", "g-settings"), "M000")
+                       Assert.True(UI.WaitFor(Function() UI.OpenForm(Of Form_Video)() IsNot Nothing))
+                       Dim Video As Form_Video = UI.OpenForm(Of Form_Video)()
+                       Dim Shown As Form_Setting = Nothing
+                       Dim Returned As Boolean = False
+                       MainWindowTests.WhenShown(Of Form_Setting)(Sub(Settings)
+                                                                       Shown = Settings
+                                                                       Video.BeginInvoke(New MethodInvoker(AddressOf Settings.Cancel_Button1.PerformClick))
+                                                                       Video.Delay(300)
+                                                                       Dim Watch As New Timer With {.Interval = 2000}
+                                                                       AddHandler Watch.Tick, Sub()
+                                                                                                  Watch.Stop()
+                                                                                                  If Returned Then Return
+                                                                                                  Dim Post As Reflection.MethodInfo = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethods(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).First(Function(Method) Method.Name = "PostMessage" AndAlso Method.GetParameters().Length = 4)
+                                                                                                  Post.Invoke(Nothing, {Video.Handle, [Enum].ToObject(Post.GetParameters()(1).ParameterType, 18), IntPtr.Zero, IntPtr.Zero})
+                                                                                              End Sub
+                                                                       Watch.Start()
+                                                                   End Sub)
+                       Dim Started As Date = Now
+                       Video.MainMenu_환경설정.PerformClick()
+                       Returned = True
+                       Assert.True(Now - Started < TimeSpan.FromSeconds(2))
+                       Assert.True(Shown.IsDisposed)
+                   End Using
+               End Sub)
+    End Sub
+
 End Class
 
 ' The other end of a call, scripted: it speaks the call socket's messages (instruction, length, bytes).

@@ -11,7 +11,11 @@ Partial Public Class Form_Setting
 
     Private Sub EnvironmentSetting_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Call ReduceMemory()
-        Me.Dispose()
+    End Sub
+    ' Disposed when ShowDialog takes its window away, after the dialog's loop: disposed inside the
+    ' loop, Mono's loop ends only on a quit message that a DoEvents (a call's frames) can take.
+    Private Sub EnvironmentSetting_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
+        If Not Me.RecreatingHandle AndAlso Not Me.Disposing Then Me.Dispose()
     End Sub
     Private Sub EnvironmentSetting_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
