@@ -328,18 +328,30 @@ Public Class RichTextBoxEx
         Editor.InsertImage(data, Position)
     End Sub
 
+    ' Set where the reader dropped hidden text and InsertLink hides link targets by their colour.
+    Private HidesByColour As Boolean
+
     ' Text put in place of a selection that ends in a link's hidden part takes, in Mono's box, the
-    ' background colour that InsertLink gives that part; it gets the box's text colour instead.
+    ' background colour that InsertLink gives that part; it gets the box's text colour instead. A
+    ' target left just after it (a status line's fixed length stops before the last one), which
+    ' Mono's box gives the new text's colour, is hidden again.
     Public Overrides Property SelectedText As String
         Get
             Return MyBase.SelectedText
         End Get
         Set(ByVal value As String)
             Dim Start As Integer = Me.SelectionStart
+            Dim After As Integer = Start + value.Length
             MyBase.SelectedText = value
             Me.Select(Start, value.Length)
             If Me.SelectionColor = Me.BackColor Then Me.SelectionColor = Me.ForeColor
-            Me.Select(Start + value.Length, 0)
+            Dim Shown As String = If(HidesByColour, Me.Text, "")
+            If After < Shown.Length AndAlso Shown(After) = Chr(1) Then
+                Dim Ending As Integer = Shown.IndexOfAny({" "c, ChrW(13), ChrW(10)}, After)
+                Me.Select(After, If(Ending < 0, Shown.Length, Ending) - After)
+                Me.SelectionColor = Me.BackColor
+            End If
+            Me.Select(After, 0)
         End Set
     End Property
 
@@ -372,6 +384,7 @@ Public Class RichTextBoxEx
             ' separator and target in the background colour, so that they still count in every
             ' position after the link; the caret then takes the text colour for what follows.
             If Me.TextLength < Expected Then
+                HidesByColour = True
                 Me.Select(Position, Text.Length)
                 MyBase.SelectedText = Text & Chr(1) & HyperLink
                 Me.Select(Position, Text.Length)
