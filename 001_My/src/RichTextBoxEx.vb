@@ -331,8 +331,8 @@ Public Class RichTextBoxEx
     ' Set where the reader dropped hidden text and InsertLink hides link targets by their colour.
     Private HidesByColour As Boolean
 
-    ' Text put in place of a selection that ends in a link's hidden part takes, in Mono's box, the
-    ' background colour that InsertLink gives that part; it gets the box's text colour instead. A
+    ' In a box that hides link targets by colour, text put in place of a selection that ends in a
+    ' target takes, in Mono's box, the background colour; it gets the box's text colour instead. A
     ' target left just after it (a status line's fixed length stops before the last one), which
     ' Mono's box gives the new text's colour, is hidden again.
     Public Overrides Property SelectedText As String
@@ -343,15 +343,17 @@ Public Class RichTextBoxEx
             Dim Start As Integer = Me.SelectionStart
             Dim After As Integer = Start + value.Length
             MyBase.SelectedText = value
-            Me.Select(Start, value.Length)
-            If Me.SelectionColor = Me.BackColor Then Me.SelectionColor = Me.ForeColor
-            Dim Shown As String = If(HidesByColour, Me.Text, "")
-            If After < Shown.Length AndAlso Shown(After) = Chr(1) Then
-                Dim Ending As Integer = Shown.IndexOfAny({" "c, ChrW(13), ChrW(10)}, After)
-                Me.Select(After, If(Ending < 0, Shown.Length, Ending) - After)
-                Me.SelectionColor = Me.BackColor
+            If HidesByColour Then
+                Me.Select(Start, value.Length)
+                If Me.SelectionColor = Me.BackColor Then Me.SelectionColor = Me.ForeColor
+                Dim Shown As String = Me.Text
+                If After < Shown.Length AndAlso Shown(After) = Chr(1) Then
+                    Dim Ending As Integer = Shown.IndexOfAny({" "c, ChrW(13), ChrW(10)}, After)
+                    Me.Select(After, If(Ending < 0, Shown.Length, Ending) - After)
+                    Me.SelectionColor = Me.BackColor
+                End If
+                Me.Select(After, 0)
             End If
-            Me.Select(After, 0)
         End Set
     End Property
 
