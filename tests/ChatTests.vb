@@ -65,6 +65,9 @@ Public Class ChatTests
                    Using Bob As New ProtocolClient(Port)
                        Bob.SignIn("bob", "bob1")
                        Dim Dialog As Form_Dialog = OpenChat(Window, "bob")
+                       ' Ctrl+C in an empty conversation copies nothing and goes on.
+                       Dialog.RichTextBox.Clear()
+                       Raise(Dialog.RichTextBox, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.C))
                        ' Size 12 chosen with OK; then size 14 looked at and the dialog cancelled.
                        For Each Answer As DialogResult In {DialogResult.OK, DialogResult.Cancel}
                            MainWindowTests.WhenShown(CommonDialog, Sub(Shown)

@@ -118,6 +118,29 @@ Public Class FileTransferTests
                End Sub)
     End Sub
 
+    ' Two files dropped with one send slot free: the first is offered, the second is shown as not sent.
+    <Fact>
+    Public Sub AFilePastTheFreeSendSlotsIsShownAsNotSent()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Using Bob As New ProtocolClient(Port)
+                       Bob.SignIn("bob", "bob1")
+                       Dim Dialog As Form_Dialog = ChatTests.OpenChat(Window, "bob")
+                       Dim Slots() As FileSendInfoType = GetType(Form_Dialog).GetField("FileSendInfoList", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Dialog)
+                       For Slot As Integer = 2 To UBound(Slots)
+                           Slots(Slot).IsUse = True
+                       Next
+                       Dim Files() As String = {Path.GetTempFileName(), Path.GetTempFileName()}
+                       Array.ForEach(Files, Sub(Name) File.WriteAllBytes(Name, {1}))
+                       ChatTests.Raise(Dialog.RichTextBox, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, Files), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+                       Dim Triples() As String = Bob.WaitFrame("MSBD1" & Dialog.DialogGuid).Split(ChrW(2))(4).Split(ChrW(3))
+                       Assert.Equal(4, Triples.Length)
+                       Assert.EndsWith(Path.GetFileName(Files(0)), Triples(0))
+                       Assert.Contains("전송 버퍼 초과로 파일 전송을 할 수 없습니다.", Dialog.RichTextBox.Text)
+                   End Using
+               End Sub)
+    End Sub
+
     ' Bob offers a small file; the chat window that shows the offer.
     Private Function Offer(ByVal Bob As ProtocolClient, ByVal Guid As String, ByVal Size As Integer) As Form_Dialog
         Bob.Send("BD" & Guid & STX & "bob" & STX & "alice" & ETX & "bob" & ETX & STX & STX & "notes.txt" & ETX & Size & ETX & "1" & ETX)

@@ -38,6 +38,9 @@ Public Class MemoTests
                        Assert.Contains("lunch at noon", Box.RichTextBox.Text)
                        Assert.NotNull(Bob.WaitFrame("MSAZ1m-1" & STX & "alice"))
                        Assert.True(UI.WaitFor(Function() Window.MemoLabel.Text = "(0)"))
+                       ' A refresh the server refused ("AA0", no count) leaves the count as it is.
+                       Window.SocketDataArrivalProcess(Nothing, "MSAA0")
+                       Assert.Equal("(0)", Window.MemoLabel.Text)
                    End Using
                End Sub)
     End Sub

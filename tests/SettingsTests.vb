@@ -68,6 +68,30 @@ Public Class SettingsTests
                End Sub)
     End Sub
 
+    ' A receive folder that cannot be made: saving says so, and the window stays open.
+    <Fact>
+    Public Sub SettingsThatCannotBeSavedSaySo()
+        UI.Run(Sub()
+                   Dim Window As Form_Main = SignIn("alice", "alice1")
+                   Dim OldFolder As String = EnvironmentInfo.FileReceivePath
+                   Dim StillOpen As Boolean
+                   Try
+                       MainWindowTests.WhenShown(Of Form_Setting)(Sub(Settings)
+                                                                      Settings.FileReceivePath.Text = IO.Path.Combine(IO.Path.GetTempFileName(), "received")
+                                                                      Settings.Ok_Button1.PerformClick()
+                                                                      StillOpen = Settings.Visible
+                                                                      Settings.Close()
+                                                                  End Sub)
+                       Window.Menu_환경설정.PerformClick()
+                       Assert.True(StillOpen)
+                       Assert.Equal("환경 설정 저장 중 오류가 발생 했습니다.\n", MessageShown())
+                   Finally
+                       WriteRegKey(Key, "FileReceivePath", OldFolder)
+                       ReadEnvironmentInfo()
+                   End Try
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub ServerAddressChangedWhileSignedOutIsUsedAndKept()
         UI.Run(Sub()
@@ -154,6 +178,10 @@ Public Class SettingsTests
                    Favor.Ok_Button1.PerformClick()
                    Assert.Contains("사내 게시판", Favor.FavoriteTree.Nodes("G00001").Nodes.Cast(Of TreeNode)().Select(Function(Node) Node.Text))
                    Assert.True(UI.WaitFor(Function() Favourites(Window).Contains("사내 게시판")))
+                   ' Found by search in the window it was added in.
+                   Favor.SearchTextBox.Text = "사내"
+                   ChatTests.Raise(Favor.SearchButton, "OnClick", EventArgs.Empty)
+                   Assert.Equal("사내 게시판", Favor.FavoriteTree.SelectedNode.Text)
 
                    ' Kept across a new sign-in.
                    Favor.Close()

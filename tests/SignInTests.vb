@@ -142,6 +142,34 @@ Public Class SignInTests
                End Sub)
     End Sub
 
+    ' A server lost in the middle of a message: what came of it is not joined to the first message
+    ' of the next connection.
+    <Fact>
+    Public Sub AReconnectStartsWithoutTheLostConnectionsHalfMessage()
+        Dim Listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Listener.Start()
+        Dim Socket As New Class_Socket With {.RemoteHost = "127.0.0.1", .RemotePort = CType(Listener.LocalEndpoint, Net.IPEndPoint).Port}
+        Dim Received As New Concurrent.BlockingCollection(Of String)
+        AddHandler Socket.SocketDataArrival, Sub(Work, Data) Received.Add(Data)
+        Dim Closed As New Threading.ManualResetEvent(False)
+        AddHandler Socket.SocketClose, Sub(Code) Closed.Set()
+        Socket.Connect()
+        Using Lost As Net.Sockets.TcpClient = Listener.AcceptTcpClient()
+            Lost.GetStream().Write(Text.Encoding.UTF8.GetBytes("MSAA1"), 0, 5)
+            Threading.Thread.Sleep(200)
+        End Using
+        Assert.True(Closed.WaitOne(5000))
+        Socket.Connect()
+        Using Back As Net.Sockets.TcpClient = Listener.AcceptTcpClient()
+            Back.GetStream().Write(Text.Encoding.UTF8.GetBytes("MSAA12" & ChrW(&H7F)), 0, 7)
+            Dim Data As String = Nothing
+            Assert.True(Received.TryTake(Data, 5000))
+            Assert.Equal("MSAA12", Data)
+        End Using
+        Socket.Close()
+        Listener.Stop()
+    End Sub
+
     <Fact>
     Public Sub LogoutBringsBackTheLoginPanel()
         UI.Run(Sub()

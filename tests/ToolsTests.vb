@@ -31,18 +31,32 @@ Public Class ToolsTests
 
                    ' Saved through the save dialog as a bitmap: the second type in its list.
                    Dim Saved As String = Path.Combine(Path.GetTempPath(), "capture-" & Guid.NewGuid().ToString("N") & ".bmp")
-                   WhenDialogShown("DialogForm", Sub(Dialog)
-                                                     Dim Boxes As List(Of ComboBox) = Descendants(Dialog).OfType(Of ComboBox)().ToList()
-                                                     Boxes.First(Function(Box) Box.DropDownStyle = ComboBoxStyle.DropDownList).SelectedIndex = 1
-                                                     Boxes.First(Function(Box) Box.DropDownStyle = ComboBoxStyle.DropDown).Text = Saved
-                                                     Descendants(Dialog).OfType(Of Button)().First(Function(Button) Button.Text.Contains("Save")).PerformClick()
-                                                 End Sub)
+                   Dim SaveAs = Sub(Target As String) WhenDialogShown("DialogForm", Sub(Dialog)
+                                                                        Dim Boxes As List(Of ComboBox) = Descendants(Dialog).OfType(Of ComboBox)().ToList()
+                                                                        Boxes.First(Function(Box) Box.DropDownStyle = ComboBoxStyle.DropDownList).SelectedIndex = 1
+                                                                        Boxes.First(Function(Box) Box.DropDownStyle = ComboBoxStyle.DropDown).Text = Target
+                                                                        Descendants(Dialog).OfType(Of Button)().First(Function(Button) Button.Text.Contains("Save")).PerformClick()
+                                                                    End Sub)
+                   SaveAs(Saved)
                    Capture.btnSaveAs.PerformClick()
                    Assert.True(File.Exists(Saved))
                    Using Picture As Image = Image.FromFile(Saved)
                        Assert.Equal(Imaging.ImageFormat.Bmp, Picture.RawFormat)
                        Assert.Equal(Capture.pic.Width, Picture.Width)
                    End Using
+
+                   ' Saved with no picture shown (moved, then the size locked): the user is told.
+                   Capture.chkHold.Checked = False
+                   Capture.Left += 10
+                   Capture.chkHold.Checked = True
+                   Dim Said As String = Nothing
+                   SaveAs(Saved.Replace(".bmp", "-none.bmp"))
+                   WhenDialogShown("MessageBoxForm", Sub(Box)
+                                                         Said = Box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Box)
+                                                         Box.Close()
+                                                     End Sub)
+                   Capture.btnSaveAs.PerformClick()
+                   Assert.StartsWith("그림을 저장하지 못했습니다.", Said)
                End Sub)
     End Sub
 

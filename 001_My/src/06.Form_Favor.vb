@@ -145,7 +145,7 @@ Public Class Form_Favor
     Private Sub Form_MemoBox_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
         '창크기 조절 그림 변환
-        If WindowFormState = True Then
+        If WindowFormState = True AndAlso Me.WindowState = FormWindowState.Normal Then
             WindowFormState = False
             PictureBox_Max.Image = Resource_Messenger.최대화1
             ToolTip1.SetToolTip(PictureBox_Max, "크게")
@@ -224,7 +224,7 @@ Public Class Form_Favor
 #Region "폼Fav"
 
     '즐겨찾기 설정
-    Dim FavoriteList As New ArrayList()
+    Friend FavoriteList As New ArrayList()
     Public Sub DisplayFavor()
 
         Dim UserInfo As New UserInfoType
@@ -234,6 +234,7 @@ Public Class Form_Favor
         '즐겨찾기 설정
         FavoriteTree.BeginUpdate()
         FavoriteTree.Nodes.Clear()
+        FavoriteList.Clear()
 
         '바로가기
         LinkNode = FavoriteTree.Nodes.Add("G00000", "바로가기")
@@ -280,7 +281,8 @@ Public Class Form_Favor
 
                 End Select
 
-                ' Search walks FavoriteList in load order, not the tree.
+                ' Search walks FavoriteList in load order, not the tree; the add, edit and delete
+                ' windows keep it in step with the tree.
                 FavoriteList.Add(Node)
 
             End If
@@ -512,6 +514,7 @@ Public Class Form_Favor
                 '즐겨찾기 설정
                 For Each Node As TreeNode In FavoriteTree.SelectedNodes
                     Node.Remove()
+                    FavoriteList.Remove(Node)
                 Next
 
                 '즐겨찾기 추가

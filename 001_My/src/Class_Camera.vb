@@ -408,6 +408,8 @@ Public Class Class_Camera
         Dim Guid As Guid = GetType(DirectShow.IAMStreamConfig).GUID
         Dim streamConfig As DirectShow.IAMStreamConfig = Nothing
         Dim tmp As Object = Nothing
+        ' The probe's own filter, so a running preview's capture filter is left as it is.
+        Dim VideoCapture As IBaseFilter = Nothing
 
         Try
 
@@ -435,7 +437,7 @@ Public Class Class_Camera
 
                                 If iCount > 0 Then
 
-                                    For i As Integer = 0 To iCount
+                                    For i As Integer = 0 To iCount - 1
 
                                         Dim mt As New AMMediaType()
                                         Dim pSCC As IntPtr = IntPtr.Zero
@@ -503,6 +505,11 @@ Public Class Class_Camera
         Catch
         End Try
 
+        Try
+            Marshal.ReleaseComObject(VideoCapture)
+        Catch
+        End Try
+
         GraphBuilder = Nothing
         CaptureGraph = Nothing
 
@@ -547,7 +554,7 @@ Public Class Class_Camera
 
             If iCount > 0 Then
 
-                For i As Integer = 0 To iCount
+                For i As Integer = 0 To iCount - 1
 
                     Dim mt As New AMMediaType()
                     Dim pSCC As IntPtr = IntPtr.Zero
@@ -565,6 +572,8 @@ Public Class Class_Camera
                         If _VideoInfo.BmiHeader.Planes = 1 AndAlso (_VideoInfo.BmiHeader.Width = Width And _VideoInfo.BmiHeader.Height = Height) Then
 
                             streamConfig.SetFormat(mt)
+                            Marshal.FreeCoTaskMem(pSCC)
+                            DsUtils.FreeAMMediaType(mt)
                             Exit Sub
 
                         End If

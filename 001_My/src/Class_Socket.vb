@@ -75,7 +75,11 @@ Public Class Class_Socket
     Public Sub Connect()
         Try
             SocketCloseFlag = False
-            ProcessQueue.Clear()
+            SyncLock ProcessQueue
+                ProcessQueue.Clear()
+            End SyncLock
+            ' -> 이전 연결에서 받다 만 데이터는 버림
+            TotalReceiveBufferSize = 0
 
             UserSocket = New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
             UserSocket.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, True)
@@ -249,6 +253,7 @@ Public Class Class_Socket
 
                 Do Until ProcessQueue.Count = 0
                     SyncLock ProcessQueue
+                        If ProcessQueue.Count = 0 Then Exit Do
                         ProcessInfo = ProcessQueue.Dequeue
                     End SyncLock
 

@@ -518,6 +518,7 @@ Partial Public Class Form_Dialog
                 ' Read here so the overflow notice below can still show the size when no slot is
                 ' found.
                 Dim FileSize As Int64 = My.Computer.FileSystem.GetFileInfo(ReceiveData(ImagePos)).Length
+                IsSendFile = False
                 For i = 1 To UBound(FileSendInfoList)
                     With FileSendInfoList(i)
                         If Not .IsUse Then
@@ -627,8 +628,9 @@ Partial Public Class Form_Dialog
                     RichTextBox.AppendText(vbCrLf)
                 End If
             Next
-            ' All accepted files go out in one frame after the loop, not one frame per file.
-            Form_Main.Socket.SendData(SendData)
+            ' All accepted files go out in one frame after the loop, not one frame per file; with
+            ' no file accepted (no triple ends the frame with ETX) nothing is sent.
+            If SendData.EndsWith(vbEtx) Then Form_Main.Socket.SendData(SendData)
             If DialogTitleData.Length = 0 Then
                 DialogTitleData = DisplayTitle
             End If

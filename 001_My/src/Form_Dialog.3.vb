@@ -104,6 +104,7 @@ Partial Public Class Form_Dialog
 
 			Position.X = 2
 			Position.Y = 30
+			UserListMenu.Show(sender, Position)
 		End If
 	End Sub
 

@@ -168,7 +168,7 @@ Partial Public Class Form_Dialog
                         RichTextBox.SelectionStart = FileSendInfoList(I).EventIndex
                         RichTextBox.SelectionLength = 26
                         RichTextBox.SelectionFont = New Font("돋움", 9)
-                        RichTextBox.SelectedText = "파일 전송을 완료 했습니다.           "
+                        RichTextBox.SelectedText = "파일 전송을 취소 했습니다.           "
                         TextBox.Focus()
 
                         For Each UserInfo In List_Dialog.Keys
@@ -610,8 +610,9 @@ Partial Public Class Form_Dialog
         ' The Visible check keeps the modal settings dialog from being opened a second time.
         If Not Form_Setting.Visible Then
             Form_Setting.Button_01_Click(Form_Setting.Button_03, Nothing)
+            ' Focused when the dialog is shown.
+            Form_Setting.ActiveControl = Form_Setting.MyNickNameText
             Form_Setting.ShowDialog(Me)
-            Form_Setting.MyNickNameText.Focus()
         End If
     End Sub
 

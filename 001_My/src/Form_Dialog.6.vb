@@ -118,12 +118,12 @@ Partial Public Class Form_Dialog
             Next
 
             ' This strips the CRLF added after the last line. An empty source gives one empty
-            ' line, which leaves an empty string here.
+            ' line, which leaves an empty string here, and nothing is copied.
             If Len(sString) > 0 Then
                 sString = Mid(sString, 1, Len(sString) - 2)
             End If
 
-            Clipboard.SetText(sString, TextDataFormat.UnicodeText)
+            If sString <> "" Then Clipboard.SetText(sString, TextDataFormat.UnicodeText)
         End If
 
         e.Handled = True

@@ -193,10 +193,10 @@ Public Class Form_Exception
     '최대화된 상태에서 현재 폼을 종료하면 그다음 들어오는 폼도 최대화된채로 켜지기 때문에 예외 처리를 해주어 최대화된채로 창이 오픈 되는것을 막았다.
     Private Sub Form_MemoBox_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
 
-        ' Any resize clears the flag, not only a return from maximized: dragging the resize grip,
-        ' a restore, or minimizing. After that the button shows the maximize images and tooltip
-        ' again.
-        If WindowFormState = True Then
+        ' A resize that leaves the window in its normal state clears the flag: dragging the resize
+        ' grip or a restore, not minimizing. After that the button shows the maximize images and
+        ' tooltip again.
+        If WindowFormState = True AndAlso Me.WindowState = FormWindowState.Normal Then
             WindowFormState = False
             PictureBox_Max.Image = Resource_Messenger.최대화1
             ToolTip1.SetToolTip(PictureBox_Max, "크게")

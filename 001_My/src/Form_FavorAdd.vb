@@ -114,6 +114,7 @@ Public Class Form_FavorAdd
             ' The old node is removed only after confirmation, and the new one is appended under
             ' G00001, so an edited favorite moves to the end.
             SelectNode.Remove()
+            Form_Favor.FavoriteList.Remove(SelectNode)
         End If
 
         Dim StartCount As TreeNode = New TreeNode(Trim(LinkText.Text), 9, 9)
@@ -132,6 +133,7 @@ Public Class Form_FavorAdd
         ' The tree needs a top-level node keyed G00001, otherwise the lookup returns Nothing and
         ' Add throws.
         Form_Favor.FavoriteTree.Nodes("G00001").Nodes.Add(StartCount)
+        Form_Favor.FavoriteList.Add(StartCount)
         Me.Close()
     End Sub
 End Class

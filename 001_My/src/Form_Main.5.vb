@@ -62,6 +62,9 @@ Partial Public Class Form_Main
                             If sItem <> "" Then SendData(sItem)
                         Next
                     End If
+                ElseIf count = 1 Then
+                    ' One user among the selected nodes: asked and sent as a single removal.
+                    If ShowQuestionBox("텍스톡 메신저", inviteUserName & "\n님을 친구 목록에서 삭제합니다.", False) = True Then SendData(Replace(sData, Chr(127), ""))
                 End If
             End If
 
@@ -122,6 +125,8 @@ Partial Public Class Form_Main
                                 If sItem <> "" Then SendData(sItem)
                             Next
                         End If
+                    ElseIf count = 1 Then
+                        If ShowQuestionBox("텍스톡 메신저", inviteUserName & " 님을\n" & targetUserInfo.LoginName & " 그룹에 추가 합니다.", False) = True Then SendData(Replace(sData, Chr(127), ""))
                     End If
                 End If
             End If

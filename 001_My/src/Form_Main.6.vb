@@ -48,7 +48,8 @@ Partial Public Class Form_Main
     Private Sub Menu_내대화명설정_Click(sender As Object, e As EventArgs) Handles MiniPopupMenu_내대화명설정.Click
         If Not Form_Setting.Visible Then
             Form_Setting.Button_01_Click(Form_Setting.Button_03, Nothing)
-            Form_Setting.MyNickNameText.Focus()
+            ' Focused when the dialog is shown.
+            Form_Setting.ActiveControl = Form_Setting.MyNickNameText
 
             Form_Setting.ShowDialog(Me)
         End If
@@ -512,7 +513,9 @@ Partial Public Class Form_Main
         Dim Bm As Bitmap
         Dim Flag As Integer
 
-        g.FillRectangle(New SolidBrush(backColor), e.CellBounds)
+        Dim Fill As New SolidBrush(backColor)
+        g.FillRectangle(Fill, e.CellBounds)
+        Fill.Dispose()
         Select Case e.ColumnIndex
             Case 0
                 Bm = CType(ImageList1.Images(0), Bitmap)
@@ -565,6 +568,7 @@ Partial Public Class Form_Main
                     TextRenderer.DrawText(e.Graphics, Format(Val(Mid(DialogList(e.RowIndex).DialogDate, 9, 6)), "00:00:00") & " ", serifFont, New Rectangle(ICX, ICY + ICH + 12, ICW, ICH), Color.Gray, TextFormatFlags.Right Or TextFormatFlags.PreserveGraphicsClipping)
                 End If
         End Select
+        serifFont.Dispose()
         e.Handled = True
     End Sub
 

@@ -170,9 +170,8 @@ Partial Public Class Form_Main
 
         MsgBox("검색기록 및 쿠키 불필요한 파일을 자동으로 지웁니다. ^_^ ", MsgBoxStyle.OkOnly)
 
-        ' Process.Start returns without waiting, so the next message can appear while clearing is
-        ' still running.
-        Process.Start("rundll32.exe", "InetCpl.cpl,ClearMyTracksByProcess 4351")
+        ' The clearing is waited for, so the next message appears once it has finished.
+        Process.Start("rundll32.exe", "InetCpl.cpl,ClearMyTracksByProcess 4351").WaitForExit()
 
         MsgBox("삭제완료하였습니다. 시작프로그램을 정리해서 시스템의 속도를 올려보세요. ^_^ ", MsgBoxStyle.OkOnly)
 
@@ -382,10 +381,9 @@ Partial Public Class Form_Main
         ' Fields are separated by Chr(2), and the first field is the count shown in the label.
         Dim RecvData() = Split(Data, Chr(2))
 
-        Dim MemoSize As Integer = CInt(RecvData(0))
-
-
         Try
+            Dim MemoSize As Integer = CInt(RecvData(0))
+
             If ResultCode = "1" Then
 
 

@@ -333,7 +333,8 @@ Partial Public Class Form_Main
                         Case "6" '통신제어 연결하기(이벤트 발생시켜서 연결해주기)
                             xAgent.Connect()
                     End Select
-                Catch
+                Catch ex As Exception
+                    ShowMessageBox("텍스톡 메신저", "원격제어 신호 처리 중 오류가 발생 했습니다.", True)
                 End Try
         End Select
     End Sub
@@ -379,7 +380,8 @@ Partial Public Class Form_Main
                                 My.Forms.Form_Video.ChangeConnect()
                             End If
                     End Select
-                Catch
+                Catch ex As Exception
+                    ShowMessageBox("텍스톡 메신저", "화상채팅 신호 처리 중 오류가 발생 했습니다.", True)
                 End Try
         End Select
     End Sub

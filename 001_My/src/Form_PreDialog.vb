@@ -196,7 +196,7 @@ Public Class Form_PreDialog
     End Sub
 
     Private Sub Form_MemoBox_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
-        If WindowFormState = True Then
+        If WindowFormState = True AndAlso Me.WindowState = FormWindowState.Normal Then
             WindowFormState = False
             PictureBox_Max.Image = Resource_Messenger.최대화1
             ToolTip1.SetToolTip(PictureBox_Max, "크게")
@@ -649,7 +649,9 @@ Public Class Form_PreDialog
             Dim h As Integer = e.CellStyle.Padding.Top + e.CellStyle.Padding.Bottom + 12
 
             'Draw the cell background
-            g.FillRectangle(New SolidBrush(scolor), e.CellBounds)
+            Dim Fill As New SolidBrush(scolor)
+            g.FillRectangle(Fill, e.CellBounds)
+            Fill.Dispose()
 
             Select Case e.ColumnIndex
                 Case 0
@@ -669,6 +671,7 @@ Public Class Form_PreDialog
                         TextRenderer.DrawText(e.Graphics, List_01(e.RowIndex).Name, szFont, New Rectangle(x, y + 6, w, h), System.Drawing.Color.Black, TextFormatFlags.EndEllipsis Or TextFormatFlags.PreserveGraphicsClipping)
                     End If
             End Select
+            szFont.Dispose()
 
             e.Handled = True 'Tell windows we've handled the paint here
         End If

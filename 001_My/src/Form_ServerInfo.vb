@@ -58,9 +58,11 @@ Public Class Form_ServerInfo
         ElseIf Trim(Text_02.Text) = "" Then
             ShowMessageBox("텍스톡 메신저", "서버 포트가 없습니다.", True)
             Exit Sub
+        ElseIf Not IsNumeric(Trim(Text_02.Text)) Then
+            ShowMessageBox("텍스톡 메신저", "서버 포트가 올바르지 않습니다.", True)
+            Exit Sub
         End If
 
-        ' Val reads only leading digits: "80ab" saves as 80, and "abc" saves as 0.
         EnvironmentInfo.IsFirst = False
         MessengerServerIP = Trim(Text_01.Text)
         MessengerServerPortNo = Val(Text_02.Text)

@@ -324,6 +324,9 @@ Partial Public Class Form_Setting
             If Trim(MessengerServerIPText.Text) = "" Then
                 Call ShowMessageBox("텍스톡 메신저", "메신저 서버 주소가 없습니다.\n메신저 서버 주소를 입력해 주세요.", True)
                 Exit Sub
+            ElseIf Not IsNumeric(Trim(MessengerServerPortNoText.Text)) Then
+                Call ShowMessageBox("텍스톡 메신저", "메신저 서버 포트가 올바르지 않습니다.\n메신저 서버 포트를 확인해 주세요.", True)
+                Exit Sub
             Else
                 MessengerServerIP = Trim(MessengerServerIPText.Text)
                 MessengerServerPortNo = Val(MessengerServerPortNoText.Text)
@@ -389,6 +392,7 @@ Partial Public Class Form_Setting
                 Me.Close()
             End If
         Catch ex As Exception
+            ShowMessageBox("텍스톡 메신저", "환경 설정 저장 중 오류가 발생 했습니다.", True)
         End Try
     End Sub
 

@@ -321,7 +321,7 @@ Partial Public Class Form_Video
 				Dim TS As Byte() = {Data(7), Data(6), Data(5), Data(4)}
 				Timestamp = BitConverter.ToInt32(TS, 0)
 
-				Dim SI As Byte() = {Data(8), Data(9), Data(10), Data(11)}
+				Dim SI As Byte() = {Data(11), Data(10), Data(9), Data(8)}
 				SourceId = BitConverter.ToInt32(SI, 0)
 
 
@@ -799,8 +799,8 @@ Partial Public Class Form_Video
 							If waveInStart(hWaveIn) = MMSYSERR_NOERROR Then
 								IsWaveInStarted = True
 
-								StartThreadRecording()
 								Stopped = False
+								StartThreadRecording()
 
 								Return True
 							Else
@@ -894,7 +894,7 @@ Partial Public Class Form_Video
 		End Sub
 
 		Private Sub OnThreadRecording()
-			While Started AndAlso Not Stopped
+			While Started AndAlso Not Stopped AndAlso ThreadRecording Is Thread.CurrentThread
 				AutoResetEventDataRecorded.WaitOne()
 
 				SyncLock Locker
@@ -923,9 +923,12 @@ Partial Public Class Form_Video
 				End SyncLock
 			End While
 
+			' A thread that a newer Start has replaced leaves the new recording's flags alone.
 			SyncLock Locker
-				IsWaveInStarted = False
-				IsThreadRecordingRunning = False
+				If ThreadRecording Is Thread.CurrentThread Then
+					IsWaveInStarted = False
+					IsThreadRecordingRunning = False
+				End If
 			End SyncLock
 
 			Try
@@ -1302,6 +1305,7 @@ Partial Public Class Form_Video
 					Dim Handle As GCHandle = GCWaveOutHandleBuffers(CInt(WaveHeader.dwUser))
 					If Handle.IsAllocated Then
 						Handle.Free()
+						GCWaveOutHandleBuffers(CInt(WaveHeader.dwUser)) = Handle
 					End If
 
 					AutoResetEventDataPlayed.Set()

@@ -66,6 +66,7 @@ Public Class Form_cap
         DeleteDC(ScrDC)
         DeleteDC(memDC)
 
+        If oBackground IsNot Nothing Then oBackground.Dispose()
         oBackground = Bitmap.FromHbitmap(New IntPtr(memBM))
 
         DeleteObject(memBM)
@@ -84,14 +85,14 @@ Public Class Form_cap
         pic.Image = Nothing
         pic.Refresh()
 
-        ' The window's outer corner plus fixed offsets of 4 and 30 is taken as pic's top-left on
-        ' screen.
-        CaptureScreenByCoord(Me.Left + 4, Me.Top + 30, pic.Width, pic.Height)
+        ' pic's top-left on screen, whatever this system's border and title bar sizes.
+        CaptureScreenByCoord(pic.PointToScreen(Point.Empty).X, pic.PointToScreen(Point.Empty).Y, pic.Width, pic.Height)
         Dim oForeground As New Bitmap(pic.Width, pic.Height)
         Dim g As Graphics = Graphics.FromImage(oForeground)
         ' Drawing the screen-sized bitmap onto a pic-sized one keeps just its top-left part, which
         ' is the captured area.
         g.DrawImage(oBackground, 0, 0, oBackground.Width, oBackground.Height)
+        g.Dispose()
 
         pic.Image = oForeground
     End Sub
@@ -165,6 +166,7 @@ Public Class Form_cap
                 End If
             End With
         Catch FileError As Exception
+            MsgBox("그림을 저장하지 못했습니다." & vbCrLf & FileError.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 

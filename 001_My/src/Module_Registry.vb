@@ -6,14 +6,16 @@ Module Module_Registry
     Public Function ReadRegKey(ByVal KeyString As String, ByVal KeyName As String, ByVal DefaultValue As Object) As Object
 
         Try
-            ReadRegKey = Registry.CurrentUser.CreateSubKey(KeyString).GetValue(KeyName)
+            Dim SubKey As RegistryKey = Registry.CurrentUser.CreateSubKey(KeyString)
+            ReadRegKey = SubKey.GetValue(KeyName)
 
 
             If ReadRegKey Is Nothing Then
-                Registry.CurrentUser.CreateSubKey(KeyString).SetValue(KeyName, DefaultValue)
+                SubKey.SetValue(KeyName, DefaultValue)
                 ReadRegKey = DefaultValue
             End If
 
+            SubKey.Close()
             Registry.CurrentUser.Close()
         Catch
             ReadRegKey = DefaultValue
@@ -25,7 +27,9 @@ Module Module_Registry
     Public Function WriteRegKey(ByVal KeyString As String, ByVal KeyName As String, ByVal KeyValue As Object) As Boolean
 
         Try
-            Registry.CurrentUser.CreateSubKey(KeyString).SetValue(KeyName, KeyValue)
+            Dim SubKey As RegistryKey = Registry.CurrentUser.CreateSubKey(KeyString)
+            SubKey.SetValue(KeyName, KeyValue)
+            SubKey.Close()
             Registry.CurrentUser.Close()
 
             WriteRegKey = True
@@ -40,7 +44,9 @@ Module Module_Registry
     Public Function DeleteRegKey(ByVal KeyString As String, ByVal KeyName As String) As Boolean
 
         Try
-            Registry.CurrentUser.OpenSubKey(KeyString, True).DeleteValue(KeyName)
+            Dim SubKey As RegistryKey = Registry.CurrentUser.OpenSubKey(KeyString, True)
+            SubKey.DeleteValue(KeyName)
+            SubKey.Close()
             Registry.CurrentUser.Close()
 
             DeleteRegKey = True

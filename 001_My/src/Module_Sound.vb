@@ -387,14 +387,15 @@ Module Module_Sound
             Dim TempBytes As Byte() = BitConverter.GetBytes(MulawToLinear(Bytes(OriginalIndex)))
             Select Case BitsPerSample
                 Case 8
+                    ' 8-bit PCM is unsigned: the high byte of the 16-bit sample, offset by 128.
                     Select Case Channels
                         Case 1
-                            Result(TargetIndex) = TempBytes(0)
+                            Result(TargetIndex) = TempBytes(1) Xor &H80
                             Exit Select
                         Case 2
                             ' duplicar muestra
-                            Result(TargetIndex) = TempBytes(0)
-                            Result(TargetIndex + 1) = TempBytes(0)
+                            Result(TargetIndex) = TempBytes(1) Xor &H80
+                            Result(TargetIndex + 1) = TempBytes(1) Xor &H80
                             Exit Select
                     End Select
                     Exit Select
@@ -433,14 +434,15 @@ Module Module_Sound
             Select Case BitsPerSample
                 Case 8
                     Select Case Channels
+                        ' The unsigned 8-bit sample, less 128, becomes the high byte of a 16-bit one.
                         Case 1
-                            Result(I) = Linear2uLaw(Bytes(Index))
+                            Result(I) = Linear2uLaw((CInt(Bytes(Index)) - 128) << 8)
                             Index += 1
                             Exit Select
                         ' Only the first channel of each frame is encoded. The second is skipped
                         ' by advancing Index past it.
                         Case 2
-                            Result(I) = Linear2uLaw(Bytes(Index))
+                            Result(I) = Linear2uLaw((CInt(Bytes(Index)) - 128) << 8)
                             Index += 2
                             Exit Select
                     End Select

@@ -235,6 +235,7 @@ Public Class RichTextBoxEx
                 ' InsertObject takes its own references. The releases below drop only the
                 ' references this method acquired.
                 Me.IRichEditOle.InsertObject(objectInfo)
+                System.Runtime.InteropServices.Marshal.Release(objectInfo.poleobj)
 
                 System.Runtime.InteropServices.Marshal.ReleaseComObject(lbDefault)
                 System.Runtime.InteropServices.Marshal.ReleaseComObject(clientSite)
@@ -290,6 +291,7 @@ Public Class RichTextBoxEx
                 objectInfo.dwUser = 1
 
                 Me.IRichEditOle.InsertObject(objectInfo)
+                System.Runtime.InteropServices.Marshal.Release(objectInfo.poleobj)
 
                 System.Runtime.InteropServices.Marshal.ReleaseComObject(lbDefault)
                 System.Runtime.InteropServices.Marshal.ReleaseComObject(clientSite)
