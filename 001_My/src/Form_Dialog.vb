@@ -454,7 +454,7 @@ Partial Public Class Form_Dialog
                     Try
                         UrlStart = InStr(1, LCase(Message), "http:")
                         UrlEnd = InStr(UrlStart, Message, " ")
-                        If InStr(UrlStart, Message, vbLf) > 0 And (UrlEnd = 0 Or InStr(UrlStart, Message, vbLf) < UrlEnd) Then UrlEnd = InStr(UrlStart, Message, vbLf)
+                        If UrlEnd = 0 Then UrlEnd = InStr(UrlStart, Message, vbLf)
                         If UrlEnd > 0 Then
                             UrlValue = Mid(Message, UrlStart, UrlEnd - UrlStart)
                             RichTextBox.AppendText(Mid(Message, 1, UrlStart - 1))
@@ -485,7 +485,7 @@ Partial Public Class Form_Dialog
                     Try
                         UrlStart = InStr(1, LCase(Message), "www.")
                         UrlEnd = InStr(UrlStart, Message, " ")
-                        If InStr(UrlStart, Message, vbLf) > 0 And (UrlEnd = 0 Or InStr(UrlStart, Message, vbLf) < UrlEnd) Then UrlEnd = InStr(UrlStart, Message, vbLf)
+                        If UrlEnd = 0 Then UrlEnd = InStr(UrlStart, Message, vbLf)
                         If UrlEnd > 0 Then
                             UrlValue = Mid(Message, UrlStart, UrlEnd - UrlStart)
                             RichTextBox.AppendText(Mid(Message, 1, UrlStart - 1))
@@ -512,7 +512,7 @@ Partial Public Class Form_Dialog
                     Try
                         UrlStart = InStr(1, LCase(Message), "ftp:")
                         UrlEnd = InStr(UrlStart, Message, " ")
-                        If InStr(UrlStart, Message, vbLf) > 0 And (UrlEnd = 0 Or InStr(UrlStart, Message, vbLf) < UrlEnd) Then UrlEnd = InStr(UrlStart, Message, vbLf)
+                        If UrlEnd = 0 Then UrlEnd = InStr(UrlStart, Message, vbLf)
                         If UrlEnd > 0 Then
                             UrlValue = Mid(Message, UrlStart, UrlEnd - UrlStart)
                             RichTextBox.AppendText(Mid(Message, 1, UrlStart - 1))
@@ -539,7 +539,7 @@ Partial Public Class Form_Dialog
                     Try
                         UrlStart = InStr(1, LCase(Message), "mailto:")
                         UrlEnd = InStr(UrlStart, Message, " ")
-                        If InStr(UrlStart, Message, vbLf) > 0 And (UrlEnd = 0 Or InStr(UrlStart, Message, vbLf) < UrlEnd) Then UrlEnd = InStr(UrlStart, Message, vbLf)
+                        If UrlEnd = 0 Then UrlEnd = InStr(UrlStart, Message, vbLf)
                         If UrlEnd > 0 Then
                             UrlValue = Mid(Message, UrlStart, UrlEnd - UrlStart)
                             RichTextBox.AppendText(Mid(Message, 1, UrlStart - 1))
