@@ -290,38 +290,38 @@ Public Class Class_Camera
         End If
         Dim Info As New DirectShow.FilterInfo()
         Dev.QueryFilterInfo(Info)
-        Dim Caucuum As DirectShow.DsCAUUID
-        Sp.GetPages(Caucuum)
+        Dim Pages As DirectShow.DsCAUUID
+        Sp.GetPages(Pages)
         ' Pages from the first output pin are appended to the filter's own pages, so one frame
         ' shows both.
         Dim SP2 As ISpecifyPropertyPages = TryCast(DirectShow.DsFindPin.ByDirection(Dev, DirectShow.PinDirection.Output, 0), ISpecifyPropertyPages)
         If SP2 IsNot Nothing Then
-            Dim Caucuum2 As DirectShow.DsCAUUID
-            SP2.GetPages(Caucuum2)
-            If Caucuum2.cElems > 0 Then
-                Dim Iis As Integer = Marshal.SizeOf(GetType(Guid))
+            Dim PinPages As DirectShow.DsCAUUID
+            SP2.GetPages(PinPages)
+            If PinPages.cElems > 0 Then
+                Dim GuidSize As Integer = Marshal.SizeOf(GetType(Guid))
                 ' Each page CLSID is a 16-byte Guid. With 2 filter pages and 1 pin page, the
                 ' buffer holds 48 bytes: bytes 0–31 come from the filter and bytes 32–47 from the
                 ' pin.
-                Dim PNewP As IntPtr = Marshal.AllocCoTaskMem((Caucuum.cElems + Caucuum2.cElems) * Iis)
-                For i As Integer = 0 To Caucuum.cElems * Iis - 1
-                    Marshal.WriteByte(PNewP, i, Marshal.ReadByte(Caucuum.pElems, i))
+                Dim AllPages As IntPtr = Marshal.AllocCoTaskMem((Pages.cElems + PinPages.cElems) * GuidSize)
+                For i As Integer = 0 To Pages.cElems * GuidSize - 1
+                    Marshal.WriteByte(AllPages, i, Marshal.ReadByte(Pages.pElems, i))
                 Next
-                For i As Integer = 0 To Caucuum2.cElems * Iis - 1
-                    Marshal.WriteByte(PNewP, i + Caucuum.cElems * Iis, Marshal.ReadByte(Caucuum2.pElems, i))
+                For i As Integer = 0 To PinPages.cElems * GuidSize - 1
+                    Marshal.WriteByte(AllPages, i + Pages.cElems * GuidSize, Marshal.ReadByte(PinPages.pElems, i))
                 Next
-                ' Both source arrays are freed once copied. From here on Caucuum owns the combined
+                ' Both source arrays are freed once copied. From here on Pages owns the combined
                 ' array, which is freed after the frame closes.
-                Marshal.FreeCoTaskMem(Caucuum.pElems)
-                Marshal.FreeCoTaskMem(Caucuum2.pElems)
-                Caucuum.pElems = PNewP
-                Caucuum.cElems += Caucuum2.cElems
+                Marshal.FreeCoTaskMem(Pages.pElems)
+                Marshal.FreeCoTaskMem(PinPages.pElems)
+                Pages.pElems = AllPages
+                Pages.cElems += PinPages.cElems
             End If
         End If
         Dim Dev2 As Object = Dev
         ' OleCreatePropertyFrame shows a modal dialog, so the array stays in use until it returns.
-        OleCreatePropertyFrame(Form_Main.Handle, 0, 0, Info.achName, 1, Dev2, Caucuum.cElems, Caucuum.pElems, 0, 0, IntPtr.Zero)
-        Marshal.FreeCoTaskMem(Caucuum.pElems)
+        OleCreatePropertyFrame(Form_Main.Handle, 0, 0, Info.achName, 1, Dev2, Pages.cElems, Pages.pElems, 0, 0, IntPtr.Zero)
+        Marshal.FreeCoTaskMem(Pages.pElems)
         Marshal.ReleaseComObject(Sp)
         If Info.pGraph IsNot Nothing Then
             Marshal.ReleaseComObject(Info.pGraph)

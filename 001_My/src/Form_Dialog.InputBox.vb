@@ -5,17 +5,17 @@ Partial Public Class Form_Dialog
 		Dim FileNames As String = ""
 		Dim FileCount As Int32
 		Try
-			Dim oo() As String
+			Dim DropList() As String
 
-			oo = e.Data.GetData(DataFormats.FileDrop)
+			DropList = e.Data.GetData(DataFormats.FileDrop)
 
 			Dim i As Int32
-			For i = 0 To oo.Length - 1
-				If My.Computer.FileSystem.FileExists(oo(i)) = True Then
+			For i = 0 To DropList.Length - 1
+				If My.Computer.FileSystem.FileExists(DropList(i)) = True Then
 					FileCount += 1
 					' Paths are joined with a trailing Chr(3). Only paths that FileExists accepts
 					' are kept, so folders are dropped.
-					FileNames += oo(i) + Chr(&H3)
+					FileNames += DropList(i) + Chr(&H3)
 				End If
 			Next
 

@@ -272,7 +272,7 @@ Partial Public Class Form_Dialog
 
             ' Offline users (state 0) and users already in the dialog are skipped without a
             ' message.
-            If Client_Info.LoginState <> 0 Then
+            If Client_Info.LoginState <> ONOFF_OFFLINE Then
                 If List_Dialog.ContainsKey(UserIDs(i)) = False Then
                     ' The check runs before Add, so the dialog can reach MaxDialogUser + 1
                     ' entries.

@@ -28,13 +28,13 @@ Public Class Form_FavorAdd
     Private Sub Label_Title_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Label_Title.MouseMove
         If (e.Button = Windows.Forms.MouseButtons.Left) Then
             ' The window has no border, so the title bar is the only drag handle.
-            ControlDrag(Me.Handle.ToInt32)
+            ControlDrag(Me.Handle)
         End If
     End Sub
     '폼 이동
     Private Sub PictureBox_Title_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox_Title.MouseMove
         If (e.Button = Windows.Forms.MouseButtons.Left) Then
-            ControlDrag(Me.Handle.ToInt32)
+            ControlDrag(Me.Handle)
         End If
     End Sub
     '닫기버튼

@@ -427,7 +427,7 @@ Partial Public Class Form_Main
                 LoginCounting(SubNode)
             Else
                 ' A LoginState above 0 counts as online. Every member counts toward the total.
-                If (TempInfo.LoginState > 0) Then LoginCounter += 1
+                If (TempInfo.LoginState > ONOFF_OFFLINE) Then LoginCounter += 1
                 UserCounter += 1
             End If
         Next

@@ -65,7 +65,7 @@ Partial Public Class Form_Main
         LogoutProcessFlag = False
 
         MyInfo.LoginFlag = False
-        MyInfo.LoginState = 0
+        MyInfo.LoginState = ONOFF_OFFLINE
         ClearTrees()
         DialogList.Clear()
         List_A.Clear()
@@ -119,7 +119,7 @@ Partial Public Class Form_Main
         If ResultCode <> "1" Then Exit Sub
         Dim Items() As String = Split(Data, Chr(2))
         If Items.Length < 4 Then Exit Sub
-        Dim WasOffline As Boolean = (GetUserInfo(Items(0)).LoginState = 0)
+        Dim WasOffline As Boolean = (GetUserInfo(Items(0)).LoginState = ONOFF_OFFLINE)
 
         For Each Node As TreeNode In UserNodes(Items(0))
             Dim Info As UserInfoType = CType(Node.Tag, UserInfoType)
@@ -279,7 +279,7 @@ Partial Public Class Form_Main
         For Each Group As TreeNode In PrivateTreeNodeList.Where(Function(Node) Node.Parent Is Nothing).ToList()
             Dim Info As UserInfoType = CType(Group.Tag, UserInfoType)
             Info.TotalCount = Group.Nodes.Count
-            Info.LoginCount = Group.Nodes.Cast(Of TreeNode)().Count(Function(Node) CType(Node.Tag, UserInfoType).LoginState > 0)
+            Info.LoginCount = Group.Nodes.Cast(Of TreeNode)().Count(Function(Node) CType(Node.Tag, UserInfoType).LoginState > ONOFF_OFFLINE)
             Group.Tag = Info
             Group.Text = If(Info.TotalCount > 0, Info.LoginName & " (" & Info.LoginCount & "/" & Info.TotalCount & ")", Info.LoginName)
         Next
@@ -290,7 +290,7 @@ Partial Public Class Form_Main
         For Each Node As TreeNode In CompanyTreeNodeList.Values
             Dim Info As UserInfoType = CType(Node.Tag, UserInfoType)
             If Mid(Info.LoginID, 1, 1) <> "U" Then Continue For
-            Dim Hide As Boolean = (TreeViewUserType = False AndAlso Info.LoginState = 0)
+            Dim Hide As Boolean = (TreeViewUserType = False AndAlso Info.LoginState = ONOFF_OFFLINE)
             If Hide AndAlso Not HiddenUserNodes.ContainsKey(Node) Then
                 HiddenUserNodes.Add(Node, Node.Parent)
                 Node.Remove()
@@ -511,7 +511,7 @@ Partial Public Class Form_Main
             For Each Member As TreeNode In Node.Nodes
                 CollectUsers(Member, Users, OnlineOnly)
             Next
-        ElseIf (Info.LoginState <> 0 OrElse Not OnlineOnly) AndAlso Mid(Info.LoginID, 2) <> MyInfo.LoginID AndAlso Not Users.Contains(Mid(Info.LoginID, 2)) Then
+        ElseIf (Info.LoginState <> ONOFF_OFFLINE OrElse Not OnlineOnly) AndAlso Mid(Info.LoginID, 2) <> MyInfo.LoginID AndAlso Not Users.Contains(Mid(Info.LoginID, 2)) Then
             Users.Add(Mid(Info.LoginID, 2))
         End If
     End Sub

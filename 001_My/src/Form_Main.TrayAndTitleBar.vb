@@ -70,7 +70,7 @@ Partial Public Class Form_Main
                     PopupMenu_대화하기.Text = "대화 하기(&D)"
                     PopupMenu_파일보내기.Text = "파일 보내기(&F)"
 
-                    If Not (UserInfo.LoginState = 0) Then
+                    If Not (UserInfo.LoginState = ONOFF_OFFLINE) Then
                         PopupMenu_대화하기.Enabled = True
                         PopupMenu_파일보내기.Enabled = True
                     Else
@@ -143,7 +143,7 @@ Partial Public Class Form_Main
                     PopupMenu_대화하기.Text = "대화 하기(&D)"
                     PopupMenu_파일보내기.Text = "파일 보내기(&F)"
 
-                    If Not (UserInfo.LoginState = 0) Then
+                    If Not (UserInfo.LoginState = ONOFF_OFFLINE) Then
                         PopupMenu_대화하기.Enabled = True
                         PopupMenu_파일보내기.Enabled = True
                     Else
@@ -274,7 +274,7 @@ Partial Public Class Form_Main
         ' 대기 설정 처리
         If EnvironmentInfo.WaitFlag Then
             If (KeyBoardCheck() = False) And (MouseCheck() = False) Then
-                If MyInfo.LoginState = 1 Then
+                If MyInfo.LoginState = ONOFF_ONLINE Then
                     If WaitTimer.Enabled = False Then
                         WaitTimer.Stop()
 
@@ -286,7 +286,7 @@ Partial Public Class Form_Main
             Else
                 WaitTimer.Stop()
 
-                If TimerWaitFlag = True AndAlso MyInfo.LoginState <> 1 Then
+                If TimerWaitFlag = True AndAlso MyInfo.LoginState <> ONOFF_ONLINE Then
                     MyStateProcess(1, False)
                 End If
             End If
@@ -298,7 +298,7 @@ Partial Public Class Form_Main
     Private Sub WaitTimer_Tick(sender As Object, e As EventArgs) Handles WaitTimer.Tick
         WaitTimer.Tag -= 1
 
-        If WaitTimer.Tag = 0 AndAlso MyInfo.LoginState <> 2 Then
+        If WaitTimer.Tag = 0 AndAlso MyInfo.LoginState <> ONOFF_STATE_REST Then
             TimerWaitFlag = True
             MyStateProcess(2, True)
         End If
@@ -524,7 +524,7 @@ Partial Public Class Form_Main
                     Dim UserIDList As String() = Split(DialogList(e.RowIndex).DialogUserID, ChrW(3))
                     For i As Integer = 0 To UserIDList.Length - 1
                         If UserIDList(i) <> "" AndAlso UserIDList(i) <> MyInfo.LoginID Then
-                            If GetUserInfo(UserIDList(i)).LoginState = 0 Then
+                            If GetUserInfo(UserIDList(i)).LoginState = ONOFF_OFFLINE Then
                                 Flag += 1
                             End If
                         End If
@@ -538,7 +538,7 @@ Partial Public Class Form_Main
                     Dim UserIDList As String() = Split(DialogList(e.RowIndex).DialogUserID, ChrW(3))
                     For i As Integer = 0 To UserIDList.Length - 1
                         If UserIDList(i) <> "" AndAlso UserIDList(i) <> MyInfo.LoginID Then
-                            If GetUserInfo(UserIDList(i)).LoginState = 0 Then
+                            If GetUserInfo(UserIDList(i)).LoginState = ONOFF_OFFLINE Then
                                 Bm = Resource_Messenger.단일대화오프라인
                             Else
                                 Bm = Resource_Messenger.단일대화온라인

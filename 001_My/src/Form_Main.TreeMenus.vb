@@ -223,7 +223,7 @@ Partial Public Class Form_Main
                     For Each tempNode As TreeNode In parentNode.Nodes
                         TempGroupUserInfo = tempNode.Tag
                         countInfo.TotalCount += 1
-                        If TempGroupUserInfo.LoginState > 0 Then
+                        If TempGroupUserInfo.LoginState > ONOFF_OFFLINE Then
                             countInfo.LoginCount += 1
                         End If
                     Next
@@ -244,7 +244,7 @@ Partial Public Class Form_Main
                     For Each tempNode As TreeNode In targetNode.Nodes
                         TempGroupUserInfo = tempNode.Tag
                         countInfo.TotalCount += 1
-                        If TempGroupUserInfo.LoginState > 0 Then
+                        If TempGroupUserInfo.LoginState > ONOFF_OFFLINE Then
                             countInfo.LoginCount += 1
                         End If
                     Next

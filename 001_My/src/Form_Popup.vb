@@ -164,7 +164,7 @@ found:
 
     Private Sub StartDialog()
         Dim UserDelegate As Form_Dialog
-        Dim GuidCook As System.Guid
+        Dim NewDialogGuid As System.Guid
         Dim SameDelegate As Boolean
         Dim LoginStateStr As String
         Dim PrintOtherState As Boolean
@@ -174,7 +174,7 @@ found:
         ' Nothing happens for state 0 or for one's own ID. Both IDs are compared without their
         ' first character. Skipping one's own ID keeps the two Add calls below from using the same
         ' key twice.
-        If UserInfo.LoginState <> 0 Then
+        If UserInfo.LoginState <> ONOFF_OFFLINE Then
 
             '내 아이디가 아닌 경우
             If Mid(UserInfo.LoginID, 2) <> MyInfo.LoginID Then
@@ -192,13 +192,13 @@ found:
                 Next
 
                 If SameDelegate = False Then
-                    GuidCook = System.Guid.NewGuid
+                    NewDialogGuid = System.Guid.NewGuid
                     UserDelegate = New Form_Dialog
                     With UserDelegate
-                        .DialogGuid = GuidCook.ToString & "-" & MyInfo.LoginID
+                        .DialogGuid = NewDialogGuid.ToString & "-" & MyInfo.LoginID
                         .StartNow = Format(Now, "yyyyMMddHHmmss")
                         ' The key in UserDialogList is the same string as DialogGuid.
-                        UserDialogList.Add(GuidCook.ToString & "-" & MyInfo.LoginID, UserDelegate)
+                        UserDialogList.Add(NewDialogGuid.ToString & "-" & MyInfo.LoginID, UserDelegate)
 
                         .DestinationID = Mid(UserInfo.LoginID, 2)
                         .List_Dialog.Add(MyInfo.LoginID, Nothing)
@@ -250,7 +250,7 @@ found:
                             LoginStateStr = ""
                     End Select
 
-                    If UserInfo.LoginState <> 1 Then
+                    If UserInfo.LoginState <> ONOFF_ONLINE Then
                         UserDelegate.UserOtherText.Text = "[" & UserInfo.Position & "] " & UserInfo.LoginName & " 님이 [" & LoginStateStr & "] 이므로 응답하지 않을 수 있습니다."
                         PrintOtherState = True
                     Else
@@ -285,7 +285,7 @@ found:
                     UserDelegate.Label_02.Text = "[" & UserInfo.Position & "] " & UserInfo.LoginName & " (" & StateStr & ")"
 
                     '기존의 "다른 사람의 상태"에 내 상태 추가
-                    If MyInfo.LoginState <> 1 Then
+                    If MyInfo.LoginState <> ONOFF_ONLINE Then
                         Select Case MyInfo.LoginState
                             Case 2
                                 LoginStateStr = "자리비움"

@@ -315,19 +315,19 @@ Public Class Form_PreDialog
     Friend Sub GroupDialog(UserList() As String)
 
         Dim NewDialog As Form_Dialog
-        Dim NewDialography As Guid
+        Dim NewDialogGuid As Guid
         Dim UserOtherState As String
         Dim OfflineName As String = String.Empty
 
         'GUID 생성을 요청하여 다중대화창 개설
-        NewDialography = Guid.NewGuid
+        NewDialogGuid = Guid.NewGuid
         NewDialog = New Form_Dialog
         Dim OfflineCount As Integer
 
         With NewDialog
-            .DialogGuid = NewDialography.ToString & "-" & MyInfo.LoginID
+            .DialogGuid = NewDialogGuid.ToString & "-" & MyInfo.LoginID
             .StartNow = Format(Now, "yyyyMMddHHmmss")
-            UserDialogList.Add(NewDialography.ToString & "-" & MyInfo.LoginID, NewDialog)
+            UserDialogList.Add(NewDialogGuid.ToString & "-" & MyInfo.LoginID, NewDialog)
 
             .DialogType = 1
             .DestinationID = ""
@@ -358,7 +358,7 @@ Public Class Form_PreDialog
             .InternalDisplayMessage("전체 " & .List_Dialog.Count & " 명이 대화에 참여 합니다.", 1)
         End With
 
-        If MyInfo.LoginState = 1 Then
+        If MyInfo.LoginState = ONOFF_ONLINE Then
             NewDialog.UserOther.Visible = False
             NewDialog.UserOtherText.Visible = False
             NewDialog.RichTextBox.Top = 3
@@ -410,7 +410,7 @@ Public Class Form_PreDialog
 
         Dim TempDialog As Form_Dialog
         Dim NewDialog As Form_Dialog
-        Dim NewDialography As Guid
+        Dim NewDialogGuid As Guid
         Dim NewDialogExist As Boolean
         Dim UserOnline As String
 
@@ -430,16 +430,16 @@ Public Class Form_PreDialog
             '1:1 대화창이 존재하지 않으면 새로운 Dialog_Form 개설
             If NewDialogExist = False Then
                 'GUID 생성을 요청
-                NewDialography = Guid.NewGuid
+                NewDialogGuid = Guid.NewGuid
                 NewDialog = New Form_Dialog
 
                 With NewDialog
                     'DialogGuid, StartNow 변수 설정
-                    .DialogGuid = NewDialography.ToString & "-" & MyInfo.LoginID
+                    .DialogGuid = NewDialogGuid.ToString & "-" & MyInfo.LoginID
                     .StartNow = Format(Now, "yyyyMMddHHmmss")
 
                     'New_Dialog_Form을 솔루션 공통변수에 추가
-                    UserDialogList.Add(NewDialography.ToString & "-" & MyInfo.LoginID, NewDialog)
+                    UserDialogList.Add(NewDialogGuid.ToString & "-" & MyInfo.LoginID, NewDialog)
 
                     'DestinationID 설정
                     .DestinationID = Mid(UserInfo.LoginID, 2)
@@ -492,7 +492,7 @@ Public Class Form_PreDialog
                 Dim ExistUserState As Boolean
 
                 'UserInfo
-                If UserInfo.LoginState <> 1 Then
+                If UserInfo.LoginState <> ONOFF_ONLINE Then
                     NewDialog.UserOtherText.Text = "[" & UserInfo.Position & "] " & UserInfo.LoginName & " 님이 [" & UserOnline & "] 이므로 응답하지 않을 수 있습니다."
                     ExistUserState = True
                 Else
@@ -525,7 +525,7 @@ Public Class Form_PreDialog
                 NewDialog.Label_02.Text = "[" & UserInfo.Position & "] " & UserInfo.LoginName & " (" & Temp_State & ")"
 
 
-                If MyInfo.LoginState <> 1 Then '온라인이 아니면...
+                If MyInfo.LoginState <> ONOFF_ONLINE Then '온라인이 아니면...
                     Select Case MyInfo.LoginState
                         Case 2
                             UserOnline = "자리비움"

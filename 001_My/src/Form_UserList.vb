@@ -460,7 +460,7 @@ Public Class Form_UserList
                     LoginCounting(ResultNode)
                 Else
                     ' Any non-zero state, such as away or in a meeting, counts as online.
-                    If InfoList.LoginState > 0 Then
+                    If InfoList.LoginState > ONOFF_OFFLINE Then
                         LoginCounter += 1
                     End If
                     UserCounter += 1
@@ -587,7 +587,7 @@ Public Class Form_UserList
                 Else
                     ' Unless IsOffLineFind is set, checked users who are offline are dropped from
                     ' the result.
-                    If InfoList.LoginState > 0 Then
+                    If InfoList.LoginState > ONOFF_OFFLINE Then
                         MemoSendUserList += Mid(InfoList.LoginID, 2) & Chr(3)
                     End If
                 End If

@@ -354,11 +354,11 @@ Partial Public Class Form_Video
 			' Version must be below 4, CSRCCount below 16 and PayloadType below 128. Larger values
 			' spill into the neighbouring bit fields or fail the Byte conversion.
 			Header(0) = CType(Version << 6, Byte)
-			Header(0) = CType((Header(0) Or CType(Convert.ToInt32(Padding) << 5, Byte)), Byte)
-			Header(0) = CType((Header(0) Or CType(Convert.ToInt32(Extension) << 4, Byte)), Byte)
-			Header(0) = CType((Header(0) Or CType(CSRCCount, Byte)), Byte)
+			Header(0) = Header(0) Or CType(Convert.ToInt32(Padding) << 5, Byte)
+			Header(0) = Header(0) Or CType(Convert.ToInt32(Extension) << 4, Byte)
+			Header(0) = Header(0) Or CType(CSRCCount, Byte)
 			Header(1) = CType(Convert.ToInt32(Marker) << 7, Byte)
-			Header(1) = CType((Header(1) Or CType(PayloadType, Byte)), Byte)
+			Header(1) = Header(1) Or CType(PayloadType, Byte)
 
 			Dim SND As Byte() = BitConverter.GetBytes(SequenceNumber)
 			Header(2) = SND(1)
