@@ -4,12 +4,12 @@ Imports System.Net
 Public Class Form_Main
 
 
-    Private Sub Form_Downloader_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub Form_Main_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.Label_Title.Parent = Me.PictureBox_Title
         Me.PictureBox_Icon.Region = GetRegion(My.Resources.Resource_Messenger.Database_Upload_32x32_32, False)
     End Sub
 
-    Private Sub Form_Downloader_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub Form_Main_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Try
             IO.File.Delete(Application.StartupPath & "\" & "Tax talk Messenger Update.Dat")
             Application.DoEvents()
@@ -82,7 +82,7 @@ Public Class Form_Main
             Threading.Thread.Sleep(500)
 
             WebResponse1 = CType(WebRequest1.GetResponse(), HttpWebResponse)
-            ResponseStream = WebRequest1.GetResponse().GetResponseStream()
+            ResponseStream = WebResponse1.GetResponseStream()
 
             TotalBytes = CType(WebResponse1.ContentLength, Integer)
 
@@ -120,13 +120,13 @@ Public Class Form_Main
 
     Private Sub Label_Title_MouseMove(sender As Object, e As MouseEventArgs) Handles Label_Title.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            ControlDrag(CInt(CType(Me.Handle, System.IntPtr)))
+            ControlDrag(Me.Handle)
         End If
     End Sub
 
     Private Sub PictureBox_Title_MouseMove(sender As Object, e As MouseEventArgs) Handles PictureBox_Title.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            ControlDrag(CInt(CType(Me.Handle, System.IntPtr)))
+            ControlDrag(Me.Handle)
         End If
     End Sub
 End Class
