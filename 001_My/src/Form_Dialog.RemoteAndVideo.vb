@@ -444,7 +444,7 @@ Partial Public Class Form_Dialog
 #End Region
 
 #Region " 크기조절 변경시 이전크기버튼 변경 "
-    Private Sub Form_MemoBox_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub MessengerDialog_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Any resize while flagged as maximized resets the button to its maximize image and
         ' tooltip.
         If WindowFormState = True Then

@@ -182,7 +182,7 @@ Public Class Form_Exception
         PictureBox_Max.Image = Resource_Messenger.이전크기1
         ToolTip1.SetToolTip(PictureBox_Max, "이전크기로")
         ' WindowFormState must be set only after this assignment. Changing WindowState raises
-        ' Resize, and Form_MemoBox_Resize clears the flag when it is already True.
+        ' Resize, and Form_Exception_Resize clears the flag when it is already True.
         Me.WindowState = FormWindowState.Maximized
 
         '현재 창은 최대화된 상태
@@ -191,7 +191,7 @@ Public Class Form_Exception
     End Sub
 
     '최대화된 상태에서 현재 폼을 종료하면 그다음 들어오는 폼도 최대화된채로 켜지기 때문에 예외 처리를 해주어 최대화된채로 창이 오픈 되는것을 막았다.
-    Private Sub Form_MemoBox_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub Form_Exception_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
 
         ' A resize that leaves the window in its normal state clears the flag: dragging the resize
         ' grip or a restore, not minimizing. After that the button shows the maximize images and

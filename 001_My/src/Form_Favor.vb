@@ -142,7 +142,7 @@ Public Class Form_Favor
     End Sub
 
     'Resize
-    Private Sub Form_MemoBox_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub Form_Favor_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
         '창크기 조절 그림 변환
         If WindowFormState = True AndAlso Me.WindowState = FormWindowState.Normal Then

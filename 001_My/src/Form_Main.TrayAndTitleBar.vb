@@ -399,7 +399,7 @@ Partial Public Class Form_Main
         End If
     End Sub
 
-    Private Sub Form_MemoBox_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub MessengerMain_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         If WindowFormState = True Then
             WindowFormState = False
             PictureBox_Max.Image = Resource_Messenger.최대화1

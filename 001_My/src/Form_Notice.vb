@@ -51,7 +51,7 @@ Public Class Form_Notice
         TransTimer.Start()
     End Sub
 
-    Private Sub Form_MiniDialogBox_MouseDown(sender As Object, e As MouseEventArgs) Handles MyBase.MouseDown, Panel_01.MouseDown, Panel_Main.MouseDown, PromptLabel.MouseDown, RichTextBox1.MouseDown, Label_Title.MouseDown, Picture_Ad1.MouseDown
+    Private Sub Form_Notice_MouseDown(sender As Object, e As MouseEventArgs) Handles MyBase.MouseDown, Panel_01.MouseDown, Panel_Main.MouseDown, PromptLabel.MouseDown, RichTextBox1.MouseDown, Label_Title.MouseDown, Picture_Ad1.MouseDown
         Try
             Dim Link As Uri = Nothing
 

@@ -99,7 +99,7 @@ Public Class Form_PreDialog
 
     End Sub
 
-    Private Sub MemoSend_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Form_PreDialog_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
         ReduceMemory()
     End Sub
@@ -110,7 +110,7 @@ Public Class Form_PreDialog
         End If
     End Sub
 
-    Private Sub MemoSend_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Form_PreDialog_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.TopMost = EnvironmentInfo.AlwaysOnTopFlag
         Label_Title.Parent = PictureBox_Title
 
@@ -195,7 +195,7 @@ Public Class Form_PreDialog
         End If
     End Sub
 
-    Private Sub Form_MemoBox_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub Form_PreDialog_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
         If WindowFormState = True AndAlso Me.WindowState = FormWindowState.Normal Then
             WindowFormState = False
             PictureBox_Max.Image = Resource_Messenger.최대화1

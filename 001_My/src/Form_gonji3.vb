@@ -10,7 +10,7 @@ Public Class Form_gonji3
         End If
     End Sub
 
-    Private Sub From_gonji3_load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub Form_gonji3_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         Me.WebBrowser1.Navigate("http://" + MessengerServerIP + "/fenrivel/vb_net_popup.php")
     End Sub
 

@@ -342,7 +342,7 @@ Module Module_Sound
         Return Size
     End Function
 
-    Public Function Linear2uLaw(ByVal Value As Integer) As Byte
+    Public Function LinearToMuLaw(ByVal Value As Integer) As Byte
         Dim Mask As Integer = 0
         Dim SegmentationEnd As Integer = 0
         ' The arithmetic shift keeps the sign, e.g. -4 becomes -1, and reduces 16-bit input to the
@@ -436,13 +436,13 @@ Module Module_Sound
                     Select Case Channels
                         ' The unsigned 8-bit sample, less 128, becomes the high byte of a 16-bit one.
                         Case 1
-                            Result(I) = Linear2uLaw((CInt(Bytes(Index)) - 128) << 8)
+                            Result(I) = LinearToMuLaw((CInt(Bytes(Index)) - 128) << 8)
                             Index += 1
                             Exit Select
                         ' Only the first channel of each frame is encoded. The second is skipped
                         ' by advancing Index past it.
                         Case 2
-                            Result(I) = Linear2uLaw((CInt(Bytes(Index)) - 128) << 8)
+                            Result(I) = LinearToMuLaw((CInt(Bytes(Index)) - 128) << 8)
                             Index += 2
                             Exit Select
                     End Select
@@ -450,12 +450,12 @@ Module Module_Sound
                 Case 16
                     Select Case Channels
                         Case 1
-                            Result(I) = Linear2uLaw(BitConverter.ToInt16(Bytes, Index))
+                            Result(I) = LinearToMuLaw(BitConverter.ToInt16(Bytes, Index))
                             Index += 2
                             Exit Select
                         ' Only the left sample is read, and Index jumps the whole 4-byte frame.
                         Case 2
-                            Result(I) = Linear2uLaw(BitConverter.ToInt16(Bytes, Index))
+                            Result(I) = LinearToMuLaw(BitConverter.ToInt16(Bytes, Index))
                             Index += 4
                             Exit Select
                     End Select

@@ -49,7 +49,7 @@ Public Class Ux_Radio
     End Property
 
 
-    Private Sub Ux_Check_Click(sender As Object, e As EventArgs) Handles Me.Click
+    Private Sub Ux_Radio_Click(sender As Object, e As EventArgs) Handles Me.Click
         If _Checked = False Then
 
             _Checked = Not _Checked
