@@ -59,8 +59,7 @@ Partial Public Class Form_Main
 
     Private Sub ActionTimer_Tick(sender As Object, e As System.EventArgs) Handles ActionTimer.Tick
         ' Keep-alive message: the "AA" prefix followed by the user's login ID, sent on every tick.
-        Dim SendMessage As String = "AA" & MyInfo.LoginID
-        Socket.SendData(SendMessage)
+        Socket.SendData("AA" & MyInfo.LoginID)
     End Sub
 
 End Class

@@ -219,8 +219,7 @@ Partial Public Class Form_Video
 		Packet.Parse(Data)
 
 		If Packet.Data IsNot Nothing Then
-			Dim MulawData As Byte() = MulawToLinear(Packet.Data, 16, 1)
-			Player.PlayData(MulawData, False)
+			Player.PlayData(MulawToLinear(Packet.Data, 16, 1), False)
 		End If
 	End Sub
 
