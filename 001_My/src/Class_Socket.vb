@@ -128,7 +128,7 @@ Public Class Class_Socket
             UserSocket.EndConnect(ar)
             LocalEP = UserSocket.LocalEndPoint
 
-            UserSocket.BeginReceive(InternalReceiveBuffer, 0, InternalReceiveBuffer.Length, SocketFlags.None, New AsyncCallback(AddressOf ReceiveComplete), Nothing)
+            UserSocket.BeginReceive(InternalReceiveBuffer, 0, InternalReceiveBuffer.Length, SocketFlags.None, New AsyncCallback(AddressOf ReceiveComplete), UserSocket)
             RaiseEvent SocketConnect()
 
         Catch
@@ -138,6 +138,9 @@ Public Class Class_Socket
     End Sub
 
     Private Sub ReceiveComplete(ByVal ar As IAsyncResult)
+        ' -> 로그아웃 등으로 닫힌 이전 연결의 수신 완료는 새 연결에 손대지 않음
+        If ar.AsyncState IsNot UserSocket Then Exit Sub
+
         Try
             Dim LoopCnt As Integer
             Dim ReceiveSize As Integer = UserSocket.EndReceive(ar)
@@ -201,7 +204,7 @@ Public Class Class_Socket
                 End If
 
                 ' -> 다음 데이터 수신 대기
-                UserSocket.BeginReceive(InternalReceiveBuffer, 0, InternalReceiveBuffer.Length, SocketFlags.None, New AsyncCallback(AddressOf ReceiveComplete), Nothing)
+                UserSocket.BeginReceive(InternalReceiveBuffer, 0, InternalReceiveBuffer.Length, SocketFlags.None, New AsyncCallback(AddressOf ReceiveComplete), UserSocket)
             End If
 
         Catch
